@@ -1,0 +1,6 @@
+''' <summary>
+''' Empty user control. It adds no members to UserControl.
+''' </summary>
+Public Class ImageSize
+
+End Class

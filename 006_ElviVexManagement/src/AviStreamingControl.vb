@@ -35,7 +35,7 @@ Public Class AVIStreamingControl
 
     Public ReadOnly Property FileFourCC() As VI.FourCCValue
         Get
-            ' AVI, JPG and any unlisted format all map to MJPG.
+            ' MJPEG and any unlisted format map to MJPG.
             Select Case StreamingVideoFormat
                 Case VI.FileFormat.WMV
                     Return VI.FourCCValue.WMV3
@@ -45,7 +45,7 @@ Public Class AVIStreamingControl
                     Return VI.FourCCValue.MPG4
                 Case VI.FileFormat.VIP4
                     Return VI.FourCCValue.VIP4
-                Case VI.FileFormat.AVI, VI.FileFormat.JPG
+                Case VI.FileFormat.MJPEG
                     Return VI.FourCCValue.MJPG
                 Case Else
                     Return VI.FourCCValue.MJPG

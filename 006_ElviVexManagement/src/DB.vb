@@ -318,7 +318,7 @@ Public Class DB
     ''' Returns True on success, or False with the error in m_Ex. Outside a transaction the
     ''' connection is closed after running.
     ''' </summary>
-    Shared Function VIExecuteSQL(ByVal sql As String, ByVal typ As CommandType, Optional ByVal connStr As String = "") As Boolean
+    Shared Function VIExecuteSQL(ByVal sql As String, Optional ByVal typ As CommandType = CommandType.Text, Optional ByVal connStr As String = "") As Boolean
         Dim cmd As SqlCommand
         Dim res As Boolean = False
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' One site record keyed by LocationID, with the site name held in e.
+''' One site record keyed by LocationID, with the site name held in Name.
 ''' </summary>
 Public Class Location
 
@@ -14,7 +14,7 @@ Public Class Location
         End Get
     End Property
 
-    Public Property e() As String
+    Public Property Name() As String
         Get
             Return m_Location
         End Get
@@ -100,7 +100,7 @@ Public Class Location
             sSQL = "sp_Location_Update " & m_LocationID & ", '" & VI.rq(LocationName) & "'"
             If DB.VIExecuteSQL(sSQL, CommandType.Text, constring) Then
                 ' The name in memory changes only after the database call succeeds, so a
-                ' failed update leaves e as it was.
+                ' failed update leaves Name as it was.
                 m_Location = LocationName
                 bReturn = True
             Else

@@ -70,6 +70,17 @@ Public Class MyFastBitmap
     End Sub
 
     ''' <summary>
+    ''' Locks the whole bitmap as 24-bit pixels; m_width then holds the row length in bytes.
+    ''' </summary>
+    Public Sub LockBitmap()
+        m_bitmapData = m_bitmap.LockBits(New Rectangle(0, 0, m_bitmap.Width, m_bitmap.Height), ImageLockMode.ReadWrite, PixelFormat.Format24bppRgb)
+        m_width = m_bitmapData.Stride
+        m_intptr = m_bitmapData.Scan0
+        m_pBase = m_intptr.ToInt32()
+        m_locked = True
+    End Sub
+
+    ''' <summary>
     ''' Afterwards m_pBase is 0, so pixel reads need the bitmap locked again.
     ''' </summary>
     Public Sub UnlockBitmap()

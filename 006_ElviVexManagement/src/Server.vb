@@ -690,7 +690,7 @@ Public Class Server
         ' database and always returns True.
         m_DataIPAddress = IIf(Len(DataIPAddress) = 0, IPAddress, DataIPAddress)
         m_Location.LocationID = LocationID
-        m_Location.Location = Location
+        m_Location.Name = Location
         m_MaxConnections = MaxConnections
         m_AutoRecordStart = AutoRecordStart
         m_FileSize = FileSize
@@ -720,7 +720,7 @@ Public Class Server
         Return GBIPAddress
     End Function
     Public Overrides Function ToString() As String
-        Return m_Location.Location & "(" & m_ServerID & ")"
+        Return m_Location.Name & "(" & m_ServerID & ")"
     End Function
 
     ''' <summary>

@@ -983,11 +983,13 @@ Public Class VCC50iProtocol
 
 
     ''' <summary>
-    ''' Single-axis moves stop with 0x53 0x30 and diagonals with 0x60 0x30 0x30. speed is not
-    ''' used.
+    ''' Single-axis moves stop with 0x53 0x30 and diagonals with 0x60 0x30 0x30, zoom with 0xA2
+    ''' 0x30 and focus with 0xA1 0x31 (manual focus, which halts the focus drive). Other actions,
+    ''' the shutter among them, give an empty list. speed is not used.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
         Dim DataSet As New ArrayList()
+        m_Message = Nothing
 
         Select Case pAction
             Case PTZActions.Pan_Tilt_Up, PTZActions.Pan_Tilt_Down, PTZActions.Pan_Tilt_Left, PTZActions.Pan_Tilt_Right
@@ -999,6 +1001,10 @@ Public Class VCC50iProtocol
                 m_Message(4) = &H53
                 m_Message(5) = &H30
                 m_Message(6) = &HEF
+            Case PTZActions.Zoom_Tele, PTZActions.Zoom_Wide
+                m_Message = New Byte() {&HFF, &H30, CByte(&H30 + address), &H0, &HA2, &H30, &HEF}
+            Case PTZActions.Focus_Far, PTZActions.Focus_Near
+                m_Message = New Byte() {&HFF, &H30, CByte(&H30 + address), &H0, &HA1, &H31, &HEF}
 
         End Select
 
@@ -1016,7 +1022,7 @@ Public Class VCC50iProtocol
                 m_Message(7) = &HEF
         End Select
 
-        DataSet.Add(m_Message)
+        If m_Message IsNot Nothing Then DataSet.Add(m_Message)
 
         Return DataSet
 

@@ -112,15 +112,10 @@ Public Class Pro9600IRProtocol
     End Function
 
     Public Function stopPTZOperation(ByVal pAction As ELVOLOR.PTZActions, ByVal address As Integer, ByVal speed As Integer) As System.Collections.ArrayList Implements IPTZProtocol.stopPTZOperation
-        Dim messages As New ArrayList
-        ' This reuses the array built by the last doPTZOperation and changes only byte 1. Bytes 2
-        ' and 3 (the command) and byte 4 (the address) come from that start message, and the
-        ' address argument is not used. Calling this before any doPTZOperation leaves m_Message as
-        ' Nothing and throws. The list returned by that earlier call holds the same array, so it
-        ' now shows these stop bytes.
+        ' The start message for pAction and address, built afresh, with byte 1 turned into stop.
+        Dim messages As ArrayList = doPTZOperation(pAction, address, speed)
         m_Message(1) = &H45
         ReBuildChecksum()
-        messages.Add(m_Message)
         Return messages
     End Function
 End Class
@@ -205,7 +200,9 @@ Public Class SamsungProtocol
         m_Message2(6) = nSpeed
         m_Message2(7) = nSpeed
         m_Message2(8) = &HFF
-        messages.Add(m_Message)
+        m_Message = m_Message2
+        ReBuildChecksum()
+        messages.Add(m_Message2)
         Return messages
     End Function
 
@@ -241,7 +238,7 @@ Public Class SamsungProtocol
 
         m_Message(0) = &HA0
         Dim checksum As Integer
-        checksum = m_Message(1) + m_Message(2) + m_Message(3) + m_Message(4) + m_Message(5) + m_Message(6) + m_Message(7)
+        checksum = CInt(m_Message(1)) + m_Message(2) + m_Message(3) + m_Message(4) + m_Message(5) + m_Message(6) + m_Message(7)
         checksum = &HFFFF - checksum
         ' This keeps only the low byte of &HFFFF minus the sum of bytes 1 to 7; byte 0 is not
         ' included. A stop at address 1 sums 1 + 1 + 1 = 3, giving &HFFFC, which is sent as &HFC.

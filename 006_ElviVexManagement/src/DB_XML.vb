@@ -369,15 +369,13 @@ Public Class DB_XML
     End Function
 
     ''' <summary>
-    ''' Skips the first character, the opening quote of a quoted executable path, and keeps
-    ''' everything up to and including the last backslash. For a command line "C:\App\tool.exe"
-    ''' it returns C:\App\.
+    ''' The folder of the executable with its closing separator. For C:\App\tool.exe it returns
+    ''' C:\App\.
     ''' </summary>
     Private Shared Function GetXMLDirectory() As String
         Dim strDir As String
 
-        strDir = Environment.CommandLine
-        strDir = strDir.Substring(1, strDir.LastIndexOf("\"))
+        strDir = AppDomain.CurrentDomain.BaseDirectory
         Return strDir
     End Function
 

@@ -3,9 +3,8 @@ Imports System.Web
 
 
 Public Class Email
-    Public Shared Function SendEmail(ByVal strTo As String, ByVal strFrom As String, ByVal strSubject As String, ByVal strSmtpServer As String, Optional ByVal strUserName As String = "", Optional ByVal StrPassword As String = "") As Boolean
+    Public Shared Function SendEmail(ByVal strTo As String, ByVal strFrom As String, ByVal strSubject As String, ByVal strSmtpServer As String, Optional ByVal strUserName As String = "", Optional ByVal StrPassword As String = "", Optional ByVal StrBody As String = "") As Boolean
         Dim objMessage As MailMessage
-        Dim StrBody As String
         Try
             objMessage = New MailMessage()
             objMessage.To = strTo
@@ -47,7 +46,7 @@ Public Class Email
             Return True
         Catch ex As Exception
         End Try
-        Return True
+        Return False
     End Function
     Public Shared Function SendMotionEmail(ByVal strTo As String, ByVal strFrom As String, ByVal strSubject As String, ByVal strSmtpServer As String, ByVal ServerID As Integer, ByVal CamList As String, ByVal startTime As Date, Optional ByVal strUserName As String = "", Optional ByVal StrPassword As String = "", Optional ByVal EmailFormat As Integer = MailFormat.Html, Optional ByVal HyperLink As Integer = 0) As Boolean
         Dim objMessage As MailMessage
@@ -203,6 +202,7 @@ Public Class Email
             End If
             If strSmtpServer <> "" Then SmtpMail.SmtpServer = strSmtpServer
             SmtpMail.Send(mailmsg)
+            Return True
         Catch ex As Exception
             Throw ex
         End Try

@@ -1058,6 +1058,18 @@ Public Class ImageManagement
     End Enum
 
     ''' <summary>
+    ''' Names for the images of the plate-search panel. Each value is the GeneralImageList
+    ''' member of the same image, so GetImage serves them as they are.
+    ''' </summary>
+    Public Enum eImageID
+        GO = GeneralImageList.Go_White
+        CLOSE_ICON = GeneralImageList.Close_White
+        MINIMIZE = GeneralImageList.Minimize
+        OPEN = GeneralImageList.FileOpen
+        BACK = GeneralImageList.menu_back
+    End Enum
+
+    ''' <summary>
     ''' tmp(12) declares an upper bound of 12, not a length, so the array has 13 entries, 0 to
     ''' 12. Several names end with a space. GetActionIndex trims its input, so those spaces do
     ''' not stop a match there.
@@ -1101,6 +1113,7 @@ Public Class ImageManagement
             Case "9 Camera Layout" : tmp = imgIndex.Layout9
             Case "10 Camera Layout" : tmp = imgIndex.Layout10
             Case "13 Camera Layout" : tmp = imgIndex.Layout13
+            Case "13-2 Camera Layout" : tmp = imgIndex.Layout13_2
             Case "16 Camera Layout" : tmp = imgIndex.Layout16
             Case "25 Camera Layout" : tmp = imgIndex.Layout25
             Case "Up Arrow" : tmp = imgIndex.UpArrow
@@ -2191,6 +2204,8 @@ Public Class ImageManagement
                     Case StyleColor.Blue : tmp = My.Resources.Lock_blue
                 End Select
             Case GeneralImageList.Lock_White : tmp = My.Resources.Lock_White
+            Case GeneralImageList.Unlock_Dark : tmp = My.Resources.Unlock_Dark
+            Case GeneralImageList.Unlock_White : tmp = My.Resources.Unlock_White
 
             Case GeneralImageList.LockSmall_Dark : tmp = My.Resources.LockSmall_Dark
             Case GeneralImageList.LockSmall_White : tmp = My.Resources.LockSmall_White

@@ -3,6 +3,8 @@
 //   In-process (tests): Guid g = Manager.Attach("Stick"); Manager.SetState(g, new JoystickState { X = 0, ... });
 //   Out of process: DIRECTINPUT_JOYSTICK=<file> attaches one joystick whose state is the file's
 //   "X Y Z Rz" (read on each poll; missing or unreadable = centred).
+// A detached joystick throws when read, as an unplugged one does. IsAcquired tells whether any Device
+// still holds a joystick (Acquire without Unacquire).
 // Every axis ranges 0..65535 (centre 32767).
 using System;
 using System.Collections;
@@ -66,6 +68,7 @@ namespace Microsoft.DirectX.DirectInput
         internal static readonly Guid FileJoystick = new Guid("6a6f7973-7469-636b-2066-696c65000001");
         static readonly Dictionary<Guid, JoystickState> s_states = new Dictionary<Guid, JoystickState>();
         static readonly List<DeviceInstance> s_attached = new List<DeviceInstance>();
+        static readonly Dictionary<Guid, int> s_acquired = new Dictionary<Guid, int>();
 
         /// <summary>Attaches a joystick, centred; returns its instance GUID.</summary>
         public static Guid Attach(string name)
@@ -98,11 +101,25 @@ namespace Microsoft.DirectX.DirectInput
             return new DeviceList(list);
         }
 
+        public static bool IsAcquired(Guid instance)
+        {
+            int n;
+            lock (s_states) return s_acquired.TryGetValue(instance, out n) && n > 0;
+        }
+
+        internal static void Acquire(Guid instance, int delta)
+        {
+            int n;
+            lock (s_states) { s_acquired.TryGetValue(instance, out n); s_acquired[instance] = n + delta; }
+        }
+
         internal static JoystickState StateOf(Guid instance)
         {
             if (instance == FileJoystick) return ReadFile(Environment.GetEnvironmentVariable("DIRECTINPUT_JOYSTICK"));
             JoystickState s;
-            lock (s_states) return s_states.TryGetValue(instance, out s) ? s : JoystickState.Centred;
+            lock (s_states)
+                if (s_states.TryGetValue(instance, out s)) return s;
+            throw new InvalidOperationException("The joystick is not attached.");
         }
 
         static JoystickState ReadFile(string path)
@@ -120,6 +137,7 @@ namespace Microsoft.DirectX.DirectInput
     {
         readonly Guid m_instance;
         readonly DeviceProperties m_properties = new DeviceProperties();
+        bool m_acquired;
 
         public Device(Guid instance) { m_instance = instance; }
 
@@ -132,8 +150,8 @@ namespace Microsoft.DirectX.DirectInput
         }
 
         public void SetEventNotification(WaitHandle deviceEvent) { }
-        public void Acquire() { }
-        public void Unacquire() { }
+        public void Acquire() { if (!m_acquired) Manager.Acquire(m_instance, 1); m_acquired = true; }
+        public void Unacquire() { if (m_acquired) Manager.Acquire(m_instance, -1); m_acquired = false; }
         public void RunControlPanel() { }
 
         public JoystickState CurrentJoystickState { get { return Manager.StateOf(m_instance); } }

@@ -4,7 +4,10 @@
 //   Ptz_Operation (1) and other codes - status byte 1 (VI.StartClient reads it);
 //   ServerVersion (160)               - a serialized string (VI.SendReceiveRemoteRequest);
 //   FileDownload (150)                - 8-byte length, then the file's bytes from the folder given;
-//   RequestHeaderObj                  - nothing (VI.SendRemoteRequest waits for no answer).
+//   Health_Monitor (6)                - a serialized HealthMonitorStatus: MaxCameras, and as available
+//                                       those not yet saved (Elvivex.UI CommandChannelCommands.GetServerStatus);
+//   RequestHeaderObj                  - nothing (VI.SendRemoteRequest waits for no answer); a
+//                                       ModifyIPCamera (302) one saves camera IntParameter's record type.
 // Each request it keeps is one line in Received and on its output, e.g.
 //   ptz camera=5 action=cmdPanLeft speed=40
 //   event CameraSwitch iData1=1 iData2=5 iData3=0 strData1=op user=Administrator
@@ -25,6 +28,10 @@ namespace VideoServer
     {
         public const string Version = "1.0.0.0";
         public readonly List<string> Received = new List<string>();
+        public int MaxCameras = 16;
+        public string SerialNumber = "VS-STANDIN-1";
+        // Camera ID -> record type, as ModifyIPCamera saved it.
+        public readonly Dictionary<int, object> Cameras = new Dictionary<int, object>();
         public int Port { get { return ((IPEndPoint)m_listener.LocalEndpoint).Port; } }
         public TextWriter Log;
 
@@ -87,6 +94,8 @@ namespace VideoServer
                         ev.GetEvent, ev.iData1, ev.iData2, ev.iData3, ev.strData1, rho.UserName));
                 else
                     Keep(string.Format("request {0} item={1} user={2}", rho.CommandCode, rho.Item, rho.UserName));
+                if (rho.CommandCode == (int)CommandCodes.ModifyIPCamera)
+                    lock (Cameras) Cameras[rho.IntParameter] = rho.Item;
                 return null;
             }
             RequestHeader rh = (RequestHeader)o;
@@ -98,6 +107,13 @@ namespace VideoServer
                 case CommandCodes.ServerVersion:
                     Keep("version");
                     return ClassToStream.SerializeToArray(Version);
+                case CommandCodes.Health_Monitor:
+                    Keep("status");
+                    HealthMonitorStatus hms = new HealthMonitorStatus();
+                    hms.MaxCameras = MaxCameras;
+                    lock (Cameras) hms.AvialableCameras = MaxCameras - Cameras.Count;
+                    hms.SerialNumber = SerialNumber;
+                    return ClassToStream.SerializeToArray(hms);
                 case CommandCodes.FileDownload:
                     string name = rh.FileName.Substring(rh.FileName.LastIndexOfAny(new[] { '\\', '/' }) + 1);
                     Keep("file " + name);

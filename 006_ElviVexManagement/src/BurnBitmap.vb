@@ -93,7 +93,7 @@ Public Class BurnBitmap
     ''' The frame at image_ptr must hold at least FrameHeight rows. The label and time boxes must
     ''' fit inside the frame, because writes are not bounds-checked.
     ''' </summary>
-    Public Sub BurnNew(ByVal image_ptr As Integer, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
+    Public Sub BurnNew(ByVal image_ptr As IntPtr, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
         If bBurnCamera Then
             If Not m_FBMotion Is Nothing And Not m_FBNoMotion Is Nothing Then
                 If bMotion Then
@@ -126,7 +126,7 @@ Public Class BurnBitmap
     ''' Same as the other overload, except the stamp shows the given capture time instead of the
     ''' current clock.
     ''' </summary>
-    Public Sub BurnNew(ByVal CurCaptureTime As DateTime, ByVal image_ptr As Integer, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
+    Public Sub BurnNew(ByVal CurCaptureTime As DateTime, ByVal image_ptr As IntPtr, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
         If bBurnCamera Then
             If Not m_FBMotion Is Nothing And Not m_FBNoMotion Is Nothing Then
                 If bMotion Then
@@ -153,9 +153,9 @@ Public Class BurnBitmap
     ''' destY is 1-based, and destX is in pixels. Each source RGB pixel becomes one luma sample plus
     ''' its share of the chroma, which is shared between two neighbouring pixels.
     ''' </summary>
-    Private Sub UYVYBurn(ByVal destX As Short, ByVal destY As Short, ByVal image_ptr As Integer, ByRef fb As MyFastBitmap)
+    Private Sub UYVYBurn(ByVal destX As Short, ByVal destY As Short, ByVal image_ptr As IntPtr, ByRef fb As MyFastBitmap)
         If fb Is Nothing Then Exit Sub
-        Dim sourceimage_ptr As System.IntPtr = New System.IntPtr(image_ptr)
+        Dim sourceimage_ptr As System.IntPtr = image_ptr
         Dim unit_height As Integer
         Dim unit_width As Integer
         unit_height = fb.Height
@@ -317,7 +317,7 @@ Public Class BurnBitmapNew
         g1.Dispose()
         g.Dispose()
     End Sub
-    Public Sub BurnNew(ByVal image_ptr As Integer, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
+    Public Sub BurnNew(ByVal image_ptr As IntPtr, ByVal bMotion As Boolean, ByVal bBurnCamera As Boolean, ByVal bBurnTime As Boolean)
         If bBurnCamera Then
             If Not m_FBMotion Is Nothing And Not m_FBNoMotion Is Nothing Then
                 If bMotion Then
@@ -344,9 +344,9 @@ Public Class BurnBitmapNew
     ''' Same rules as BurnBitmap.UYVYBurn. destY is 1-based, destX is in pixels, and odd destX
     ''' starts on the second pixel of a chroma pair.
     ''' </summary>
-    Private Sub UYVYBurn(ByVal destX As Short, ByVal destY As Short, ByVal image_ptr As Integer, ByRef fb As MyFastBitmap)
+    Private Sub UYVYBurn(ByVal destX As Short, ByVal destY As Short, ByVal image_ptr As IntPtr, ByRef fb As MyFastBitmap)
         If fb Is Nothing Then Exit Sub
-        Dim sourceimage_ptr As System.IntPtr = New System.IntPtr(image_ptr)
+        Dim sourceimage_ptr As System.IntPtr = image_ptr
         Dim unit_height As Integer
         Dim unit_width As Integer
         unit_height = fb.Height

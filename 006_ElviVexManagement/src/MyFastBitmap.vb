@@ -15,7 +15,7 @@ Public Class MyFastBitmap
     Dim m_bitmap As Bitmap
     Dim m_width As Integer
     Dim m_bitmapData As BitmapData
-    Dim m_pBase As Integer
+    Dim m_pBase As Long
     Dim m_locked As Boolean
 
     'for 24 bit bitmaps it's the adr of the first pixel
@@ -76,7 +76,7 @@ Public Class MyFastBitmap
         m_bitmapData = m_bitmap.LockBits(New Rectangle(0, 0, m_bitmap.Width, m_bitmap.Height), ImageLockMode.ReadWrite, PixelFormat.Format24bppRgb)
         m_width = m_bitmapData.Stride
         m_intptr = m_bitmapData.Scan0
-        m_pBase = m_intptr.ToInt32()
+        m_pBase = m_intptr.ToInt64()
         m_locked = True
     End Sub
 

@@ -1096,11 +1096,11 @@ Public Class VI
         Dim i As Integer
         Dim ptr1 As New IntPtr()
         Dim ptr2 As New IntPtr()
-        Dim imgIterator As Integer
-        Dim img2Iterator As Integer
+        Dim imgIterator As Long
+        Dim img2Iterator As Long
         Dim tmpIntPtr As New IntPtr()
         Try
-            imgIterator = ImageintPtr.ToInt32
+            imgIterator = ImageintPtr.ToInt64
             img2Iterator = imgIterator + iLength * (h - 1)
             tmpIntPtr = Marshal.AllocHGlobal(iLength)
             For i = 1 To h \ 2
@@ -1134,10 +1134,10 @@ Public Class VI
             ouputdata = bmpNew.LockBits(New Rectangle(0, 0, bmpNew.Width, bmpNew.Height), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format24bppRgb)
             Dim bmpStride1 As Integer = inputData.Stride
             Dim bmpStride2 As Integer = ouputdata.Stride
-            Dim bmpPtr As Integer = inputData.Scan0.ToInt32
-            Dim bmpPtr2 As Integer = ouputdata.Scan0.ToInt32
+            Dim bmpPtr As Long = inputData.Scan0.ToInt64
+            Dim bmpPtr2 As Long = ouputdata.Scan0.ToInt64
             For i = 0 To bmpNew.Height - 1
-                RtlCopyMemory(bmpPtr2 + i * bmpStride2, bmpPtr + i * bmpStride1 + lPosition, bmpStride2)
+                RtlCopyMemory(bmpPtr2 + i * bmpStride2, bmpPtr + (y1 + i) * bmpStride1 + lPosition, bmpStride2)
             Next
             Return True
         Catch ex As Exception
@@ -1160,7 +1160,7 @@ Public Class VI
         Dim bmpData As System.Drawing.Imaging.BitmapData
         Dim arraySize As Integer
         Dim iterator As Integer
-        Dim outBound As Integer
+        Dim outBound As Long
         Dim srcPtr As IntPtr
         Dim destPtr As IntPtr
         Dim i As Integer
@@ -1179,12 +1179,12 @@ Public Class VI
             End If
             If iterator < 0 Then
                 destPtr = bmpData.Scan0
-                srcPtr = New IntPtr(destPtr.ToInt32 + iterator * (height - 1))
+                srcPtr = New IntPtr(destPtr.ToInt64 + iterator * (height - 1))
                 Marshal.Copy(srcPtr, imgArray, 0, imgArray.Length)
                 Return True
             ElseIf iterator > 0 Then
                 destPtr = bmpData.Scan0
-                outBound = destPtr.ToInt32 + iterator * (height - 1)
+                outBound = destPtr.ToInt64 + iterator * (height - 1)
                 For i = 0 To height - 1
                     srcPtr = New IntPtr(outBound)
                     Marshal.Copy(srcPtr, imgArray, i * iterator, iterator)
@@ -1213,7 +1213,7 @@ Public Class VI
                 Marshal.Copy(imgArray, 0, bmpData.Scan0, arraySize * height)
             Else
 
-                Marshal.Copy(imgArray, 0, New IntPtr(bmpData.Scan0.ToInt32 + arraySize * (height - 1)), Math.Abs(arraySize) * height)
+                Marshal.Copy(imgArray, 0, New IntPtr(bmpData.Scan0.ToInt64 + arraySize * (height - 1)), Math.Abs(arraySize) * height)
 
             End If
         Catch ex As Exception
@@ -1227,12 +1227,12 @@ Public Class VI
         Dim bmpData As System.Drawing.Imaging.BitmapData
         Dim arraySize As Integer
         Dim height As Integer = bmp.Height
-        Dim outBound As Integer
+        Dim outBound As Long
         Dim i As Integer
         Try
             bmpData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.WriteOnly, bmp.PixelFormat)
             arraySize = bmpData.Stride
-            outBound = bmpData.Scan0.ToInt32 + arraySize * (height - 1)
+            outBound = bmpData.Scan0.ToInt64 + arraySize * (height - 1)
             For i = 0 To height - 1
                 Marshal.Copy(imgArray, arrayIndex + i * arraySize, New IntPtr(outBound), arraySize)
                 outBound = outBound - arraySize
@@ -1246,18 +1246,18 @@ Public Class VI
         End Try
 
     End Function
-    Public Shared Function FillFlipBitmap(ByVal bmp As Bitmap, ByVal imgArray As Integer, ByVal arrayIndex As Integer) As Boolean
+    Public Shared Function FillFlipBitmap(ByVal bmp As Bitmap, ByVal imgArray As IntPtr, ByVal arrayIndex As Integer) As Boolean
         Dim bmpData As System.Drawing.Imaging.BitmapData
         Dim arraySize As Integer
         Dim height As Integer = bmp.Height
-        Dim outBound As Integer
+        Dim outBound As Long
         Dim i As Integer
         Try
             bmpData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.WriteOnly, bmp.PixelFormat)
             arraySize = bmpData.Stride
-            outBound = bmpData.Scan0.ToInt32 + arraySize * (height - 1)
+            outBound = bmpData.Scan0.ToInt64 + arraySize * (height - 1)
             For i = 0 To height - 1
-                CopyMemory(outBound, imgArray + arrayIndex + i * arraySize, arraySize)
+                CopyMemory(New IntPtr(outBound), imgArray + arrayIndex + i * arraySize, arraySize)
                 outBound = outBound - arraySize
             Next
             Return True
@@ -1426,7 +1426,7 @@ Public Class VI
                         Exit Do
 
                     Case &HC0, &HC1, &HC2, &HC3, &HC5, &HC6, &HC7, &HC9, &HCA, _
-                        &HCB, &HCD, &HE, &HF
+                        &HCB, &HCD, &HCE, &HCF
 
                         iH = aBuff(iCurrentPos + 5) * 256 + aBuff(iCurrentPos + 6)
                         iW = aBuff(iCurrentPos + 7) * 256 + aBuff(iCurrentPos + 8)
@@ -1690,14 +1690,14 @@ Public Class VI
         End Try
 
     End Function
-    Public Shared Function ImageFlip(ByVal Image As Integer, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByVal FlippedImage As Integer) As Boolean
+    Public Shared Function ImageFlip(ByVal Image As IntPtr, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByVal FlippedImage As IntPtr) As Boolean
         Dim l1 As Integer
         Dim i As Integer
-        Dim lDesPtr As Integer
-        Dim lScrPtr As Integer
+        Dim lDesPtr As Long
+        Dim lScrPtr As Long
         Dim lstride As Integer
 
-        If Image <= 0 Or FlippedImage <= 0 Then
+        If Image = IntPtr.Zero Or FlippedImage = IntPtr.Zero Then
             Return False
         End If
         If w <= 0 Or h <= 0 Or bpp <= 0 Then
@@ -1706,8 +1706,8 @@ Public Class VI
 
         lstride = w * bpp / 8
 
-        lScrPtr = Image + ((h - 1) * lstride)
-        lDesPtr = FlippedImage
+        lScrPtr = Image.ToInt64 + ((h - 1) * lstride)
+        lDesPtr = FlippedImage.ToInt64
         Try
             For i = 1 To h
                 RtlCopyMemory(lDesPtr, lScrPtr, lstride)
@@ -1722,10 +1722,18 @@ Public Class VI
 
     End Function
 
-    Public Declare Function CopyMemory Lib "kernel32.dll" Alias "RtlMoveMemory" (ByVal Destination As IntPtr, ByVal Source As IntPtr, ByVal Length As Integer) As Integer
-    Public Declare Function CopyMemory Lib "kernel32.dll" Alias "RtlMoveMemory" (ByVal Destination As Integer, ByVal Source As Integer, ByVal Length As Integer) As Integer
+    ''' <summary>
+    ''' Copies Length bytes between two memory addresses through a managed buffer.
+    ''' </summary>
+    Public Shared Function CopyMemory(ByVal Destination As IntPtr, ByVal Source As IntPtr, ByVal Length As Integer) As Integer
+        Dim buf(Length - 1) As Byte
+        Marshal.Copy(Source, buf, 0, Length)
+        Marshal.Copy(buf, 0, Destination, Length)
+    End Function
 
-    Private Declare Sub RtlCopyMemory Lib "kernel32.dll" Alias "RtlMoveMemory" (ByVal Destination As Integer, ByVal Source As Integer, ByVal Length As Integer)
+    Private Shared Sub RtlCopyMemory(ByVal Destination As Long, ByVal Source As Long, ByVal Length As Integer)
+        CopyMemory(New IntPtr(Destination), New IntPtr(Source), Length)
+    End Sub
 
     Public Shared Function ImageFlip(ByVal Image() As Byte, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage() As Byte) As Boolean
         Dim l1 As Integer
@@ -1763,14 +1771,14 @@ Public Class VI
         Return True
 
     End Function
-    Public Shared Function ImageFlip(ByVal Image As Integer, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage() As Byte, ByRef IntermediaBuffer() As Byte) As Boolean
+    Public Shared Function ImageFlip(ByVal Image As IntPtr, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage() As Byte, ByRef IntermediaBuffer() As Byte) As Boolean
         Dim l1 As Integer
         Dim i As Integer
         Dim lDesPtr As Integer
         Dim lstride As Integer
         Dim limgSize As Integer
 
-        If Image <= 0 Or w <= 0 Or h <= 0 Or bpp <= 0 Then
+        If Image = IntPtr.Zero Or w <= 0 Or h <= 0 Or bpp <= 0 Then
             Return False
         End If
         lstride = w * bpp / 8
@@ -1787,7 +1795,7 @@ Public Class VI
 
             End If
 
-            Dim dptr As System.IntPtr = New System.IntPtr(Image)
+            Dim dptr As System.IntPtr = Image
 
             Marshal.Copy(dptr, IntermediaBuffer, 0, limgSize)
 
@@ -1813,14 +1821,14 @@ Public Class VI
         Return True
 
     End Function
-    Public Shared Function ImageFlip(ByVal Image() As Byte, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage As Integer, ByRef IntermediaBuffer() As Byte) As Boolean
+    Public Shared Function ImageFlip(ByVal Image() As Byte, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage As IntPtr, ByRef IntermediaBuffer() As Byte) As Boolean
         Dim l1 As Integer
         Dim i As Integer
         Dim lDesPtr As Integer
         Dim lstride As Integer
         Dim limgSize As Integer
 
-        If Image Is Nothing Or w <= 0 Or h <= 0 Or bpp <= 0 Or FlippedImage <= 0 Then
+        If Image Is Nothing Or w <= 0 Or h <= 0 Or bpp <= 0 Or FlippedImage = IntPtr.Zero Then
             Return False
         End If
         lstride = w * bpp / 8
@@ -1844,7 +1852,7 @@ Public Class VI
                 l1 = l1 + lstride
             Next
 
-            Marshal.Copy(IntermediaBuffer, 0, New System.IntPtr(FlippedImage), limgSize)
+            Marshal.Copy(IntermediaBuffer, 0, FlippedImage, limgSize)
 
         Catch ex As Exception
             Return False

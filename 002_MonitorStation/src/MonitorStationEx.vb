@@ -1,0 +1,190 @@
+Imports Elvivex.LIB
+Imports MonitorStation
+
+Namespace Global.Elvivex.UI
+
+    ''' <summary>
+    ''' The login the station uses with its servers, read from the station's settings (VIConfig
+    ''' values UserID and Password) each time it is asked for.
+    ''' </summary>
+    Public Class MSOptions
+        Public ReadOnly Property CurrentUserName() As String
+            Get
+                Return VIConfig.VIGetConfigureValue("UserID")
+            End Get
+        End Property
+
+        Public ReadOnly Property CurrentPassword() As String
+            Get
+                Return VIConfig.VIGetConfigureValue("Password")
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>
+    ''' The Monitor Station's main window: the title bar, the servers tree and the home view, and a
+    ''' menu that opens each screen of the station.
+    ''' </summary>
+    Public Class MonitorStationEx
+        Inherits Form
+
+        Public Shared m_mOptions As New MSOptions
+
+        Private m_aryLsi As ArrayList = LocalServerItem.GetLocalServerItems()
+        Private m_hshDialogs As New Hashtable
+        Private m_pos As SaveMonitorPosition
+        Private m_tnServers As MonitorServersTreeNode
+        Friend tvServers As New TreeView
+        Friend mnuMain As New MenuStrip
+        Private WithEvents tmrUpdate As New Timer
+
+        Public Sub New()
+            Text = Global.MonitorStation.My.Resources.OEMManagement.MonitorStation()
+            Icon = Global.MonitorStation.My.Resources.OEMManagement.viewer()
+            Size = New Size(1024, 700)
+            m_pos = New SaveMonitorPosition(m_hshDialogs, Me)
+
+            m_tnServers = New MonitorServersTreeNode(m_aryLsi)
+            m_tnServers.Text = "Servers"
+            tvServers.Nodes.Add(m_tnServers)
+            tvServers.Dock = DockStyle.Left
+            tvServers.Width = 220
+            m_tnServers.Expand()
+
+            Dim mnu As New ToolStripMenuItem("Screens")
+            With mnu.DropDownItems
+                .Add("Server Setup", Nothing, Sub() ShowServerSetup())
+                .Add("New Group", Nothing, Sub() ShowGroup())
+                .Add("Layout Cycle", Nothing, Sub() ShowDialogOf(New CustomLayoutCycle(m_aryLsi)))
+                .Add("Server Licenses", Nothing, Sub() ShowDialogOf(New ServerLicenseView(m_aryLsi)))
+                .Add("Change Record Type", Nothing, Sub() ShowChangeRecordType())
+                .Add("Event Search", Nothing, Sub(s, e) ShowControl(s, New EventSearch))
+                .Add("Plate Search", Nothing, Sub(s, e) ShowControl(s, New LPRSearch))
+                .Add("Search Results", Nothing, Sub(s, e) ShowControl(s, New SearchResultsControl(1)))
+                .Add("Facility Map", Nothing, Sub(s, e) m_hshDialogs(MSTypes.Dialogs.FacilityMap) = ShowControl(s, New MapContainerPage))
+                .Add("Network Decoder", Nothing, Sub(s, e) ShowControl(s, New NetworkDecoderControl))
+                .Add("Click Panel", Nothing, Sub(s, e) ShowControl(s, New ClickPanel With {.MainTitle = Text, .SubText = "Click Panel"}))
+                .Add("Image Size", Nothing, Sub(s, e) ShowControl(s, New ImageSize))
+                .Add("Views", Nothing, Sub(s, e) ShowControl(s, New Navigation_ViewSpecial))
+                .Add("Camera Properties", Nothing, Sub() ShowDialogOf(New CameraProperties))
+                .Add("Toolbar Configuration", Nothing, Sub() ShowDialogOf(New ToolBarConfiguration))
+                .Add("System Login", Nothing, Sub() Call New MonitorLoginInitialization().Show(Me))
+                .Add("Door State Action", Nothing, Sub() ShowDoorStateAction())
+            End With
+            Dim mnuPos As New ToolStripMenuItem("Window Positions")
+            Dim mnuSaved As New ToolStripMenuItem("Saved Positions")
+            AddHandler mnuSaved.DropDownOpening, Sub() ListPositions(mnuSaved)
+            mnuSaved.DropDownItems.Add("")
+            With mnuPos.DropDownItems
+                .Add("Save Position...", Nothing, Sub() SavePosition())
+                .Add("Rename Position...", Nothing, Sub() RenamePosition())
+                .Add(mnuSaved)
+            End With
+            mnuMain.Items.AddRange(New ToolStripItem() {mnu, mnuPos})
+
+            Dim tb As New TitleBar
+            tb.Dock = DockStyle.Top
+            tb.FormattedValue = Text
+            Controls.Add(New NewWorkspaceDefaultControl With {.Dock = DockStyle.Fill})
+            Controls.Add(tvServers)
+            Controls.Add(mnuMain)
+            Controls.Add(tb)
+            MainMenuStrip = mnuMain
+
+            tmrUpdate.Interval = 2000
+            tmrUpdate.Start()
+        End Sub
+
+        Private Sub MonitorStationEx_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+            If UpgradeProduct.NeedToUpgrade(m_aryLsi) Then UpgradeProduct.OptionalInstallNewVersion()
+        End Sub
+
+        Private Sub tmrUpdate_Tick(sender As Object, e As EventArgs) Handles tmrUpdate.Tick
+            m_tnServers.MonitorUpdateStatus()
+        End Sub
+
+        ''' <summary>
+        ''' The server of the node chosen in the tree (a server node or one of its children).
+        ''' </summary>
+        Private Function SelectedServer() As LocalServerItem
+            Dim tn As TreeNode = tvServers.SelectedNode
+            If tn IsNot Nothing AndAlso Not TypeOf tn Is ServerItem Then tn = tn.Parent
+            If TypeOf tn Is ServerItem Then Return DirectCast(tn, ServerItem).LSI
+            Return Nothing
+        End Function
+
+        Private Function ShowDialogOf(dlg As Form) As DialogResult
+            Using dlg
+                Return dlg.ShowDialog(Me)
+            End Using
+        End Function
+
+        ''' <summary>
+        ''' Shows a control of the station in a window of its own, titled as the menu entry.
+        ''' </summary>
+        Private Function ShowControl(sender As Object, ctl As Control) As Form
+            Dim frm As New Form With {.Text = DirectCast(sender, ToolStripItem).Text, .Icon = Icon, .ClientSize = ctl.Size}
+            ctl.Dock = DockStyle.Fill
+            frm.Controls.Add(ctl)
+            frm.Show(Me)
+            Return frm
+        End Function
+
+        Private Sub ShowServerSetup()
+            Dim dlg As New ServerSetupSingleForm(tvServers, m_aryLsi)
+            dlg.SetMode(ServerSetupSingleForm.ServerSetupMode.SetupServers)
+            ShowDialogOf(dlg)
+        End Sub
+
+        ''' <summary>
+        ''' Edits the group chosen in the tree, or makes a new one under the servers.
+        ''' </summary>
+        Private Sub ShowGroup()
+            Using dlg As New GroupsAddNew(m_aryLsi)
+                Dim sgn As ServersGroupNode = TryCast(tvServers.SelectedNode, ServersGroupNode)
+                If sgn IsNot Nothing Then dlg.SetProperties(sgn)
+                If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+                If sgn IsNot Nothing Then sgn.Remove()
+                tvServers.Nodes.Add(New ServersGroupNode(dlg.txtGroupName.Text, dlg.GetSelectedArray()))
+            End Using
+        End Sub
+
+        Private Sub ShowChangeRecordType()
+            Dim dlg As New ChangeRecordType
+            If tvServers.SelectedNode IsNot Nothing Then
+                dlg.Cam = TryCast(tvServers.SelectedNode.Tag, Camera)
+                dlg.LSI = SelectedServer()
+            End If
+            ShowDialogOf(dlg)
+        End Sub
+
+        Private Sub ShowDoorStateAction()
+            Dim lsi As LocalServerItem = SelectedServer()
+            Using dlg As New ActionSetDoorState
+                dlg.Initialize(New DoorState_Action, lsi)
+                dlg.ShowDialog()
+            End Using
+        End Sub
+
+        Private Sub SavePosition()
+            Dim strName As String = InputBox("Name of the window position:", Text)
+            If strName <> "" Then m_pos.SavePosition(strName)
+        End Sub
+
+        Private Sub RenamePosition()
+            Dim strOld As String = InputBox("Window position to rename:", Text)
+            If strOld = "" Then Return
+            Dim strNew As String = InputBox("New name of " & strOld & ":", Text)
+            If strNew <> "" AndAlso Not m_pos.ChangeName(strOld, strNew) Then MessageBoxVI.ShowIt(strNew & " is taken or " & strOld & " is not saved.", Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Sub
+
+        Private Sub ListPositions(mnuSaved As ToolStripMenuItem)
+            mnuSaved.DropDownItems.Clear()
+            For Each strName As String In m_pos.GetPositionNameList()
+                Dim strThis As String = strName
+                mnuSaved.DropDownItems.Add(strName, Nothing, Sub() m_pos.LoadSavePosition(strThis))
+            Next
+        End Sub
+    End Class
+
+End Namespace

@@ -452,7 +452,7 @@ Public Class Camera
             End If
         Else
             'unable to insert camera
-            m_Ex = ex
+            m_Ex = DB.ex
         End If
     End Function
 
@@ -542,7 +542,7 @@ Public Class Camera
             ' LocationID.
             m_Location.Load(l)
         Else
-            m_Ex = ex
+            m_Ex = DB.ex
         End If
     End Function
 
@@ -587,7 +587,7 @@ Public Class Camera
             rsusp = Nothing
             m_Location.Load(l)
         Else
-            m_Ex = ex
+            m_Ex = DB.ex
         End If
     End Function
 
@@ -606,7 +606,7 @@ Public Class Camera
             If VIExecuteSQL(strSql, CommandType.Text, "") Then
                 UpdatePTZ = True
             Else
-                m_Ex = ex
+                m_Ex = DB.ex
             End If
 
         End If
@@ -627,7 +627,7 @@ Public Class Camera
             If VIExecuteSQL(strSql, CommandType.Text, m_connstring) Then
                 AutoUpdate = True
             Else
-                m_Ex = ex
+                m_Ex = DB.ex
             End If
 
             'update recordsetting to turn off if camera is turned off

@@ -1,5 +1,5 @@
 // A plain stand-in for Microsoft SQL Server: runs the small T-SQL subset the project uses on SQLite
-// (tables, stored procedures written in T-SQL, DECLARE/SET/IF/BEGIN..END/RETURN/EXEC, TOP, @@IDENTITY, GETDATE()).
+// (tables, stored procedures written in T-SQL, DECLARE/SET/IF/BEGIN..END/RETURN/EXEC, TOP, @@IDENTITY, GETDATE(), CONCAT()).
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -29,6 +29,12 @@ namespace SqlServerStandIn
         public override object Invoke(object[] args) { return TdsType.Str(DateTime.Now); }
     }
 
+    [SqliteFunction(Name = "CONCAT", Arguments = -1, FuncType = FunctionType.Scalar)]
+    class Concat : SqliteFunction
+    {
+        public override object Invoke(object[] args) { return string.Concat(args.Select(a => a is DBNull ? "" : TdsType.Str(a))); }
+    }
+
     /// <summary>What all sessions share: the SQLite file and the stored procedures.</summary>
     class Database
     {
@@ -38,6 +44,7 @@ namespace SqlServerStandIn
         public Database()
         {
             SqliteFunction.RegisterFunction(typeof(GetDate));
+            SqliteFunction.RegisterFunction(typeof(Concat));
             AppDomain.CurrentDomain.ProcessExit += (s, e) => { foreach (var x in new[] { "", "-wal", "-shm" }) System.IO.File.Delete(File + x); };
         }
 
@@ -62,9 +69,9 @@ namespace SqlServerStandIn
         public Engine(Database d, Session s)
         {
             db = d; out_ = s;
-            conn = new SqliteConnection("Data Source=" + d.File + ";Version=3;");
+            // WAL: a session reads while another writes or holds a transaction.
+            conn = new SqliteConnection("Data Source=" + d.File + ";Version=3;Journal Mode=WAL;Default Timeout=10");
             conn.Open();
-            Sql("PRAGMA journal_mode=WAL; PRAGMA busy_timeout=10000;");
         }
 
         public void Close() { if (inTran) Rollback(); conn.Close(); }
@@ -309,7 +316,8 @@ namespace SqlServerStandIn
         static object Coerce(object v, string type)
         {
             if (!(v is string) || type == null) return v;
-            double d;
+            double d; DateTime t;
+            if (type.Contains("date") && DateTime.TryParse((string)v, CultureInfo.InvariantCulture, DateTimeStyles.None, out t)) return TdsType.Str(t);
             if ((type.Contains("int") || type == "bit" || type.StartsWith("float") || type.StartsWith("real") || type.StartsWith("decimal") || type.StartsWith("numeric"))
                 && double.TryParse((string)v, NumberStyles.Float, CultureInfo.InvariantCulture, out d)) return d == Math.Floor(d) ? (object)(long)d : d;
             return v;

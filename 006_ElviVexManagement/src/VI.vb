@@ -384,7 +384,7 @@ Public Class VI
                 CreateFolder(strFirst)
             End If
         Next
-        Return bReturn
+        Return Dir(strFolderName, FileAttribute.Directory) <> ""
     End Function
 
 #Region "Net Validation"
@@ -1313,6 +1313,7 @@ Public Class VI
                             sSwap = Darray(i)
                             Darray(i) = Darray(j)
                             Darray(j) = sSwap
+                            sItem1 = sItem2
                         End If
                     Else
 
@@ -1321,6 +1322,7 @@ Public Class VI
                             sSwap = Darray(i)
                             Darray(i) = Darray(j)
                             Darray(j) = sSwap
+                            DD1 = DD2
                         End If
                     End If
                 Next

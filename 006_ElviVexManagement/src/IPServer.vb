@@ -303,7 +303,7 @@ Public Class IPServer
             s += CheckSingleQuote(m_ExternalIP) & "','"
             s += CheckSingleQuote(m_WebPath) & "',"
             ' VB converts True to -1 and False to 0, so Active is sent as -1 or 0.
-            s += CInt(m_Active)
+            s &= CInt(m_Active)
 
             Return DB.VIExecuteSQL(s, CommandType.Text, "")
         End If

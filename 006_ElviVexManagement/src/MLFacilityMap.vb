@@ -154,7 +154,7 @@ Public Class MLFacilityMap
                             Case MLFacilityMapItem.ItemType.Layout_Item
                                 sTempName = CStr(reader("LinkName"))
                                 If sTempName.IndexOf(";") > 0 Then
-                                    mlItem.LinkName = sTempName.Substring(0, sTempName.IndexOf(";") - 1)
+                                    mlItem.LinkName = sTempName.Substring(0, sTempName.IndexOf(";"))
                                 Else
                                     ' A layout link whose name has no ';' after its first
                                     ' character shows the fixed text Layout.
@@ -368,8 +368,9 @@ Public Class MLFacilityMap
                 If m_FacilityMapItems.Count > 0 Then
                     Dim tmpItem As MLFacilityMapItem
                     For Each tmpItem In m_FacilityMapItems
-                        ' Each item takes the map's connection string before saving, so maps and
-                        ' items are written through the same connection.
+                        ' Each item takes the map's ID and connection string before saving, so maps
+                        ' and items are written through the same connection.
+                        tmpItem.FaciMapID = m_FaciMapID
                         tmpItem.m_strConnection = m_strConnection
                         tmpItem.AutoUpdate()
                     Next

@@ -351,3 +351,514 @@ CREATE PROCEDURE sp_PTZPreset_delete @ID int
 AS
 DELETE FROM PTZ_Presets WHERE ID = @ID;
 GO
+
+-- ==== Part 2: IP servers and cameras, users and permissions, layouts, demo users, facility maps, motion logs ====
+
+CREATE TABLE IP_Servers (
+    ServerID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ServerName nvarchar(50) NOT NULL DEFAULT '',
+    IPAddress varchar(50) NOT NULL DEFAULT '',
+    DefaultPort int NOT NULL DEFAULT 0,
+    CommandPort int NOT NULL DEFAULT 0,
+    MaxConnections int NOT NULL DEFAULT 0,
+    LocalDataPath nvarchar(255) NOT NULL DEFAULT '',
+    RemoteDataPath nvarchar(255) NOT NULL DEFAULT '',
+    FileSize int NOT NULL DEFAULT 0,
+    ReservedDiskSpace int NOT NULL DEFAULT 0,
+    Password nvarchar(50) NOT NULL DEFAULT '',
+    Active bit NOT NULL DEFAULT 1,
+    ExternalIP varchar(50) NOT NULL DEFAULT '',
+    WebPath nvarchar(255) NOT NULL DEFAULT ''
+)
+GO
+CREATE TABLE IP_Cameras (
+    CameraID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    CameraNumber int NOT NULL DEFAULT 0,
+    UserName nvarchar(50) NOT NULL DEFAULT '',
+    Password nvarchar(50) NOT NULL DEFAULT '',
+    IPAddress varchar(100) NOT NULL DEFAULT '',
+    FrameRate int NOT NULL DEFAULT 0,
+    RecordFrameRate int NOT NULL DEFAULT 0,
+    CameraName nvarchar(50) NOT NULL DEFAULT '',
+    ShowDateClock bit NOT NULL DEFAULT 0,
+    ShowText bit NOT NULL DEFAULT 0,
+    RecordEverySeconds int NOT NULL DEFAULT 0,
+    MaxAllocatedSpace int NOT NULL DEFAULT 0,
+    Active bit NOT NULL DEFAULT 1,
+    RecordType int NOT NULL DEFAULT 0,
+    TypeID int NOT NULL DEFAULT 0,
+    DataPath nvarchar(255) NOT NULL DEFAULT '',
+    URLPattern nvarchar(255) NOT NULL DEFAULT '',
+    SampleInterval int NOT NULL DEFAULT 0,
+    PercentImageArea int NOT NULL DEFAULT 0,
+    Sensitivity int NOT NULL DEFAULT 0,
+    SquareSize int NOT NULL DEFAULT 0,
+    PostMotionCount int NOT NULL DEFAULT 0,
+    PreMotionSeconds int NOT NULL DEFAULT 0,
+    HTTPPort int NOT NULL DEFAULT 80,
+    FTPPort int NOT NULL DEFAULT 21,
+    Resolution int NOT NULL DEFAULT 0,
+    Quality int NOT NULL DEFAULT 0,
+    LocalDataPath nvarchar(255) NOT NULL DEFAULT '',
+    RemoteDataPath nvarchar(255) NOT NULL DEFAULT '',
+    FileSize int NOT NULL DEFAULT 0,
+    FileFormat int NOT NULL DEFAULT 0,
+    RecordingQuality int NOT NULL DEFAULT 0
+)
+GO
+-- which IP server records which IP camera
+CREATE TABLE IP_ServerCameras (ServerID int NOT NULL, CameraID int NOT NULL)
+GO
+CREATE TABLE IP_CameraTypes (
+    TypeID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TypeKey varchar(50) NOT NULL,
+    Description nvarchar(100) NOT NULL DEFAULT '',
+    URL nvarchar(255) NOT NULL DEFAULT '',
+    AdminURL nvarchar(255) NOT NULL DEFAULT '',
+    isPTZ bit NOT NULL DEFAULT 0,
+    isPTZSimple bit NOT NULL DEFAULT 0,
+    isPTZHome bit NOT NULL DEFAULT 0,
+    isZoom bit NOT NULL DEFAULT 0,
+    isFocus bit NOT NULL DEFAULT 0,
+    isShutter bit NOT NULL DEFAULT 0,
+    isFrameRate bit NOT NULL DEFAULT 0,
+    isShowText bit NOT NULL DEFAULT 0,
+    isShowClock bit NOT NULL DEFAULT 0,
+    isActiveXControl bit NOT NULL DEFAULT 0,
+    minCameraNumber int NOT NULL DEFAULT 0,
+    maxCameraNumber int NOT NULL DEFAULT 0,
+    minPresetNumber int NOT NULL DEFAULT 0,
+    maxPresetNumber int NOT NULL DEFAULT 0,
+    IsResolution bit NOT NULL DEFAULT 0,
+    IsQuality bit NOT NULL DEFAULT 0
+)
+GO
+-- motion periods found in recordings (read by the motion e-mails)
+CREATE TABLE CM_MotionLog (
+    LogID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    CameraID int NOT NULL,
+    FileName nvarchar(255) NOT NULL,
+    StartTime datetime NOT NULL,
+    Duration int NOT NULL,
+    Frame int NOT NULL
+)
+GO
+CREATE TABLE IP_MotionLog (
+    LogID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    CameraID int NOT NULL,
+    FileName nvarchar(255) NOT NULL,
+    StartTime datetime NOT NULL,
+    Duration int NOT NULL,
+    Frame int NOT NULL
+)
+GO
+-- log-in accounts (VIUser) with their rights per camera and per IP camera
+CREATE TABLE users (
+    UserID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserName nvarchar(50) NOT NULL,
+    FullName nvarchar(100) NOT NULL DEFAULT '',
+    Password nvarchar(50) NOT NULL DEFAULT '',
+    Email nvarchar(100) NOT NULL DEFAULT '',
+    IsAdmin bit NOT NULL DEFAULT 0,
+    UserType int NULL
+)
+GO
+CREATE TABLE UserPermissions (
+    PermissionID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID int NOT NULL,
+    ServerID int NOT NULL,
+    CameraNumber int NOT NULL,
+    AllowViewing bit NOT NULL DEFAULT 0,
+    AllowPTZ bit NOT NULL DEFAULT 0,
+    AllowPlayBack bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE IP_UserPermissions (
+    PermissionID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID int NOT NULL,
+    CameraID int NOT NULL,
+    AllowViewing bit NOT NULL DEFAULT 0,
+    AllowPTZ bit NOT NULL DEFAULT 0,
+    AllowPlayBack bit NOT NULL DEFAULT 0
+)
+GO
+-- Windows accounts (User) with their rights per server
+CREATE TABLE SYS_Users (
+    UserID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DomainName nvarchar(50) NOT NULL DEFAULT '',
+    UserName nvarchar(50) NOT NULL
+)
+GO
+CREATE TABLE SYS_UserPermissions (
+    UserID int NOT NULL,
+    ServerID int NOT NULL,
+    AllowPlayback bit NOT NULL DEFAULT 0,
+    AllowRecording bit NOT NULL DEFAULT 0,
+    AllowViewing bit NOT NULL DEFAULT 0,
+    IsAdmin bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE SYS_Layouts (
+    LayoutID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID int NOT NULL,
+    ServerID int NOT NULL DEFAULT 0,
+    LayoutName nvarchar(100) NOT NULL,
+    IsDefault bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE SYS_LayoutCameras (LayoutID int NOT NULL, CameraID int NOT NULL)
+GO
+CREATE TABLE DemoUsers (
+    UserID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserName nvarchar(50) NOT NULL,
+    FullName nvarchar(100) NOT NULL DEFAULT '',
+    Password nvarchar(50) NOT NULL DEFAULT '',
+    Email nvarchar(100) NOT NULL DEFAULT '',
+    IsAdmin bit NOT NULL DEFAULT 0,
+    CompanyName nvarchar(100) NOT NULL DEFAULT '',
+    PhoneNumber varchar(50) NOT NULL DEFAULT '',
+    AccessCount int NOT NULL DEFAULT 0
+)
+GO
+-- FacilityName starts with the map's show type (one digit); ServerID is the server the map is the default of
+CREATE TABLE FM_FacilityMap (
+    FaciMapID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    FacilityName nvarchar(100) NOT NULL DEFAULT '',
+    Width int NOT NULL DEFAULT 0,
+    Height int NOT NULL DEFAULT 0,
+    ShowDefault bit NOT NULL DEFAULT 0,
+    ServerID int NOT NULL DEFAULT 0,
+    Reserved nvarchar(255) NOT NULL DEFAULT '',
+    ImageBody image NULL,
+    ImageOut image NULL
+)
+GO
+-- LinkID is a CameraID (LinkType 0, 4; 1 an IP camera), a FaciMapID (2) or nothing (7, a layout kept in Reserved)
+CREATE TABLE FM_FacilityMapItems (
+    ItemID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    FaciMapID int NOT NULL,
+    LinkID int NOT NULL,
+    LinkType int NOT NULL,
+    X int NOT NULL,
+    Y int NOT NULL,
+    Reserved nvarchar(255) NOT NULL DEFAULT ''
+)
+GO
+
+-- IP servers and cameras (IPServer, IPCamera, IPCType, VI.GetIPSettings)
+CREATE PROCEDURE usp_IPServer_Insert @ServerName nvarchar(50), @IPAddress varchar(50), @LocalDataPath nvarchar(255), @RemoteDataPath nvarchar(255)
+AS
+BEGIN
+    INSERT INTO IP_Servers (ServerName, IPAddress, LocalDataPath, RemoteDataPath) VALUES (@ServerName, @IPAddress, @LocalDataPath, @RemoteDataPath);
+    SELECT * FROM IP_Servers WHERE ServerID = SCOPE_IDENTITY();
+END
+GO
+CREATE PROCEDURE usp_IPServer_Update @ServerID int, @ServerName nvarchar(50), @IPAddress varchar(50), @DefaultPort int,
+    @CommandPort int, @MaxConnections int, @LocalDataPath nvarchar(255), @RemoteDataPath nvarchar(255), @FileSize int,
+    @ReservedDiskSpace int, @Password nvarchar(50), @ExternalIP varchar(50), @WebPath nvarchar(255), @Active bit
+AS
+UPDATE IP_Servers SET ServerName = @ServerName, IPAddress = @IPAddress, DefaultPort = @DefaultPort, CommandPort = @CommandPort,
+    MaxConnections = @MaxConnections, LocalDataPath = @LocalDataPath, RemoteDataPath = @RemoteDataPath, FileSize = @FileSize,
+    ReservedDiskSpace = @ReservedDiskSpace, Password = @Password, ExternalIP = @ExternalIP, WebPath = @WebPath, Active = @Active
+WHERE ServerID = @ServerID;
+GO
+CREATE PROCEDURE usp_IPServerCamera_Get1 @ServerID int
+AS
+SELECT c.* FROM IP_Cameras c JOIN IP_ServerCameras s ON s.CameraID = c.CameraID
+WHERE s.ServerID = @ServerID ORDER BY c.CameraNumber, c.CameraID;
+GO
+CREATE PROCEDURE usp_IPServerCamera_UpdateNew @ServerID int, @CameraID int
+AS
+BEGIN
+    DELETE FROM IP_ServerCameras WHERE CameraID = @CameraID;
+    INSERT INTO IP_ServerCameras (ServerID, CameraID) VALUES (@ServerID, @CameraID);
+END
+GO
+-- CameraID 0 adds the camera; either way its CameraID comes back.
+CREATE PROCEDURE usp_IPCamera_AutoUpdate @CameraID int, @CameraNumber int, @UserName nvarchar(50), @Password nvarchar(50),
+    @IPAddress varchar(100), @FrameRate int, @RecordFrameRate int, @CameraName nvarchar(50), @ShowDateClock bit, @ShowText bit,
+    @RecordEverySeconds int, @MaxAllocatedSpace int, @Active bit, @RecordType int, @DataPath nvarchar(255),
+    @URLPattern nvarchar(255), @TypeID int, @SampleInterval int, @PercentImageArea int, @Sensitivity int, @SquareSize int,
+    @PostMotionCount int, @PreMotionSeconds int, @HTTPPort int, @FTPPort int, @Resolution int, @Quality int,
+    @LocalDataPath nvarchar(255), @RemoteDataPath nvarchar(255), @FileSize int, @FileFormat int, @RecordingQuality int
+AS
+BEGIN
+    IF @CameraID = 0
+    BEGIN
+        INSERT INTO IP_Cameras (CameraNumber) VALUES (@CameraNumber);
+        SET @CameraID = SCOPE_IDENTITY();
+    END
+    UPDATE IP_Cameras SET CameraNumber = @CameraNumber, UserName = @UserName, Password = @Password, IPAddress = @IPAddress,
+        FrameRate = @FrameRate, RecordFrameRate = @RecordFrameRate, CameraName = @CameraName, ShowDateClock = @ShowDateClock,
+        ShowText = @ShowText, RecordEverySeconds = @RecordEverySeconds, MaxAllocatedSpace = @MaxAllocatedSpace, Active = @Active,
+        RecordType = @RecordType, DataPath = @DataPath, URLPattern = @URLPattern, TypeID = @TypeID, SampleInterval = @SampleInterval,
+        PercentImageArea = @PercentImageArea, Sensitivity = @Sensitivity, SquareSize = @SquareSize,
+        PostMotionCount = @PostMotionCount, PreMotionSeconds = @PreMotionSeconds, HTTPPort = @HTTPPort, FTPPort = @FTPPort,
+        Resolution = @Resolution, Quality = @Quality, LocalDataPath = @LocalDataPath, RemoteDataPath = @RemoteDataPath,
+        FileSize = @FileSize, FileFormat = @FileFormat, RecordingQuality = @RecordingQuality
+    WHERE CameraID = @CameraID;
+    SELECT @CameraID AS CameraID;
+END
+GO
+CREATE PROCEDURE usp_IPCamera_Delete @CameraID int
+AS
+BEGIN
+    DELETE FROM IP_ServerCameras WHERE CameraID = @CameraID;
+    DELETE FROM IP_Cameras WHERE CameraID = @CameraID;
+END
+GO
+CREATE PROCEDURE usp_IPCType_Get @TypeID int
+AS
+SELECT * FROM IP_CameraTypes WHERE TypeID = @TypeID;
+GO
+-- the camera's snapshot address: its host and HTTP port with its type's URL
+CREATE PROCEDURE usp_IP_ImageURL @CameraID int
+AS
+SELECT CONCAT('http://', c.IPAddress, ':', c.HTTPPort, t.URL) AS ImageURL, c.UserName, c.Password
+FROM IP_Cameras c LEFT JOIN IP_CameraTypes t ON t.TypeID = c.TypeID WHERE c.CameraID = @CameraID;
+GO
+
+-- Log-in accounts and their rights per camera (VIUser)
+-- UserID 0 adds the account; either way its UserID comes back.
+CREATE PROCEDURE usp_User_InsertUpdate @UserID int, @UserName nvarchar(50), @FullName nvarchar(100), @Email nvarchar(100),
+    @Password nvarchar(50), @IsAdmin bit
+AS
+BEGIN
+    IF @UserID = 0
+    BEGIN
+        INSERT INTO users (UserName, FullName, Email, Password, IsAdmin) VALUES (@UserName, @FullName, @Email, @Password, @IsAdmin);
+        SET @UserID = SCOPE_IDENTITY();
+    END
+    ELSE
+        UPDATE users SET UserName = @UserName, FullName = @FullName, Email = @Email, Password = @Password, IsAdmin = @IsAdmin
+        WHERE UserID = @UserID;
+    SELECT @UserID AS UserID;
+END
+GO
+CREATE PROCEDURE usp_User_GetPermissions @UserID int
+AS
+SELECT * FROM UserPermissions WHERE UserID = @UserID;
+GO
+CREATE PROCEDURE usp_User_GetIPPermissions @UserID int
+AS
+SELECT p.*, s.ServerID, c.CameraName FROM IP_UserPermissions p JOIN IP_Cameras c ON c.CameraID = p.CameraID
+JOIN IP_ServerCameras s ON s.CameraID = p.CameraID WHERE p.UserID = @UserID;
+GO
+CREATE PROCEDURE usp_User_Delete @UserID int
+AS
+BEGIN
+    DELETE FROM UserPermissions WHERE UserID = @UserID;
+    DELETE FROM IP_UserPermissions WHERE UserID = @UserID;
+    DELETE FROM users WHERE UserID = @UserID;
+END
+GO
+
+-- Windows accounts, their rights per server and their layouts (User, Permission, Layout)
+-- LayoutID is the user's default layout, if any.
+CREATE PROCEDURE sp_User_Get @DomainName nvarchar(50), @UserName nvarchar(50), @ServerID int
+AS
+SELECT u.UserID, (SELECT MAX(LayoutID) FROM SYS_Layouts WHERE UserID = u.UserID AND IsDefault = 1) AS LayoutID,
+    p.AllowPlayback, p.AllowRecording, p.AllowViewing, p.IsAdmin
+FROM SYS_Users u LEFT JOIN SYS_UserPermissions p ON p.UserID = u.UserID AND p.ServerID = @ServerID
+WHERE u.DomainName = @DomainName AND u.UserName = @UserName;
+GO
+CREATE PROCEDURE sp_User_Insert @DomainName nvarchar(50), @UserName nvarchar(50), @ServerID int, @AllowPlayback bit,
+    @AllowRecording bit, @AllowViewing bit, @IsAdmin bit
+AS
+BEGIN
+    INSERT INTO SYS_Users (DomainName, UserName) VALUES (@DomainName, @UserName);
+    DECLARE @UserID int;
+    SET @UserID = SCOPE_IDENTITY();
+    INSERT INTO SYS_UserPermissions (UserID, ServerID, AllowPlayback, AllowRecording, AllowViewing, IsAdmin)
+    VALUES (@UserID, @ServerID, @AllowPlayback, @AllowRecording, @AllowViewing, @IsAdmin);
+    SELECT @UserID AS UserID;
+END
+GO
+CREATE PROCEDURE sp_User_Update @UserID int, @ServerID int, @AllowPlayback bit, @AllowRecording bit, @AllowViewing bit, @IsAdmin bit
+AS
+BEGIN
+    DELETE FROM SYS_UserPermissions WHERE UserID = @UserID AND ServerID = @ServerID;
+    INSERT INTO SYS_UserPermissions (UserID, ServerID, AllowPlayback, AllowRecording, AllowViewing, IsAdmin)
+    VALUES (@UserID, @ServerID, @AllowPlayback, @AllowRecording, @AllowViewing, @IsAdmin);
+END
+GO
+CREATE PROCEDURE sp_User_Delete @UserID int
+AS
+BEGIN
+    DELETE FROM SYS_UserPermissions WHERE UserID = @UserID;
+    DELETE FROM SYS_Users WHERE UserID = @UserID;
+END
+GO
+CREATE PROCEDURE sp_User_Permission_Get @UserID int, @ServerID int
+AS
+SELECT * FROM SYS_UserPermissions WHERE UserID = @UserID AND ServerID = @ServerID;
+GO
+-- ServerID 0: the user's layouts of every server
+CREATE PROCEDURE sp_SYS_Layouts_Get @UserID int, @ServerID int
+AS
+SELECT LayoutID, LayoutName FROM SYS_Layouts WHERE UserID = @UserID AND (@ServerID = 0 OR ServerID = @ServerID) ORDER BY LayoutID;
+GO
+CREATE PROCEDURE sp_SYS_Layout_Get @LayoutID int
+AS
+SELECT * FROM SYS_Layouts WHERE LayoutID = @LayoutID;
+GO
+CREATE PROCEDURE sp_Sys_Layout_Insert @UserID int, @ServerID int, @LayoutName nvarchar(100), @IsDefault bit
+AS
+BEGIN
+    INSERT INTO SYS_Layouts (UserID, ServerID, LayoutName, IsDefault) VALUES (@UserID, @ServerID, @LayoutName, @IsDefault);
+    SELECT LayoutID FROM SYS_Layouts WHERE LayoutID = SCOPE_IDENTITY();
+END
+GO
+CREATE PROCEDURE sp_SYS_Layout_Cameras_Get @LayoutID int
+AS
+SELECT CameraID FROM SYS_LayoutCameras WHERE LayoutID = @LayoutID;
+GO
+CREATE PROCEDURE sp_SYS_Layout_Cameras_Insert @LayoutID int, @CameraID int
+AS
+INSERT INTO SYS_LayoutCameras (LayoutID, CameraID) VALUES (@LayoutID, @CameraID);
+GO
+
+-- Demo accounts (DemoUser): each verified log-in counts one access.
+CREATE PROCEDURE usp_DemoUser_Verify @UserName nvarchar(50), @Password nvarchar(50)
+AS
+BEGIN
+    UPDATE DemoUsers SET AccessCount = AccessCount + 1 WHERE UserName = @UserName AND Password = @Password;
+    SELECT * FROM DemoUsers WHERE UserName = @UserName AND Password = @Password;
+END
+GO
+CREATE PROCEDURE usp_DemoUser_InsertUpdate @UserID int, @UserName nvarchar(50), @FullName nvarchar(100), @Email nvarchar(100),
+    @Password nvarchar(50), @PhoneNumber varchar(50), @CompanyName nvarchar(100), @IsAdmin bit
+AS
+BEGIN
+    IF @UserID = 0
+    BEGIN
+        INSERT INTO DemoUsers (UserName) VALUES (@UserName);
+        SET @UserID = SCOPE_IDENTITY();
+    END
+    UPDATE DemoUsers SET UserName = @UserName, FullName = @FullName, Email = @Email, Password = @Password,
+        PhoneNumber = @PhoneNumber, CompanyName = @CompanyName, IsAdmin = @IsAdmin
+    WHERE UserID = @UserID;
+    SELECT @UserID AS UserID;
+END
+GO
+
+-- Facility maps and their items (MLFacilityMap, MLFacilityMapItem)
+-- FaciMapID 0 adds the map; either way its FaciMapID comes back.
+CREATE PROCEDURE usp_FM_FacilityMap_Update @FaciMapID int, @FacilityName nvarchar(100), @Width int, @Height int
+AS
+BEGIN
+    IF @FaciMapID = 0
+    BEGIN
+        INSERT INTO FM_FacilityMap (FacilityName, Width, Height) VALUES (@FacilityName, @Width, @Height);
+        SET @FaciMapID = SCOPE_IDENTITY();
+    END
+    ELSE
+        UPDATE FM_FacilityMap SET FacilityName = @FacilityName, Width = @Width, Height = @Height WHERE FaciMapID = @FaciMapID;
+    SELECT @FaciMapID AS FaciMapID;
+END
+GO
+-- @flag 0 stores the map's picture, any other value its output picture.
+CREATE PROCEDURE usp_FM_FacilityMap_ImageInsert @FaciMapID int, @Image image, @flag bit
+AS
+BEGIN
+    IF @flag = 0
+        UPDATE FM_FacilityMap SET ImageBody = @Image WHERE FaciMapID = @FaciMapID;
+    ELSE
+        UPDATE FM_FacilityMap SET ImageOut = @Image WHERE FaciMapID = @FaciMapID;
+END
+GO
+CREATE PROCEDURE usp_FM_FacilityMap_SetDefault @FaciMapID int
+AS
+UPDATE FM_FacilityMap SET ShowDefault = CASE WHEN FaciMapID = @FaciMapID THEN 1 ELSE 0 END;
+GO
+CREATE PROCEDURE usp_FM_FacilityMap_SetServerDefault @FaciMapID int, @ServerID int
+AS
+UPDATE FM_FacilityMap SET ServerID = CASE WHEN FaciMapID = @FaciMapID THEN @ServerID ELSE 0 END
+WHERE FaciMapID = @FaciMapID OR ServerID = @ServerID;
+GO
+-- @DeleteItems 1 removes the map's items too.
+CREATE PROCEDURE usp_FM_FacilityMap_Delete @FaciMapID int, @DeleteItems bit
+AS
+BEGIN
+    IF @DeleteItems = 1
+        DELETE FROM FM_FacilityMapItems WHERE FaciMapID = @FaciMapID;
+    DELETE FROM FM_FacilityMap WHERE FaciMapID = @FaciMapID;
+END
+GO
+-- ItemID 0 adds the item; either way its ItemID comes back.
+CREATE PROCEDURE usp_FM_FacilityMapItems_Update @ItemID int, @FaciMapID int, @LinkID int, @LinkType int, @X int, @Y int
+AS
+BEGIN
+    IF @ItemID = 0
+    BEGIN
+        INSERT INTO FM_FacilityMapItems (FaciMapID, LinkID, LinkType, X, Y) VALUES (@FaciMapID, @LinkID, @LinkType, @X, @Y);
+        SET @ItemID = SCOPE_IDENTITY();
+    END
+    ELSE
+        UPDATE FM_FacilityMapItems SET FaciMapID = @FaciMapID, LinkID = @LinkID, LinkType = @LinkType, X = @X, Y = @Y
+        WHERE ItemID = @ItemID;
+    SELECT @ItemID AS ItemID;
+END
+GO
+CREATE PROCEDURE usp_FM_FacilityMapItems_Delete @ItemID int
+AS
+DELETE FROM FM_FacilityMapItems WHERE ItemID = @ItemID;
+GO
+-- LinkName: the camera's name, the linked map's name without its show type, or a layout's data
+CREATE PROCEDURE usp_FM_FacilityMapItems_All @FaciMapID int
+AS
+SELECT i.ItemID, i.LinkID, i.LinkType, i.X, i.Y,
+    COALESCE(c.ServerID, s.ServerID, 0) AS ServerID, COALESCE(c.CameraNumber, ic.CameraNumber, 0) AS CameraNumber,
+    CASE i.LinkType WHEN 2 THEN SUBSTRING(m.FacilityName, 2, 100) WHEN 7 THEN i.Reserved
+        ELSE COALESCE(c.CameraName, ic.CameraName, '') END AS LinkName
+FROM FM_FacilityMapItems i
+LEFT JOIN CM_Cameras c ON i.LinkType IN (0, 4) AND c.CameraID = i.LinkID
+LEFT JOIN IP_Cameras ic ON i.LinkType = 1 AND ic.CameraID = i.LinkID
+LEFT JOIN IP_ServerCameras s ON i.LinkType = 1 AND s.CameraID = i.LinkID
+LEFT JOIN FM_FacilityMap m ON i.LinkType = 2 AND m.FaciMapID = i.LinkID
+WHERE i.FaciMapID = @FaciMapID ORDER BY i.ItemID;
+GO
+-- The same for a map of an IP server, whose camera items are all IP cameras.
+CREATE PROCEDURE usp_FM_IPFacilityMapItems_All @FaciMapID int
+AS
+SELECT i.ItemID, i.LinkID, i.LinkType, i.X, i.Y,
+    COALESCE(s.ServerID, 0) AS ServerID, COALESCE(ic.CameraNumber, 0) AS CameraNumber,
+    CASE i.LinkType WHEN 2 THEN SUBSTRING(m.FacilityName, 2, 100) WHEN 7 THEN i.Reserved
+        ELSE COALESCE(ic.CameraName, '') END AS LinkName
+FROM FM_FacilityMapItems i
+LEFT JOIN IP_Cameras ic ON i.LinkType IN (0, 1, 4) AND ic.CameraID = i.LinkID
+LEFT JOIN IP_ServerCameras s ON i.LinkType IN (0, 1, 4) AND s.CameraID = i.LinkID
+LEFT JOIN FM_FacilityMap m ON i.LinkType = 2 AND m.FaciMapID = i.LinkID
+WHERE i.FaciMapID = @FaciMapID ORDER BY i.ItemID;
+GO
+
+-- Motion since a time for a list of cameras (Email.SendMotionEmail, SendIPMotionEmail). CamList holds
+-- comma-separated camera numbers (IP cameras: CameraIDs); a ServerID above IPServerOffset is an IP server's.
+CREATE PROCEDURE GetNewMotion @ServerID int, @CamList varchar(1000), @StartTime datetime, @IPServerOffset int
+AS
+BEGIN
+    IF @ServerID > @IPServerOffset
+        SELECT m.StartTime, m.Duration, m.Frame, c.CameraName, s.WebPath AS str1, m.FileName, '' AS str2, s.ServerName
+        FROM IP_MotionLog m JOIN IP_Cameras c ON c.CameraID = m.CameraID
+        JOIN IP_ServerCameras x ON x.CameraID = m.CameraID JOIN IP_Servers s ON s.ServerID = x.ServerID
+        WHERE x.ServerID = @ServerID - @IPServerOffset AND m.StartTime >= @StartTime
+            AND CONCAT(',', @CamList, ',') LIKE CONCAT('%,', c.CameraID, ',%')
+        ORDER BY m.StartTime;
+    ELSE
+        SELECT m.StartTime, m.Duration, m.Frame, COALESCE(c.CameraName, '') AS CameraName, s.WebPath AS str1, m.FileName,
+            '' AS str2, COALESCE(s.ServerName, '') AS ServerName
+        FROM CM_MotionLog m JOIN CM_Cameras c ON c.CameraID = m.CameraID JOIN SYS_Servers s ON s.ServerID = c.ServerID
+        WHERE c.ServerID = @ServerID AND m.StartTime >= @StartTime
+            AND CONCAT(',', @CamList, ',') LIKE CONCAT('%,', c.CameraNumber, ',%')
+        ORDER BY m.StartTime;
+END
+GO
+CREATE PROCEDURE GetNewIPMotion @ServerID int, @CamList varchar(1000), @StartTime datetime
+AS
+SELECT m.StartTime, m.Duration, m.Frame, c.CameraName, s.ServerName
+FROM IP_MotionLog m JOIN IP_Cameras c ON c.CameraID = m.CameraID
+JOIN IP_ServerCameras x ON x.CameraID = m.CameraID JOIN IP_Servers s ON s.ServerID = x.ServerID
+WHERE x.ServerID = @ServerID AND m.StartTime >= @StartTime
+    AND CONCAT(',', @CamList, ',') LIKE CONCAT('%,', c.CameraID, ',%')
+ORDER BY m.StartTime;
+GO

@@ -338,7 +338,7 @@ Public Class VIUser
             lReader.Close()
             lReader = Nothing
         End If
-        lSQL = "Update Users SET UserType = " & CInt(m_iPermissionType) & "WHERE UserID = " & m_UserID
+        lSQL = "Update Users SET UserType = " & CInt(m_iPermissionType) & " WHERE UserID = " & m_UserID
         DB.VIExecuteSQL(lSQL, CommandType.Text, connstring)
     End Function
     Public Sub New(ByVal lUserID As Integer, Optional ByVal connstring As String = "")

@@ -24,6 +24,9 @@ Public Class JoystickMonitor
     End Sub
 
     Private Sub JoystickMonitor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Mono raises Load again when ShowInTaskbar below recreates the handle; it runs once.
+        Static bLoaded As Boolean
+        If bLoaded Then Exit Sub Else bLoaded = True
         ' The tray icon and its menu are set up before the Try, so they stay usable even if
         ' initialization fails.
         m_notifyicon = New NotifyIcon
@@ -87,6 +90,8 @@ Public Class JoystickMonitor
     End Sub
 
     Public Sub onJoystickPTZCmd(ByVal sender As Object, ByVal e As JoystickMoveEventArgs)
+        ' The joystick reuses e for every command of a poll, so the queue keeps a copy.
+        e = New JoystickMoveEventArgs With {.x = e.x, .y = e.y, .z = e.z, .rz = e.rz, .ptzAction = e.ptzAction}
         ' Moves are dropped while no camera is selected.
         If m_CameraContainer.CurrentCameraID > 0 Then
             If (m_jPTZAction.Count >= 1) Then

@@ -286,7 +286,7 @@ Public Class VIJoystick
         Dim cmd As String = String.Empty
         ' One args object is reused for every event raised in this poll. A handler that keeps the
         ' reference will see later values of ptzAction.
-        Dim args As New JoystickMoveEventArgs
+        Dim args As New JoystickMoveEventArgs With {.x = jState.X, .y = jState.Y, .z = jState.Z, .rz = jState.Rz}
 
         ' Z drives zoom only when Rz reads exactly 0 and Z is positive. Otherwise zoom follows Rz.
         If (jState.Rz = 0) And (jState.Z > 0) Then

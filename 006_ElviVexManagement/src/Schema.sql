@@ -862,3 +862,7 @@ WHERE x.ServerID = @ServerID AND m.StartTime >= @StartTime
     AND CONCAT(',', @CamList, ',') LIKE CONCAT('%,', c.CameraID, ',%')
 ORDER BY m.StartTime;
 GO
+
+-- The joystick program's camera list (004 CameraContainer.LoadAllServers, LoadServerID)
+CREATE VIEW CAMERAS AS SELECT CameraID, ServerID FROM CM_Cameras
+GO

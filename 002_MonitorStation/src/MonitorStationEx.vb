@@ -61,7 +61,7 @@ Namespace Global.Elvivex.UI
                 .Add("Event Search", Nothing, Sub(s, e) ShowControl(s, New EventSearch))
                 .Add("Plate Search", Nothing, Sub(s, e) ShowControl(s, New LPRSearch))
                 .Add("Search Results", Nothing, Sub(s, e) ShowControl(s, New SearchResultsControl(1)))
-                .Add("Facility Map", Nothing, Sub(s, e) m_hshDialogs(MSTypes.Dialogs.FacilityMap) = ShowControl(s, New MapContainerPage))
+                .Add("Facility Map", Nothing, Sub(s, e) ShowControl(s, New MapContainerPage))
                 .Add("Network Decoder", Nothing, Sub(s, e) ShowControl(s, New NetworkDecoderControl))
                 .Add("Click Panel", Nothing, Sub(s, e) ShowControl(s, New ClickPanel With {.MainTitle = Text, .SubText = "Click Panel"}))
                 .Add("Image Size", Nothing, Sub(s, e) ShowControl(s, New ImageSize))
@@ -95,7 +95,12 @@ Namespace Global.Elvivex.UI
             tmrUpdate.Start()
         End Sub
 
+        ''' <summary>
+        ''' The servers report their versions on the first status pass, so that pass runs before the
+        ''' upgrade check.
+        ''' </summary>
         Private Sub MonitorStationEx_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+            m_tnServers.MonitorUpdateStatus()
             If UpgradeProduct.NeedToUpgrade(m_aryLsi) Then UpgradeProduct.OptionalInstallNewVersion()
         End Sub
 
@@ -104,12 +109,14 @@ Namespace Global.Elvivex.UI
         End Sub
 
         ''' <summary>
-        ''' The server of the node chosen in the tree (a server node or one of its children).
+        ''' The server of the node chosen in the tree (a server node or one of its cameras), else the
+        ''' first server.
         ''' </summary>
         Private Function SelectedServer() As LocalServerItem
             Dim tn As TreeNode = tvServers.SelectedNode
             If tn IsNot Nothing AndAlso Not TypeOf tn Is ServerItem Then tn = tn.Parent
             If TypeOf tn Is ServerItem Then Return DirectCast(tn, ServerItem).LSI
+            If m_aryLsi.Count > 0 Then Return DirectCast(m_aryLsi(0), LocalServerItem)
             Return Nothing
         End Function
 
@@ -122,22 +129,24 @@ Namespace Global.Elvivex.UI
         ''' <summary>
         ''' Shows a control of the station in a window of its own, titled as the menu entry.
         ''' </summary>
-        Private Function ShowControl(sender As Object, ctl As Control) As Form
+        Private Sub ShowControl(sender As Object, ctl As Control)
             Dim frm As New Form With {.Text = DirectCast(sender, ToolStripItem).Text, .Icon = Icon, .ClientSize = ctl.Size}
             ctl.Dock = DockStyle.Fill
             frm.Controls.Add(ctl)
             frm.Show(Me)
-            Return frm
-        End Function
-
-        Private Sub ShowServerSetup()
-            Dim dlg As New ServerSetupSingleForm(tvServers, m_aryLsi)
-            dlg.SetMode(ServerSetupSingleForm.ServerSetupMode.SetupServers)
-            ShowDialogOf(dlg)
         End Sub
 
         ''' <summary>
-        ''' Edits the group chosen in the tree, or makes a new one under the servers.
+        ''' Not modal: Mono's modal loop would also disable the setup page, a form of its own.
+        ''' </summary>
+        Private Sub ShowServerSetup()
+            Dim dlg As New ServerSetupSingleForm(tvServers, m_aryLsi)
+            dlg.SetMode(ServerSetupSingleForm.ServerSetupMode.SetupServers)
+            dlg.Show(Me)
+        End Sub
+
+        ''' <summary>
+        ''' Edits the group chosen in the tree, or makes a new one beside the servers.
         ''' </summary>
         Private Sub ShowGroup()
             Using dlg As New GroupsAddNew(m_aryLsi)
@@ -149,17 +158,26 @@ Namespace Global.Elvivex.UI
             End Using
         End Sub
 
+        ''' <summary>
+        ''' For a camera node: a child of a server node, in the order of the server's IPCameras.
+        ''' </summary>
         Private Sub ShowChangeRecordType()
             Dim dlg As New ChangeRecordType
-            If tvServers.SelectedNode IsNot Nothing Then
-                dlg.Cam = TryCast(tvServers.SelectedNode.Tag, Camera)
-                dlg.LSI = SelectedServer()
+            Dim tn As TreeNode = tvServers.SelectedNode
+            If tn IsNot Nothing AndAlso TypeOf tn.Parent Is ServerItem Then
+                dlg.LSI = DirectCast(tn.Parent, ServerItem).LSI
+                Dim ipc As ElviVex.Management.IPCamera = dlg.LSI.Server.IPCameras(tn.Index)
+                dlg.Cam = New Camera With {.CameraID = ipc.CameraID, .CameraName = ipc.CameraName, .RecordTypeID = ipc.RecordTypeID}
             End If
             ShowDialogOf(dlg)
         End Sub
 
         Private Sub ShowDoorStateAction()
             Dim lsi As LocalServerItem = SelectedServer()
+            If lsi Is Nothing Then
+                MessageBoxVI.ShowIt("Add a server first.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return
+            End If
             Using dlg As New ActionSetDoorState
                 dlg.Initialize(New DoorState_Action, lsi)
                 dlg.ShowDialog()

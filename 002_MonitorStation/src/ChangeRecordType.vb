@@ -57,6 +57,7 @@ Public Class ChangeRecordType
             ' LSI to be set.
             UI.CommandChannelCommands.SaveCameraToSystem(m_Camera, m_lsi)
             UI.DataStreamingControl.CameraStatus.SetRecordType(m_Camera.CameraID, Me.LSI.Server.UniqueServerID, m_Camera.RecordingType)
+            DialogResult = DialogResult.OK
 
         End If
 

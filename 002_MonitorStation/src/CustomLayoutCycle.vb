@@ -78,7 +78,7 @@ Public Class CustomLayoutCycle
             NewItem.Name = item.Name
             NewItem.ClassString = item.ClassString
             NewItem.Type = item.Type
-            lvCycleOrder.Items.Add(item)
+            lvCycleOrder.Items.Add(NewItem)
         Next
 
     End Sub

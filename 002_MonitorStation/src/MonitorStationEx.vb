@@ -92,15 +92,15 @@ Namespace Global.Elvivex.UI
             MainMenuStrip = mnuMain
 
             tmrUpdate.Interval = 2000
-            tmrUpdate.Start()
         End Sub
 
         ''' <summary>
         ''' The servers report their versions on the first status pass, so that pass runs before the
-        ''' upgrade check.
+        ''' upgrade check; the timer repeats it.
         ''' </summary>
         Private Sub MonitorStationEx_Shown(sender As Object, e As EventArgs) Handles Me.Shown
             m_tnServers.MonitorUpdateStatus()
+            tmrUpdate.Start()
             If UpgradeProduct.NeedToUpgrade(m_aryLsi) Then UpgradeProduct.OptionalInstallNewVersion()
         End Sub
 

@@ -99,6 +99,7 @@ Public Class SaveMonitorPosition
         If dsScheme Is Nothing Then
             dsScheme = New DisplayScheme
             dsScheme.Name = strName
+            m_lstSchemes.Add(dsScheme)
         End If
         ' A new scheme has no list yet; this guarantees Items exists before adding.
         dsScheme.ClearList()

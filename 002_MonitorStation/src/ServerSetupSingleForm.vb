@@ -58,7 +58,7 @@ Public Class ServerSetupSingleForm
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        If btnApply.Enabled Then
+        If btnApply.Enabled AndAlso Not m_sTab Is Nothing Then
             m_sTab.SaveServerInfo()
         End If
         Close()

@@ -22,10 +22,10 @@ Public Class UpgradeProduct
                         ' compare as strings.
                         If Integer.TryParse(aryVersionServer(i), nServer) AndAlso Integer.TryParse(aryVersionCur(i), nCur) Then
                             If nServer > nCur Then Return True
-                            If nServer < nCur Then Return False
+                            If nServer < nCur Then Exit For
                         Else
                             If aryVersionServer(i) > aryVersionCur(i) Then Return True
-                            If aryVersionServer(i) < aryVersionCur(i) Then Return False
+                            If aryVersionServer(i) < aryVersionCur(i) Then Exit For
                         End If
                     Next
                 Else

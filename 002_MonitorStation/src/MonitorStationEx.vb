@@ -34,8 +34,8 @@ Namespace Global.Elvivex.UI
         Private m_hshDialogs As New Hashtable
         Private m_pos As SaveMonitorPosition
         Private m_tnServers As MonitorServersTreeNode
-        Friend tvServers As New TreeView
-        Friend mnuMain As New MenuStrip
+        Private tvServers As New TreeView
+        Private mnuMain As New MenuStrip
         Private WithEvents tmrUpdate As New Timer
 
         Public Sub New()

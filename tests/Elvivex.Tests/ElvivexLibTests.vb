@@ -1,8 +1,34 @@
+Imports System.Data
 Imports System.IO
 Imports System.Xml.Serialization
 Imports Elvivex.LIB
 
+' Elvivex.LIB through its public calls, against the video-server stand-in (in-process, free port).
+' VIConfig's registry mode moves the shared Reg.VI_REG_KEY, hence the "Registry" collection.
+<Collection("Registry")>
 Public Class ElvivexLibTests
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+
+    Private ReadOnly m_OldKey As String = ElviVex.Management.Reg.VI_REG_KEY
+
+    ' 006's own calls (test set-up) read the registry; Elvivex.LIB's read SQLDB.glbConnectionString.
+    Public Sub New(ByVal sql As SqlServerFixture)
+        ElviVex.Management.Reg.VI_REG_KEY = "Software\ElvivexTests\" & Guid.NewGuid().ToString("N") & "\"
+        ElviVex.Management.Reg.VISetRegistryValue("DataConnectionString", sql.ConnectionString)
+        SQLDB.glbConnectionString = sql.ConnectionString
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SQLDB.glbConnectionString = Nothing
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(ElviVex.Management.Reg.VI_REG_KEY.TrimEnd("\"c), False)
+        ElviVex.Management.Reg.VI_REG_KEY = m_OldKey
+    End Sub
+
+    Private Shared Function NewServer(ByVal port As Integer) As ElviVex.Management.Server
+        Dim s As New ElviVex.Management.Server()
+        Assert.True(s.Add(True, 0, "127.0.0.1", 4, 0, 10, "D:\Video\", port, False, True, "", ""))
+        Return s
+    End Function
 
     Private Shared Function TempDir() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "libtest-" & Guid.NewGuid().ToString("N"))
@@ -108,6 +134,51 @@ Public Class ElvivexLibTests
         Finally
             Directory.Delete(mine, True)
             Directory.Delete(other, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CameraListLoadsFromDatabaseAsTheJoystickProgramDoes()
+        Dim srv = NewServer(11111)
+        Dim c1 As New Camera()
+        Assert.True(c1.Add(srv.ServerID, 1))
+        Dim c2 As New Camera()
+        Assert.True(c2.Add(srv.ServerID, 2))
+        c2.RecordingType = VITypes.RecordingType.MotionOnly
+        Assert.True(c2.AutoUpdate())
+
+        Dim list As New Cameras()
+        Dim ds As DataSet = SQLDB.VIExecuteDatesetE("SELECT CameraID FROM CAMERAS WHERE ServerID = " & srv.ServerID, "", 0)
+        For Each r As DataRow In ds.Tables(0).Rows
+            Dim cam As New Camera()
+            Assert.True(cam.LoadData(CInt(r("CameraID"))))
+            list.Add(cam)
+        Next
+
+        Assert.Equal(2, list.Count)
+        Dim found As Camera = list.GetCameraID(c2.CameraID)
+        Assert.True(found.CameraNumber = 2 And found.ServerID = srv.ServerID)
+        Assert.Equal(VITypes.RecordingType.MotionOnly, found.RecordingType)
+        Assert.Equal(VITypes.RecordingType.AlwaysOn, list.GetCameraID(c1.CameraID).RecordingType)
+        Assert.Null(list.GetCameraID(-1))
+    End Sub
+
+    <Fact>
+    Public Sub PtzActionReachesTheCamerasVideoServer()
+        Dim video As VideoServer.VideoServer = New VideoServer.VideoServer(0, Nothing).Start()
+        Try
+            Dim c As New ElviVex.Management.Camera()
+            Assert.True(c.Add(NewServer(video.Port).ServerID, 1))
+            Dim cam As New Camera()
+            cam.LoadData(c.CameraID)
+
+            Dim stream As VIStream = Board.GetStream(cam)
+            Assert.True(stream.doPTZAction("cmdPanLeft", 40))
+            stream.Close()
+            Assert.False(stream.doPTZAction("cmdPanLeftStop", 0))
+            Assert.Equal({"ptz camera=" & c.CameraID & " action=cmdPanLeft speed=40"}, video.Received)
+        Finally
+            video.Stop()
         End Try
     End Sub
 

@@ -325,7 +325,7 @@ Public Class DB
 
         cmd = VISQLCommand(connStr)
 
-        If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then
+        If cmd.Connection.State = ConnectionState.Open Then
             Try
                 cmd.CommandText = sql
                 cmd.CommandType = typ

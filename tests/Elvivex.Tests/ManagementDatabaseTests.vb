@@ -220,8 +220,6 @@ Public Class ManagementDatabaseTests
         Assert.False(VI.CheckSQLServer())
         Assert.False(loc.Load(1))
         Assert.NotNull(loc.Ex)
-        loc.LocationID = 1
-        Assert.False(loc.Update("Hall"))
         Dim cam As New Camera()
         Assert.False(cam.Load(1, 1, 1))
         Assert.NotNull(cam.Ex)

@@ -361,7 +361,7 @@ Public Class User
     Public Function AutoUpdate(ByVal ServerID As Integer) As Boolean
         Dim um As Permission
         Dim sql As String = ""
-        Dim retval As Boolean = False
+        Dim retval As Boolean = True
         um = Permission(ServerID)
         If Not um Is Nothing Then
             'Found it

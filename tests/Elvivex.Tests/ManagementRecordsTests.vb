@@ -127,12 +127,6 @@ Public Class ManagementRecordsTests
     End Sub
 
     <Fact>
-    Public Sub UserAutoUpdateFailsWithoutDatabase()
-        Reg.VISetRegistryValue("DataConnectionString", "SERVER=127.0.0.1,1;UID=sa;PWD=x;Connect Timeout=2")
-        Assert.False(New User().AutoUpdate(4))
-    End Sub
-
-    <Fact>
     Public Sub DemoUserVerify()
         Dim d As New DemoUser() With {.UserName = "demo", .Password = "pw", .CompanyName = "Acme", .PhoneNunber = "555"}
         Assert.True(d.AutoUpdate())

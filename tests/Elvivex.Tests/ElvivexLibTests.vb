@@ -7,21 +7,17 @@ Imports Elvivex.LIB
 ' VIConfig's registry mode moves the shared Reg.VI_REG_KEY, hence the "Registry" collection.
 <Collection("Registry")>
 Public Class ElvivexLibTests
-    Implements IClassFixture(Of SqlServerFixture), IDisposable
-
-    Private ReadOnly m_OldKey As String = ElviVex.Management.Reg.VI_REG_KEY
+    Inherits DatabaseTestsBase
 
     ' 006's own calls (test set-up) read the registry; Elvivex.LIB's read SQLDB.glbConnectionString.
     Public Sub New(ByVal sql As SqlServerFixture)
-        ElviVex.Management.Reg.VI_REG_KEY = "Software\ElvivexTests\" & Guid.NewGuid().ToString("N") & "\"
-        ElviVex.Management.Reg.VISetRegistryValue("DataConnectionString", sql.ConnectionString)
+        MyBase.New(sql)
         SQLDB.glbConnectionString = sql.ConnectionString
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         SQLDB.glbConnectionString = Nothing
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(ElviVex.Management.Reg.VI_REG_KEY.TrimEnd("\"c), False)
-        ElviVex.Management.Reg.VI_REG_KEY = m_OldKey
+        MyBase.Dispose()
     End Sub
 
     Private Shared Function NewServer(ByVal port As Integer) As ElviVex.Management.Server

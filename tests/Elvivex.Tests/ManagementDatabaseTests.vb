@@ -8,18 +8,10 @@ Imports ElviVex.Management
 ' reads DataConnectionString from a registry key of its own; all share the fixture's data.
 <Collection("Registry")>
 Public Class ManagementDatabaseTests
-    Implements IClassFixture(Of SqlServerFixture), IDisposable
-
-    Private ReadOnly m_OldKey As String = Reg.VI_REG_KEY
+    Inherits DatabaseTestsBase
 
     Public Sub New(ByVal server As SqlServerFixture)
-        Reg.VI_REG_KEY = "Software\ElvivexTests\" & Guid.NewGuid().ToString("N") & "\"
-        Reg.VISetRegistryValue("DataConnectionString", server.ConnectionString)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(Reg.VI_REG_KEY.TrimEnd("\"c), False)
-        Reg.VI_REG_KEY = m_OldKey
+        MyBase.New(server)
     End Sub
 
     Private Shared Function NewServer() As Server

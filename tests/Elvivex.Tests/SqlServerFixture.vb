@@ -36,3 +36,21 @@ Public Class SqlServerFixture
         Directory.Delete(m_Folder, True)
     End Sub
 End Class
+
+' A test class against the fixture's stand-in: each test gets a registry key of its own
+' (Reg.VI_REG_KEY) whose DataConnectionString points at the stand-in.
+Public MustInherit Class DatabaseTestsBase
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+
+    Private ReadOnly m_OldKey As String = ElviVex.Management.Reg.VI_REG_KEY
+
+    Protected Sub New(ByVal server As SqlServerFixture)
+        ElviVex.Management.Reg.VI_REG_KEY = "Software\ElvivexTests\" & Guid.NewGuid().ToString("N") & "\"
+        ElviVex.Management.Reg.VISetRegistryValue("DataConnectionString", server.ConnectionString)
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(ElviVex.Management.Reg.VI_REG_KEY.TrimEnd("\"c), False)
+        ElviVex.Management.Reg.VI_REG_KEY = m_OldKey
+    End Sub
+End Class

@@ -984,8 +984,8 @@ Public Class VCC50iProtocol
 
     ''' <summary>
     ''' Single-axis moves stop with 0x53 0x30 and diagonals with 0x60 0x30 0x30, zoom with 0xA2
-    ''' 0x30 and focus with 0xA1 0x30. Other actions, the shutter among them, give an empty list.
-    ''' speed is not used.
+    ''' 0x30 and focus with 0xA1 0x31 (manual focus, which halts the focus drive). Other actions,
+    ''' the shutter among them, give an empty list. speed is not used.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
         Dim DataSet As New ArrayList()
@@ -1004,7 +1004,7 @@ Public Class VCC50iProtocol
             Case PTZActions.Zoom_Tele, PTZActions.Zoom_Wide
                 m_Message = New Byte() {&HFF, &H30, CByte(&H30 + address), &H0, &HA2, &H30, &HEF}
             Case PTZActions.Focus_Far, PTZActions.Focus_Near
-                m_Message = New Byte() {&HFF, &H30, CByte(&H30 + address), &H0, &HA1, &H30, &HEF}
+                m_Message = New Byte() {&HFF, &H30, CByte(&H30 + address), &H0, &HA1, &H31, &HEF}
 
         End Select
 

@@ -48,9 +48,9 @@ Public Class PtzProtocolTests
         ' Speed 50: pan 8 + 396 = &H194, tilt 8 + 307 = &H13B, sent as three nibbles over &H30.
         Assert.Equal({"FF 30 31 00 53 32 EF | FF 30 31 00 50 31 39 34 EF | FF 30 31 00 51 31 33 3B EF",
                       "FF 30 31 00 53 30 EF", "FF 30 31 00 8A 33 EF", "FF 30 31 00 89 33 EF", Nothing}, Run(New VCC50iProtocol()))
-        ' Lens moves stop as pan/tilt does, with &H30 after their command; the shutter has no stop.
+        ' Stops of the lens moves have their own frames (zoom stop, manual focus), the shutter none.
         Dim p As New VCC50iProtocol()
-        Assert.Equal("FF 30 31 00 A1 30 EF", Hx(p.stopPTZOperation(PTZActions.Focus_Near, 1, 50)))
+        Assert.Equal("FF 30 31 00 A1 31 EF", Hx(p.stopPTZOperation(PTZActions.Focus_Near, 1, 50)))
         p.doPTZOperation(PTZActions.Zoom_Tele, 1, 50)
         Assert.Equal("FF 30 31 00 A2 30 EF", Hx(p.stopPTZOperation(PTZActions.Zoom_Tele, 1, 50)))
         Assert.Equal("", Hx(p.stopPTZOperation(PTZActions.Shutter_Open, 1, 50)))

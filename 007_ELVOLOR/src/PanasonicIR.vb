@@ -200,9 +200,7 @@ Public Class SamsungProtocol
         m_Message2(6) = nSpeed
         m_Message2(7) = nSpeed
         m_Message2(8) = &HFF
-        m_Message = m_Message2
-        ReBuildChecksum()
-        messages.Add(m_Message2)
+        messages.Add(m_Message)
         Return messages
     End Function
 

@@ -126,7 +126,7 @@ Public Class PecoDProtocol
     ''' </summary>
     Private Function ByteAdd(ByVal byte1 As Byte, ByVal byte2 As Byte) As Byte
         Dim result As Integer
-        result = byte1 + byte2
+        result = CInt(byte1) + byte2
         Return result Mod 256
     End Function
 

@@ -25,6 +25,8 @@ Public Class PtzProtocolTests
     Public Sub PelcoD()
         Assert.Equal({"FF 01 00 04 20 20 45", "FF 01 00 00 00 00 01", "FF 01 00 07 00 03 0B", "FF 01 00 03 00 03 07",
                       "FF 01 00 05 00 03 09"}, Run(New PecoDProtocol()))
+        ' The checksum wraps past 255: &HC8 + 2 + &H3F + &H3F = 328, sent as &H48.
+        Assert.Equal("FF C8 00 02 3F 3F 48", Hx(New PecoDProtocol().doPTZOperation(PTZActions.Pan_Tilt_Right, 200, 100)))
     End Sub
 
     <Fact>
@@ -106,8 +108,8 @@ Public Class PtzProtocolTests
 
     <Fact>
     Public Sub Samsung()
-        ' Checksum: low byte of &HFFFF - sum of bytes 1-7. A move is the direction frame then a frame without direction.
-        Assert.Equal({"A0 01 01 01 00 01 20 20 BB | A0 01 01 01 00 00 20 20 BC", "A0 01 01 01 00 00 00 00 FC",
+        ' Checksum: low byte of &HFFFF - sum of bytes 1-7. A move sends its direction frame twice.
+        Assert.Equal({"A0 01 01 01 00 01 20 20 BB | A0 01 01 01 00 01 20 20 BB", "A0 01 01 01 00 00 00 00 FC",
                       "A0 01 01 03 19 03 FF FF E0", "A0 01 01 03 50 03 FF FF A9", "A0 01 01 03 51 03 FF FF A8"}, Run(New SamsungProtocol()))
     End Sub
 

@@ -1,6 +1,7 @@
 // Stands in for CookComputing.XmlRpc (XML-RPC.NET), which is not to be had here: the attributes, enums,
 // proxy interface and fault exception that the Flex client (005) uses. Written from 005's call sites.
 using System;
+using System.Runtime.Serialization;
 
 namespace CookComputing.XmlRpc
 {
@@ -60,13 +61,27 @@ namespace CookComputing.XmlRpc
         string Url { get; set; }
     }
 
-    /// <summary>The server answered with an XML-RPC fault.</summary>
+    /// <summary>The server answered with an XML-RPC fault. Serializable, so that it crosses an interface proxy.</summary>
+    [Serializable]
     public class XmlRpcFaultException : Exception
     {
         public XmlRpcFaultException(int faultCode, string faultString) : base(faultString)
         {
             FaultCode = faultCode;
             FaultString = faultString;
+        }
+
+        protected XmlRpcFaultException(SerializationInfo info, StreamingContext context) : base(info, context)
+        {
+            FaultCode = info.GetInt32("FaultCode");
+            FaultString = info.GetString("FaultString");
+        }
+
+        public override void GetObjectData(SerializationInfo info, StreamingContext context)
+        {
+            base.GetObjectData(info, context);
+            info.AddValue("FaultCode", FaultCode);
+            info.AddValue("FaultString", FaultString);
         }
 
         public int FaultCode { get; private set; }

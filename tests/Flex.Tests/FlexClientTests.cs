@@ -165,6 +165,8 @@ namespace Flex.Tests
         {
             var fault = Assert.Throws<XmlRpcFaultException>(() => Svc<FlexV1_Hardware>().FindAllDoors("wrong", 1));
             Assert.Equal("Invalid apiKey", fault.FaultString);
+            fault = Assert.Throws<XmlRpcFaultException>(() => XmlRpcProxy.Create<IFlexPermissions>(url).CanInvoke("wrong"));
+            Assert.Equal(2, fault.FaultCode);
         }
 
         [Fact]

@@ -134,6 +134,15 @@ CREATE TABLE DigitalInCamera (DIID int NOT NULL, CameraID int NOT NULL, Duration
 GO
 CREATE TABLE CameraDigitalOut (CameraID int NOT NULL, DOID int NOT NULL, OutDuration int NOT NULL DEFAULT 0)
 GO
+-- TV outputs of a server (Server.LoadTVOUT): the cameras an output cycles, seconds a camera, output channel
+CREATE TABLE TVOUT (
+    TVOUTID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ServerID int NOT NULL,
+    CamNums varchar(255) NOT NULL DEFAULT '',
+    TickTime float NOT NULL DEFAULT 0,
+    CamMaxNum int NOT NULL DEFAULT 0
+)
+GO
 
 -- Locations (Location)
 CREATE PROCEDURE sp_Location_Get @LocationID int
@@ -192,6 +201,10 @@ CREATE PROCEDURE sp_Cameras_Get @ServerID int
 AS
 SELECT c.*, l.Location FROM CM_Cameras c LEFT JOIN Locations l ON l.LocationID = c.LocationID
 WHERE c.ServerID = @ServerID ORDER BY c.CameraNumber;
+GO
+CREATE PROCEDURE sp_TVOUT_Get @ServerID int
+AS
+SELECT * FROM TVOUT WHERE ServerID = @ServerID ORDER BY TVOUTID;
 GO
 
 -- Digital inputs and outputs (DigitaIn, DigitaOut, Camera.LoadDigitalOut)

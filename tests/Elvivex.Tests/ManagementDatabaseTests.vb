@@ -195,6 +195,24 @@ Public Class ManagementDatabaseTests
         Assert.Equal(0, Count("SELECT * FROM PTZ_Presets WHERE ServerID = " & cam.ServerID))
     End Sub
 
+    <Fact>
+    Public Sub ServerTVOutputsLoad()
+        Dim s As Server = NewServer()
+        For Each row As Object() In {New Object() {"1,2,3", 5.5, 1}, New Object() {"4", 10.0, 2}}
+            Using cmd As SqlCommand = DB.VISQLCommand()
+                cmd.CommandText = "INSERT INTO TVOUT (ServerID, CamNums, TickTime, CamMaxNum) VALUES (@ServerID, @CamNums, @TickTime, @CamMaxNum)"
+                cmd.Parameters.AddWithValue("@ServerID", s.ServerID)
+                cmd.Parameters.AddWithValue("@CamNums", row(0))
+                cmd.Parameters.AddWithValue("@TickTime", row(1))
+                cmd.Parameters.AddWithValue("@CamMaxNum", row(2))
+                cmd.ExecuteNonQuery()
+                cmd.Connection.Close()
+            End Using
+        Next
+        s.LoadTVOUT()
+        Assert.Equal({"1,2,3|5.5|1", "4|10|2"}, s.TVOUTList.Cast(Of TVOUTClass)().Select(Function(t) t.CamList & "|" & t.Frequency & "|" & t.ChannelNumber))
+    End Sub
+
     ' Not found: False and empty values. Database unreachable: the same, with the error in Ex.
     <Fact>
     Public Sub NothingFoundOrDatabaseUnreachable()

@@ -67,7 +67,7 @@ Namespace Global.Elvivex.UI
                 .Add("Image Size", Nothing, Sub(s, e) ShowControl(s, New ImageSize))
                 .Add("Views", Nothing, Sub(s, e) ShowControl(s, New Navigation_ViewSpecial))
                 .Add("Camera Properties", Nothing, Sub() ShowDialogOf(New CameraProperties))
-                .Add("Toolbar Configuration", Nothing, Sub() ShowDialogOf(New ToolBarConfiguration))
+                .Add("Toolbar Configuration", Nothing, Sub() Call New ToolBarConfiguration().Show(Me))
                 .Add("System Login", Nothing, Sub() Call New MonitorLoginInitialization().Show(Me))
                 .Add("Door State Action", Nothing, Sub() ShowDoorStateAction())
             End With
@@ -127,11 +127,11 @@ Namespace Global.Elvivex.UI
         End Function
 
         ''' <summary>
-        ''' Shows a control of the station in a window of its own, titled as the menu entry.
+        ''' Shows a control of the station in a window of its own, titled as the menu entry, that
+        ''' takes the control's size whenever it changes.
         ''' </summary>
         Private Sub ShowControl(sender As Object, ctl As Control)
-            Dim frm As New Form With {.Text = DirectCast(sender, ToolStripItem).Text, .Icon = Icon, .ClientSize = ctl.Size}
-            ctl.Dock = DockStyle.Fill
+            Dim frm As New Form With {.Text = DirectCast(sender, ToolStripItem).Text, .Icon = Icon, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
             frm.Controls.Add(ctl)
             frm.Show(Me)
         End Sub
@@ -176,6 +176,10 @@ Namespace Global.Elvivex.UI
             Dim lsi As LocalServerItem = SelectedServer()
             If lsi Is Nothing Then
                 MessageBoxVI.ShowIt("Add a server first.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return
+            End If
+            If lsi.DoorItems.Count = 0 Then
+                MessageBoxVI.ShowIt(lsi.Name & " knows no doors.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return
             End If
             Using dlg As New ActionSetDoorState

@@ -29,7 +29,8 @@ namespace Elvivex.UI
         public ArrayList LayoutArray = new ArrayList();
         public List<DoorItem> DoorItems = new List<DoorItem>();
         /// <summary>
-        /// Set when the server's cameras changed; the tree reloads them on its next pass.
+        /// Set for a new tree node and when the server is reached; the tree reloads the server's
+        /// cameras on its next pass.
         /// </summary>
         public bool NeedsUpdate;
 

@@ -1,5 +1,6 @@
 using System;
 using System.Collections;
+using System.Data.SqlClient;
 using System.Drawing;
 using System.Windows.Forms;
 using ElviVex.Management;
@@ -38,12 +39,13 @@ namespace Elvivex.UI
         {
             LSI = lsi;
             Tag = "IPSERVER_NODE";
-            ForeColor = SystemColors.GrayText;
+            ForeColor = lsi.Status == LocalServerItem.ConnectionStatus.Connected ? SystemColors.WindowText : SystemColors.GrayText;
         }
 
         /// <summary>
-        /// Asks the server for its status; on reaching it again also reads its version. True when
-        /// the connection status changed.
+        /// Asks the server for its status; on reaching it again also reads its version and, from the
+        /// database (its IP_Servers row of the same address and command port), its ServerID, and
+        /// marks its cameras for reloading. True when the connection status changed.
         /// </summary>
         public bool UpdateStatus()
         {
@@ -57,6 +59,15 @@ namespace Elvivex.UI
                 String strVersion = null;
                 VI.SendReceiveRemoteRequest(LSI.Server.IPAddress, rh, ref strVersion, LSI.Server.CommandPort);
                 if (strVersion != null) LSI.Server.Version = strVersion;
+                using (SqlCommand cmd = DB.VISQLCommand())
+                    if (cmd.Connection != null) using (cmd.Connection)
+                    {
+                        cmd.CommandText = "SELECT ServerID FROM IP_Servers WHERE IPAddress = @IPAddress AND CommandPort = @CommandPort";
+                        cmd.Parameters.AddWithValue("@IPAddress", LSI.Server.IPAddress);
+                        cmd.Parameters.AddWithValue("@CommandPort", LSI.Server.CommandPort);
+                        LSI.Server.ServerID = Convert.ToInt32(cmd.ExecuteScalar());
+                        LSI.NeedsUpdate = true;
+                    }
             }
             ForeColor = LSI.Status == LocalServerItem.ConnectionStatus.Connected ? SystemColors.WindowText : SystemColors.GrayText;
             return true;
@@ -65,8 +76,12 @@ namespace Elvivex.UI
 
     public class MonitorServerItem : ServerItem
     {
+        /// <summary>
+        /// The tree's next pass lists the server's cameras, also for a node rebuilt after setup.
+        /// </summary>
         public MonitorServerItem(ref LocalServerItem lsi) : base(ref lsi)
         {
+            lsi.NeedsUpdate = true;
         }
 
         /// <summary>

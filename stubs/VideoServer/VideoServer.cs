@@ -2,7 +2,7 @@
 // one serialized request per connection (ElviVex.Management.RequestHeader, or Elvivex.LIB's
 // RequestHeaderObj, written by ClassToStream) and answers the way the caller reads the answer:
 //   Ptz_Operation (1) and other codes - status byte 1 (VI.StartClient reads it);
-//   ServerVersion (160)               - a serialized string (VI.SendReceiveRemoteRequest);
+//   ServerVersion (160)               - a serialized string, Version (VI.SendReceiveRemoteRequest);
 //   FileDownload (150)                - 8-byte length, then the file's bytes from the folder given;
 //   Health_Monitor (6)                - a serialized HealthMonitorStatus: MaxCameras, and as available
 //                                       those not yet saved (Elvivex.UI CommandChannelCommands.GetServerStatus);
@@ -11,7 +11,8 @@
 // Each request it keeps is one line in Received and on its output, e.g.
 //   ptz camera=5 action=cmdPanLeft speed=40
 //   event CameraSwitch iData1=1 iData2=5 iData3=0 strData1=op user=Administrator
-// Run: mono VideoServer.exe <port, 0 for any free one> [files folder]; it prints "port <n>" first.
+// Run: mono VideoServer.exe <port, 0 for any free one> [files folder] [version, 1.0.0.0 by default];
+// it prints "port <n>" first.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -26,7 +27,7 @@ namespace VideoServer
 {
     public class VideoServer
     {
-        public const string Version = "1.0.0.0";
+        public static string Version = "1.0.0.0";
         public readonly List<string> Received = new List<string>();
         public int MaxCameras = 16;
         public string SerialNumber = "VS-STANDIN-1";
@@ -139,6 +140,7 @@ namespace VideoServer
         {
             VideoServer s = new VideoServer(int.Parse(args[0]), args.Length > 1 ? args[1] : ".");
             s.Log = Console.Out;
+            if (args.Length > 2) Version = args[2];
             s.Start();
             Console.WriteLine("port " + s.Port);
             Thread.Sleep(Timeout.Infinite);

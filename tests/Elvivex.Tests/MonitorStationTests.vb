@@ -19,6 +19,28 @@ Public Class MonitorStationTests
     End Function
 
     ''' <summary>
+    ''' Clicks an entry of the station's Screens menu; the job gets the modal window it opens
+    ''' and closes it. A form an earlier test disposed may still be sent a paint in that window's
+    ''' loop; Mono would answer its ObjectDisposedException by closing every window.
+    ''' </summary>
+    Friend Shared Function ClickScreen(ms As MonitorStationEx, entry As String, job As Action(Of Form)) As Form
+        Dim frm As Form = Nothing
+        Dim stale As Threading.ThreadExceptionEventHandler = Sub(o, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        AddHandler Application.ThreadException, stale
+        Using tmr As New Timer With {.Interval = 300}
+            AddHandler tmr.Tick, Sub()
+                                     tmr.Stop()
+                                     frm = Application.OpenForms(Application.OpenForms.Count - 1)
+                                     job(frm)
+                                 End Sub
+            tmr.Start()
+            DirectCast(ms.MainMenuStrip.Items(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = entry).PerformClick()
+        End Using
+        RemoveHandler Application.ThreadException, stale
+        Return frm
+    End Function
+
+    ''' <summary>
     ''' Runs a job with the station's settings under a test key, then puts the key back.
     ''' </summary>
     Private Shared Sub WithSettings(job As Action)
@@ -68,6 +90,41 @@ Public Class MonitorStationTests
                              dlg.Show()
                              Find(Of Button)(dlg, "btnOK").PerformClick()
                              Assert.False(dlg.Visible)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServerConnectedBeforeSetupOkStaysConnectedInTheTree()
+        Dim video As VideoServer.VideoServer = New VideoServer.VideoServer(0, Nothing).Start()
+        Try
+            WithSettings(Sub()
+                             Dim aryLsi As New ArrayList From {Server("Lobby", video)}
+                             Dim tv As New TreeView
+                             Dim tn As New MonitorServersTreeNode(aryLsi)
+                             tv.Nodes.Add(tn)
+                             tn.MonitorUpdateStatus()
+                             Using dlg As New ServerSetupSingleForm(tv, aryLsi)
+                                 dlg.SetMode(ServerSetupSingleForm.ServerSetupMode.SetupServers)
+                                 dlg.Show()
+                                 Find(Of Button)(dlg, "btnAdd").PerformClick()
+                                 Find(Of Button)(dlg, "btnOK").PerformClick()
+                             End Using
+                             Assert.Equal(SystemColors.WindowText, tn.Nodes(0).ForeColor)
+                         End Sub)
+        Finally
+            video.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DoorStateActionSaysTheServerKnowsNoDoors()
+        WithSettings(Sub()
+                         VIConfig.VISetConfigureValue("LocalServers", "Lobby;127.0.0.1;11111")
+                         Using ms As New MonitorStationEx
+                             Dim frm As Form = ClickScreen(ms, "Door State Action", Sub(f) f.Close())
+                             ' Mono's message box keeps its text in msgbox_text.
+                             Assert.Equal("Lobby knows no doors.", frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm))
                          End Using
                      End Sub)
     End Sub
@@ -247,6 +304,58 @@ Public Class MonitorStationTests
             Find(Of Button)(tb, "btnClose").PerformClick()
             Assert.True(frm.IsDisposed)
         End Using
+    End Sub
+
+End Class
+
+' The station against the SQL Server stand-in: its settings, the connection string among them, under
+' the test class's own key.
+<Collection("Registry")>
+Public Class MonitorStationDatabaseTests
+    Inherits DatabaseTestsBase
+
+    Public Sub New(ByVal server As SqlServerFixture)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TreeListsTheDatabaseCamerasOfAServerAndChangesTheirRecordType()
+        Dim video As VideoServer.VideoServer = New VideoServer.VideoServer(0, Nothing).Start()
+        Dim other As VideoServer.VideoServer = New VideoServer.VideoServer(0, Nothing).Start()
+        Try
+            Dim s As New ElviVex.Management.IPServer With {.IPAddress = "127.0.0.1"}
+            s.CreateNew()
+            s.CommandPort = video.Port
+            s.AutoUpdate()
+            Dim cam As ElviVex.Management.IPCamera = Nothing
+            For Each strName As String In {"Gate", "Yard"}
+                cam = New ElviVex.Management.IPCamera With {.CameraName = strName, .IPServerID = s.ServerID}
+                cam.AutoUpdate()
+                cam.UpdateBelongsServer()
+            Next
+            VIConfig.SetConfigMode(VIConfig.ConfigSource.Registry, ElviVex.Management.Reg.VI_REG_KEY, "")
+            VIConfig.VISetConfigureValue("LocalServers", "NVR;127.0.0.1;" & video.Port & "|Other;127.0.0.1;" & other.Port)
+            Using ms As New MonitorStationEx
+                Dim tv As TreeView = ms.Controls.OfType(Of TreeView)().Single()
+                Dim tn As MonitorServersTreeNode = DirectCast(tv.Nodes(0), MonitorServersTreeNode)
+                tn.MonitorUpdateStatus()
+                tn.MonitorUpdateStatus()
+                Assert.Equal({"Gate", "Yard"}, tn.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                Assert.Empty(tn.Nodes(1).Nodes)
+                tv.SelectedNode = tn.Nodes(0).Nodes(1)
+                MonitorStationTests.ClickScreen(ms, "Change Record Type", Sub(dlg)
+                                                                             DirectCast(dlg.Controls.Find("rdoMotion", True)(0), RadioButton).Checked = True
+                                                                             DirectCast(dlg.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                                                                         End Sub)
+            End Using
+            Threading.Thread.Sleep(500)
+            SyncLock video.Cameras
+                Assert.Equal(CObj(VITypes.RecordingType.MotionOnly), video.Cameras(cam.CameraID))
+            End SyncLock
+        Finally
+            video.Stop()
+            other.Stop()
+        End Try
     End Sub
 
 End Class

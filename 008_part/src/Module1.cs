@@ -1150,7 +1150,7 @@ internal static partial class Module1
 	{
 		int result;
 
-		if (*(int*)((byte*)wfParams + 4) != 0)
+		if (*(int*)((byte*)wfParams + 4) != 0 && *(int*)((byte*)wfParams + 8) != 0)
 		{
 			*(int*)((byte*)wfParams + 4) = 0;
 			int num = 48;

@@ -122,8 +122,7 @@ Public Class Layout
     End Function
 
     Public Function Delete(Optional ByVal LayoutID As Object = 0) As Object
-        Dim f As Object = False
-        Return f
+        Return False
     End Function
 
     Public Function Add(ByVal UserID As Integer, ByVal ServerID As Integer, ByVal LayoutName As String, Optional ByVal IsDefault As Boolean = False) As Boolean

@@ -52,8 +52,7 @@ Public Class MotionSetting
     End Property
     Public Property SampleInterval() As Short
         Get
-            Dim gg As Short = m_SampleInterval
-            Return gg
+            Return m_SampleInterval
         End Get
         Set(ByVal Value As Short)
 
@@ -63,8 +62,7 @@ Public Class MotionSetting
     End Property
     Public Property PercentImageArea() As Short
         Get
-            Dim gg As Short = m_PercentImageArea
-            Return gg
+            Return m_PercentImageArea
         End Get
         Set(ByVal Value As Short)
 
@@ -74,8 +72,7 @@ Public Class MotionSetting
     End Property
     Public Property Sensitivity() As Short
         Get
-            Dim gg As Short = m_Sensitivity
-            Return gg
+            Return m_Sensitivity
         End Get
         Set(ByVal Value As Short)
 

@@ -2661,8 +2661,7 @@ Public Class ImageManagement
     ''' Always the same embedded image, whatever the theme or accent color.
     ''' </summary>
     Public Shared Function GetSplashScreen() As Image
-        Dim tmp As Image = My.Resources.SplashV6_2
-        Return tmp
+        Return My.Resources.SplashV6_2
     End Function
 
     ''' <summary>

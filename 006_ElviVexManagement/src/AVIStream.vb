@@ -110,7 +110,7 @@ Public Class AVIStream
         Dim s As Socket = Nothing
 
         requestHead.FileName = m_RemoteFN
-        requestHead.CommandCode = 150
+        requestHead.CommandCode = CommandCodes.FileDownload
 
         m_DoIt = True
         m_HaveError = False

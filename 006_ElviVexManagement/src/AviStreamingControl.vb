@@ -174,7 +174,7 @@ Public Class FastVideoClip
         Try
             Do While m_DoIT And q < m_StopFrame
                 Dim lRequest As New RequestHeader
-                lRequest.CommandCode = 280
+                lRequest.CommandCode = CommandCodes.AVIStreaming
                 lRequest.FileName = m_CurrentAVIFile.FullPath
                 lRequest.SessionID = m_UID
                 ' The flag is 1 on the first request only, then 0.

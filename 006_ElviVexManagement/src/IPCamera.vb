@@ -846,13 +846,11 @@ Public Class IPCamera : Inherits Camera
         m_URLPattern = String.Empty
         m_HTTPPort = 80
         m_FTPPort = 21
-        m_HTTPPort = 80
-        m_FTPPort = 21
         m_CameraNumber = 0
-        m_RecordType = 2
+        m_RecordType = ElviVex.Management.IPRecordType.RECORDALWAYS
         m_FrameRate = 1
         m_Active = True
-        m_Sensitivity = 10 ' Default Value
+        m_Sensitivity = VI.SENSITIVITYDEFAULT
         m_PercentImageArea = 0
         m_SampleInterval = 200 ' ms
         m_SquareSize = 2

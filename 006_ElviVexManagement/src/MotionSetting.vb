@@ -6,12 +6,12 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class MotionSetting
     Private m_CameraID As Integer
-    Private m_PercentImageArea As Short = 3
-    Private m_Sensitivity As Short = 10
-    Private m_SampleInterval As Short = 150
-    Private m_SquareSize As Short = 10
+    Private m_PercentImageArea As Short = VI.AREADEFAULT
+    Private m_Sensitivity As Short = VI.SENSITIVITYDEFAULT
+    Private m_SampleInterval As Short = VI.SAMPLEINTERVALDEFAULT
+    Private m_SquareSize As Short = VI.SQUARESIZE
     Private m_strName As String = String.Empty
-    Private m_DisplayMotion As Boolean = False
+    Private m_DisplayMotion As Boolean = VI.DISPLAYMOTION
     ''' <summary>
     ''' DisplayMotionLabel is neither read from nor written to the database in this class.
     ''' </summary>

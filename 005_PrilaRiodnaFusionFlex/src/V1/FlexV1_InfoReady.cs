@@ -60,8 +60,8 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		public virtual DNATraceHistory[] EndCredentialTraceHistory(IAsyncResult asyncResult) 
 		{
 			// The generic type given to EndInvoke must match the blocking form's return type, or
-			// the reply is converted to the wrong type. The outer cast repeats that type.
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			// the reply is converted to the wrong type.
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -98,7 +98,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		{
 			// The reply must be an XML-RPC int. A reply of any other type fails in the conversion,
 			// not with a zero count.
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -137,7 +137,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndDoorTraceHistory(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -171,7 +171,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndDoorTraceHistoryCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -212,7 +212,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndHardwareTraceHistory(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -248,7 +248,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndHardwareTraceHistoryCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -277,7 +277,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNAHasAccessTo[] EndHasAccessToByCredential(IAsyncResult asyncResult) 
 		{
-			return (DNAHasAccessTo[])base.EndInvoke<DNAHasAccessTo[]>(asyncResult);
+			return base.EndInvoke<DNAHasAccessTo[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -304,7 +304,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndHasAccessToByCredentialCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -331,7 +331,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNAHasAccessTo[] EndHasAccessToByPersonnel(IAsyncResult asyncResult) 
 		{
-			return (DNAHasAccessTo[])base.EndInvoke<DNAHasAccessTo[]>(asyncResult);
+			return base.EndInvoke<DNAHasAccessTo[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -354,7 +354,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndHasAccessToByPersonnelCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -381,7 +381,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNALastUsed[] EndLastUsed(IAsyncResult asyncResult) 
 		{
-			return (DNALastUsed[])base.EndInvoke<DNALastUsed[]>(asyncResult);
+			return base.EndInvoke<DNALastUsed[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -404,7 +404,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndLastUsedCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -437,7 +437,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndLegacyCredentialTraceHistory(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -468,7 +468,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndLegacyCredentialTraceHistoryCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -507,7 +507,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNANonUse[] EndNonUse(IAsyncResult asyncResult) 
 		{
-			return (DNANonUse[])base.EndInvoke<DNANonUse[]>(asyncResult);
+			return base.EndInvoke<DNANonUse[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -541,7 +541,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndNonUseCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -574,7 +574,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndPersonnelTraceHistory(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -604,7 +604,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndPersonnelTraceHistoryCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -639,7 +639,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndTraceHistoryByDoor(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -671,7 +671,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual DNATraceHistory[] EndTraceHistoryByUserID(IAsyncResult asyncResult) 
 		{
-			return (DNATraceHistory[])base.EndInvoke<DNATraceHistory[]>(asyncResult);
+			return base.EndInvoke<DNATraceHistory[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -700,7 +700,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual WhoDoesNotHaveAccessToDoor[] EndWhoDoesNotHaveAccessToDoor(IAsyncResult asyncResult) 
 		{
-			return (WhoDoesNotHaveAccessToDoor[])base.EndInvoke<WhoDoesNotHaveAccessToDoor[]>(asyncResult);
+			return base.EndInvoke<WhoDoesNotHaveAccessToDoor[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -727,7 +727,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndWhoDoesNotHaveAccessToDoorCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		/// <summary>
@@ -757,7 +757,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual WhoHasAccessToDoor[] EndWhoHasAccessToDoor(IAsyncResult asyncResult) 
 		{
-			return (WhoHasAccessToDoor[])base.EndInvoke<WhoHasAccessToDoor[]>(asyncResult);
+			return base.EndInvoke<WhoHasAccessToDoor[]>(asyncResult);
 		}
 		
 		/// <summary>
@@ -783,7 +783,7 @@ namespace PrilaRio.dnaFusion.Flex.V1
 		
 		public virtual Int32 EndWhoHasAccessToDoorCount(IAsyncResult asyncResult) 
 		{
-			return (int)base.EndInvoke<int>(asyncResult);
+			return base.EndInvoke<int>(asyncResult);
 		}
 		
 		#endregion Property/Method Definitions

@@ -17,11 +17,11 @@ Public Class CustomLayoutCycle
     End Sub
     Private Sub CustomLayoutCycle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.OEMManagement.viewer
-        btnDown.Image = ImageManagement.GetImage(100)
-        btnUp.Image = ImageManagement.GetImage(103)
-        btnRemove.Image = ImageManagement.GetImage(101)
-        btnAdd.Image = ImageManagement.GetImage(102)
-        btnAddCustom.Image = ImageManagement.GetImage(102)
+        btnDown.Image = ImageManagement.GetImage(ImageManagement.GeneralImageList.ArrowDown_Control)
+        btnUp.Image = ImageManagement.GetImage(ImageManagement.GeneralImageList.ArrowUP_Control)
+        btnRemove.Image = ImageManagement.GetImage(ImageManagement.GeneralImageList.ArrowLeft_Control)
+        btnAdd.Image = ImageManagement.GetImage(ImageManagement.GeneralImageList.ArrowRight_Control)
+        btnAddCustom.Image = ImageManagement.GetImage(ImageManagement.GeneralImageList.ArrowRight_Control)
 
         LoadStandard()
         LoadCustom()

@@ -25,13 +25,13 @@ Public Class MonitorStationInitialization
         OEMControl.glbOEMControl.Load(OEMProductType.None, "")
         Me.Icon = My.Resources.OEMManagement.viewer
         If Not IsOEM() Then
-            picCompany.BackgroundImage = Elvivex.RES.ImageManagement.GetImage(309)
+            picCompany.BackgroundImage = Elvivex.RES.ImageManagement.GetImage(Elvivex.RES.ImageManagement.GeneralImageList.ElviVexLogo)
 
         End If
         ' Non-OEM en-US installs replace the product label, logo and title with one stretched
         ' background image.
         If Not IsOEM() AndAlso Thread.CurrentThread.CurrentUICulture.Name = "en-US" Then
-            pnlMain.BackgroundImage = Elvivex.RES.ImageManagement.GetImage(104)
+            pnlMain.BackgroundImage = Elvivex.RES.ImageManagement.GetImage(Elvivex.RES.ImageManagement.GeneralImageList.Backsplash)
             pnlMain.BackgroundImageLayout = ImageLayout.Stretch
             lblProduct.Visible = False
             picCompany.Visible = False

@@ -8,7 +8,7 @@ Public Class NetworkDecoderControl
     Dim m_tt As ToolTip
     Private Sub NetworkDecoderControl_Load(sender As Object, e As EventArgs) Handles Me.Load
         m_tt = New ToolTip
-        Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(141)
+        Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(Elvivex.RES.ImageManagement.GeneralImageList.Control_Down)
     End Sub
 
     ''' <summary>
@@ -17,15 +17,15 @@ Public Class NetworkDecoderControl
     Private Sub picMaxMin_Click(sender As Object, e As EventArgs) Handles picMaxMin.Click, lblTitle.Click, pnlTitle.Click
         ' Only a height of exactly MIN_HEIGHT counts as collapsed; any other, such as 122 or one
         ' set by layout, collapses.
-        If CInt(Me.Height) = MIN_HEIGHT Then
+        If Me.Height = MIN_HEIGHT Then
             m_tt.SetToolTip(Me.picMaxMin, My.Resources.Minimize)
             Me.Height = REG_HEIGHT
-            Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(141)
+            Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(Elvivex.RES.ImageManagement.GeneralImageList.Control_Down)
             Me.tmrUpdateCamera.Start()
         Else
             m_tt.SetToolTip(Me.picMaxMin, My.Resources.Maximize)
             Me.Height = MIN_HEIGHT
-            Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(147)
+            Me.picMaxMin.Image = Elvivex.RES.ImageManagement.GetImage(Elvivex.RES.ImageManagement.GeneralImageList.Control_Up)
             Me.tmrUpdateCamera.Stop()
         End If
     End Sub

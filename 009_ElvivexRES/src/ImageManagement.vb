@@ -1102,11 +1102,8 @@ Public Class ImageManagement
         Dim tmp As Integer = 0
         ' Trimming first lets the padded names from GetActionImgNames match these cases. For
         ' example, "1 Camera Layout " arrives with a trailing space.
-        Dim strAction = strIn.Trim
-        Select Case strAction
-            ' The literal 0 here is the value of imgIndex.Layout1. If imgIndex were
-            ' renumbered, this case would no longer follow it.
-            Case "1 Camera Layout" : tmp = 0
+        Select Case strIn.Trim
+            Case "1 Camera Layout" : tmp = imgIndex.Layout1
             Case "2 Camera Layout" : tmp = imgIndex.Layout2
             Case "4 Camera Layout" : tmp = imgIndex.Layout4
             Case "6 Camera Layout" : tmp = imgIndex.Layout6

@@ -9,8 +9,7 @@ Partial Public Class EventSearch
         ' type list with no change here.
         Dim enumList = New List(Of VideoFilesLogType)
         For Each m In [Enum].GetValues(GetType(VideoFilesLogType))
-            Dim enumValue = CType(m, VideoFilesLogType)
-            enumList.Add(enumValue)
+            enumList.Add(CType(m, VideoFilesLogType))
         Next
         ' The starting selection is set before the list is bound, so VideoLost is shown until
         ' the user picks another type.

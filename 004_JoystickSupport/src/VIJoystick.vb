@@ -134,8 +134,7 @@ Public Class VIJoystick
     Public ReadOnly Property NumberOfAxes() As Integer
         Get
             ' Calculate the total number of axes, absolute and relative.
-            Dim allAbsoluteAxis As DeviceObjectCollection = Me.m_joystick.GetObjects(DeviceObjectTypeFlags.Axis)
-            Return allAbsoluteAxis.Count
+            Return Me.m_joystick.GetObjects(DeviceObjectTypeFlags.Axis).Count
         End Get
     End Property
 
@@ -144,9 +143,7 @@ Public Class VIJoystick
     ''' </summary>
     Public ReadOnly Property NumberOfButtons() As Integer
         Get
-            Dim buttons As DeviceObjectCollection = _
-                Me.m_joystick.GetObjects(DeviceObjectTypeFlags.Button)
-            Return buttons.Count
+            Return Me.m_joystick.GetObjects(DeviceObjectTypeFlags.Button).Count
         End Get
     End Property
 

@@ -83,8 +83,7 @@ Public Class VIJoystickManager
             If (di.InstanceGuid = guidIn) Then
                 ' Each match builds a new VIJoystick, which opens its own Device, so it is a
                 ' different object from the one GetAllAttachedJoysticks returned.
-                Dim joy As New VIJoystick(di)
-                Return joy
+                Return New VIJoystick(di)
             End If
         Next
 

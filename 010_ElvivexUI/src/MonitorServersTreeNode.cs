@@ -13,18 +13,15 @@ namespace Elvivex.UI {
             // With no supplied list, fall back to the saved servers; otherwise build one node per
             // supplied item.
             if (m_aryLsi == null) {
-                System.Collections.ArrayList aryLocalServerItems = LocalServerItem.GetLocalServerItems();
                 //Load the server list
-                foreach (LocalServerItem lsiItem in aryLocalServerItems) {
+                foreach (LocalServerItem lsiItem in LocalServerItem.GetLocalServerItems()) {
                     LocalServerItem tempLsi = lsiItem;
-                    TreeNode tnTemp = new MonitorServerItem(ref tempLsi);
-                    Nodes.Add(tnTemp);
+                    Nodes.Add(new MonitorServerItem(ref tempLsi));
                 }
             } else {
                 foreach (LocalServerItem lsiItem in m_aryLsi) {
                     LocalServerItem tempLSI = lsiItem;
-                    TreeNode tn = new MonitorServerItem(ref tempLSI);
-                    Nodes.Add(tn);
+                    Nodes.Add(new MonitorServerItem(ref tempLSI));
                 }
             }
         }

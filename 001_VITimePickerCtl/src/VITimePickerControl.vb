@@ -147,51 +147,51 @@ Public Class VITimePickerControl
     End Function
     Private Sub VITimeCell_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim vi As VITimeCell
-        Dim vi2 As VITimeCell = DirectCast(sender, VITimeCell)
+        Dim hoveredCell As VITimeCell = DirectCast(sender, VITimeCell)
         If e.Button = Windows.Forms.MouseButtons.Left Or e.Button = Windows.Forms.MouseButtons.Middle Then
             ' While a button is held, the cell where the drag began keeps receiving MouseMove. So
             ' e is mapped to control coordinates to find the cell under the pointer. Outside every
             ' cell, the move is ignored.
-            vi2 = Me.GetTimeCell(vi2.Left + e.X, vi2.Top + e.Y)
-            If vi2 Is Nothing Then Return
+            hoveredCell = Me.GetTimeCell(hoveredCell.Left + e.X, hoveredCell.Top + e.Y)
+            If hoveredCell Is Nothing Then Return
         End If
 
 
 
-        Dim a As Boolean = False
+        Dim cellChanged As Boolean = False
         If m_CurrentVITimeCell Is Nothing Then
             ' Red marks the hovered cell and hides its selection color until the pointer moves off
             ' it.
-            vi2.BackColor = Color.Red
+            hoveredCell.BackColor = Color.Red
         Else
 
-            If Not m_CurrentVITimeCell.CellIndex = vi2.CellIndex Then
+            If Not m_CurrentVITimeCell.CellIndex = hoveredCell.CellIndex Then
                 m_CurrentVITimeCell.SetOriginalColor(m_ColorSelected, m_ColorBackGround)
-                vi2.BackColor = Color.Red
-                a = True
+                hoveredCell.BackColor = Color.Red
+                cellChanged = True
             End If
         End If
         If (e.Button = Windows.Forms.MouseButtons.Left) Or (e.Button = Windows.Forms.MouseButtons.Middle) Then
             If m_StartSelectedVITimeCell Is Nothing Then
-                m_StartSelectedVITimeCell = vi2
+                m_StartSelectedVITimeCell = hoveredCell
                 m_StartSelectedVITimeCell.IsSelected = True
             Else
-                If a Then
+                If cellChanged Then
                     Dim i As Integer
                     For i = 0 To m_TimeCellList.Count - 1
                         vi = DirectCast(m_TimeCellList.Item(i), VITimeCell)
                         ' IsBetween accepts either order, so dragging upward selects the same
                         ' slots as dragging downward.
-                        vi.IsSelected = IsBetween(m_StartSelectedVITimeCell.CellIndex, vi2.CellIndex, i)
+                        vi.IsSelected = IsBetween(m_StartSelectedVITimeCell.CellIndex, hoveredCell.CellIndex, i)
                         ' Skips the hovered cell so it keeps its red highlight.
-                        If Not vi.CellIndex = vi2.CellIndex Then
+                        If Not vi.CellIndex = hoveredCell.CellIndex Then
                             vi.SetOriginalColor(m_ColorSelected, m_ColorBackGround)
                         End If
                     Next
                     ' Raises the event only when the start or end actually changes.
-                    If Not m_StartIndex = m_StartSelectedVITimeCell.CellIndex OrElse Not m_EndIndex = vi2.CellIndex Then
+                    If Not m_StartIndex = m_StartSelectedVITimeCell.CellIndex OrElse Not m_EndIndex = hoveredCell.CellIndex Then
                         m_StartIndex = m_StartSelectedVITimeCell.CellIndex
-                        m_EndIndex = vi2.CellIndex
+                        m_EndIndex = hoveredCell.CellIndex
                         ' The range is sent in MouseEventArgs: X is the start in seconds and Y is
                         ' the end in seconds. When the drag goes upward, X is greater than Y.
                         RaiseEvent MyValueChanged(Me, New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.None, 0, StartEndSeconds(m_StartIndex, True), StartEndSeconds(m_EndIndex, False), 0))
@@ -204,7 +204,7 @@ Public Class VITimePickerControl
             m_StartSelectedVITimeCell = Nothing
 
         End If
-        m_CurrentVITimeCell = vi2
+        m_CurrentVITimeCell = hoveredCell
 
     End Sub
     Private Function StartEndSeconds(ByVal index As Integer, ByVal startFlag As Boolean) As Integer
@@ -216,8 +216,8 @@ Public Class VITimePickerControl
         ' Nothing is drawn until Load has created all 48 cells.
         If m_TimeCellList.Count <> 48 Then Return
         Try
-            Dim a As New SolidBrush(Color.Black)
-            Dim p As New Pen(a, 1)
+            Dim blackBrush As New SolidBrush(Color.Black)
+            Dim p As New Pen(blackBrush, 1)
             Dim font As New Font("Arial", 7, FontStyle.Bold)
             Dim startX As Integer = 15
             Dim vi As VITimeCell
@@ -234,9 +234,9 @@ Public Class VITimePickerControl
                 ' A label every 8 cells marks every 4 hours (0, 4, ... 20). Cell 47 adds 24 at the
                 ' bottom edge. Labels are centred on their line.
                 If vi.CellIndex Mod 8 = 0 Then
-                    lg.DrawString(vi.CellIndex / 2, font, a, 1, vi.Y - font.Height / 2 - 1)
+                    lg.DrawString(vi.CellIndex / 2, font, blackBrush, 1, vi.Y - font.Height / 2 - 1)
                 ElseIf vi.CellIndex = 47 Then
-                    lg.DrawString(24, font, a, 1, vi.Y + vi.Height - font.Height / 2 - 1)
+                    lg.DrawString(24, font, blackBrush, 1, vi.Y + vi.Height - font.Height / 2 - 1)
                 End If
                 If vi.CellIndex = 0 Then lastRight = vi.Y
                 ' Every even cell starts an hour, so a line is drawn above it. Cell 47 closes the

@@ -79,32 +79,32 @@ Public Class ClickPanel
     ''' DoubleUnit is 200 by 206 (2 * 100 + 0 + 6), and HalfUnit is 200 by 48 (100 \ 2 - 2).
     ''' </summary>
     Private Sub SetSize()
-        Dim Height As Integer
-        Dim Width As Integer
+        Dim panelHeight As Integer
+        Dim panelWidth As Integer
         Select Case m_Size
             Case SizeOptions.SingleUnit
-                Height = m_UnitHeight
-                Width = m_UnitWidth
+                panelHeight = m_UnitHeight
+                panelWidth = m_UnitWidth
             Case SizeOptions.DoubleUnit
-                Width = m_UnitWidth
-                Height = (2 * m_UnitHeight + m_BorderSize + 6)
+                panelWidth = m_UnitWidth
+                panelHeight = (2 * m_UnitHeight + m_BorderSize + 6)
             Case SizeOptions.HalfUnit
-                Width = m_UnitWidth
-                Height = m_UnitHeight \ 2 - 2
+                panelWidth = m_UnitWidth
+                panelHeight = m_UnitHeight \ 2 - 2
                 ' Only HalfUnit moves the title. The other sizes never set lblTitle.Top, so it
                 ' stays at 13 after leaving HalfUnit.
                 lblTitle.Top = LABEL_SMALL_Y
             Case Else ''SingleUnit
-                Height = m_UnitHeight
-                Width = m_UnitWidth
+                panelHeight = m_UnitHeight
+                panelWidth = m_UnitWidth
         End Select
         ' The outer control is 2 * m_BorderSize larger on each axis than pnlMain, which is
         ' inset by m_BorderSize. With border 0 the two sizes match.
-        Me.Height = Height + 2 * m_BorderSize
-        Me.Width = Width + 2 * m_BorderSize
-        pnlMain.Height = Height
+        Me.Height = panelHeight + 2 * m_BorderSize
+        Me.Width = panelWidth + 2 * m_BorderSize
+        pnlMain.Height = panelHeight
         pnlMain.Top = m_BorderSize
-        pnlMain.Width = Width
+        pnlMain.Width = panelWidth
         pnlMain.Left = m_BorderSize
 
     End Sub

@@ -8,10 +8,10 @@ Public Class UpgradeProduct
     ''' Returns True when a connected server reports a newer version than this client. Entries
     ''' without a Server are skipped.
     ''' </summary>
-    Public Shared Function NeedToUpgrade(ByRef m_aryLsi As ArrayList) As Boolean
+    Public Shared Function NeedToUpgrade(ByRef aryLsi As ArrayList) As Boolean
         Dim bNeedToUpgrade As Boolean = False
         Dim strCurrentVersion As String = System.Windows.Forms.Application.ProductVersion
-        For Each lsiT As LocalServerItem In m_aryLsi
+        For Each lsiT As LocalServerItem In aryLsi
             If Not lsiT.Server Is Nothing Then
                 Dim aryVersionCur = strCurrentVersion.Split("."c)
                 Dim aryVersionServer = lsiT.Server.Version.Split("."c)

@@ -35,7 +35,7 @@ Public Class CameraContainer
 
         Dim strSQL As String
         Dim DSCameraList As DataSet = Nothing
-        Dim datRowxc As DataRow
+        Dim datRow As DataRow
         Dim iCameraID As Integer
 
         strSQL = "SELECT CameraID FROM CAMERAS"
@@ -43,13 +43,13 @@ Public Class CameraContainer
         If Not DSCameraList Is Nothing Then
             If Not DSCameraList.Tables(0) Is Nothing Then
 
-                For Each datRowxc In DSCameraList.Tables(0).Rows
-                    iCameraID = CInt(datRowxc("CameraID"))
+                For Each datRow In DSCameraList.Tables(0).Rows
+                    iCameraID = CInt(datRow("CameraID"))
 
-                    Dim camsx As Elvivex.LIB.Camera = New Elvivex.LIB.Camera()
+                    Dim cam As Elvivex.LIB.Camera = New Elvivex.LIB.Camera()
 
-                    camsx.LoadData(iCameraID)
-                    m_Cameras.Add(camsx)
+                    cam.LoadData(iCameraID)
+                    m_Cameras.Add(cam)
                 Next
 
             End If
@@ -62,7 +62,7 @@ Public Class CameraContainer
 
         Dim strSQL As String
         Dim DSCameraList As DataSet = Nothing
-        Dim datRowxc As DataRow
+        Dim datRow As DataRow
         Dim iCameraID As Integer
 
         strSQL = "SELECT CameraID FROM CAMERAS WHERE ServerID = " & iServerID
@@ -70,13 +70,13 @@ Public Class CameraContainer
         If Not DSCameraList Is Nothing Then
             If Not DSCameraList.Tables(0) Is Nothing Then
 
-                For Each datRowxc In DSCameraList.Tables(0).Rows
-                    iCameraID = CInt(datRowxc("CameraID"))
+                For Each datRow In DSCameraList.Tables(0).Rows
+                    iCameraID = CInt(datRow("CameraID"))
 
-                    Dim camsx As Elvivex.LIB.Camera = New Elvivex.LIB.Camera()
+                    Dim cam As Elvivex.LIB.Camera = New Elvivex.LIB.Camera()
 
-                    camsx.LoadData(iCameraID)
-                    m_Cameras.Add(camsx)
+                    cam.LoadData(iCameraID)
+                    m_Cameras.Add(cam)
                 Next
 
             End If

@@ -152,7 +152,7 @@ Public Class JoystickMonitor
                     If Len(jdelta.ptzAction) > 0 Then
                         Dim rz As Integer = 0
                         Dim z As Integer = 0
-                        Dim y As Integer = 0
+                        Dim speed As Integer = 0
                         If jdelta.ptzAction.Contains("Zoom") Then
                             If m_Joystick.m_RZ > 0 Then
                                 ' Zoom speed is the percentage change from the stored value; with
@@ -164,16 +164,16 @@ Public Class JoystickMonitor
                                 z = Math.Abs((jdelta.z - m_Joystick.m_Z) / m_Joystick.m_Z * 100)
                             End If
 
-                            y = Convert.ToInt32(Math.Max(rz, z))
+                            speed = Math.Max(rz, z)
                         Else
                             ' Pan and tilt speed is the average of the x and y percentage changes;
                             ' 50% and 0% give 25.
                             rz = Math.Abs((jdelta.x - m_Joystick.m_X) / m_Joystick.m_X * 100)
                             z = Math.Abs((jdelta.y - m_Joystick.m_Y) / m_Joystick.m_Y * 100)
-                            y = Convert.ToInt32((rz + z) / 2)
+                            speed = Convert.ToInt32((rz + z) / 2)
                         End If
 
-                        m_CameraContainer.PTZCommand(jdelta.ptzAction, y)
+                        m_CameraContainer.PTZCommand(jdelta.ptzAction, speed)
                     End If
                 End If
             Next

@@ -290,9 +290,7 @@ Public Class Camera
     ''' </summary>
     Public Property Ex() As Exception
         Get
-            Dim e As Exception
-            e = m_Ex
-            Return e
+            Return m_Ex
         End Get
         Set(ByVal Value As Exception)
             m_Ex = Value
@@ -310,9 +308,7 @@ Public Class Camera
 
     Public Overridable Property CameraID() As Integer
         Get
-            Dim c As Integer
-            c = m_CameraID
-            Return c
+            Return m_CameraID
         End Get
         Set(ByVal Value As Integer)
             m_CameraID = Value
@@ -324,9 +320,7 @@ Public Class Camera
     ''' </summary>
     Public Overridable Property CameraNumber() As Integer
         Get
-            Dim c As Integer
-            c = m_CameraNumber
-            Return c
+            Return m_CameraNumber
         End Get
         Set(ByVal Value As Integer)
             m_CameraNumber = Value
@@ -339,9 +333,7 @@ Public Class Camera
     End Property
     Public Overridable Property Active() As Boolean
         Get
-            Dim c As Boolean
-            c = m_Active
-            Return c
+            Return m_Active
         End Get
         Set(ByVal Value As Boolean)
             m_Active = Value
@@ -350,9 +342,7 @@ Public Class Camera
 
     Public Property RecordTypeID() As Short
         Get
-            Dim c As Short
-            c = m_RecordTypeID
-            Return c
+            Return m_RecordTypeID
         End Get
         Set(ByVal Value As Short)
             m_RecordTypeID = Value
@@ -361,9 +351,7 @@ Public Class Camera
 
     Public Property Priority() As Short
         Get
-            Dim c As Short
-            c = m_Priority
-            Return c
+            Return m_Priority
         End Get
         Set(ByVal Value As Short)
             m_Priority = Value
@@ -372,9 +360,7 @@ Public Class Camera
 
     Public Property VideoStandardID() As Short
         Get
-            Dim c As Short
-            c = m_VideoStandardID
-            Return c
+            Return m_VideoStandardID
         End Get
         Set(ByVal Value As Short)
             m_VideoStandardID = Value
@@ -383,9 +369,7 @@ Public Class Camera
 
     Public Property Location() As Location
         Get
-            Dim c As Location
-            c = m_Location
-            Return c
+            Return m_Location
         End Get
         Set(ByVal Value As Location)
             m_Location = Value

@@ -160,9 +160,7 @@ Public Class TVOUTClass
     End Property
     Public Property CamList() As String
         Get
-            Dim p_ResultString As String
-            p_ResultString = m_CamList
-            Return (p_ResultString)
+            Return m_CamList
         End Get
         Set(ByVal Value As String)
             m_CamList = Value
@@ -170,9 +168,7 @@ Public Class TVOUTClass
     End Property
     Public Property Frequency() As Double
         Get
-            Dim p_ResultString As Double
-            p_ResultString = m_Frequency
-            Return (p_ResultString)
+            Return m_Frequency
         End Get
         Set(ByVal Value As Double)
             m_Frequency = Value

@@ -597,7 +597,6 @@ Public Class Server
         Dim bRetVal As Boolean = False
         If DB.VIExecuteSQL(sql, , m_ConnectionString) Then
             bRetVal = True
-            m_ServerID = m_ServerID
             m_ServerName = ServerName
             m_Active = Active
             m_Location.Load(LocationID)

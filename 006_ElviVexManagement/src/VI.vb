@@ -389,13 +389,10 @@ Public Class VI
 
 #Region "Net Validation"
     Public Shared Function rq(ByVal strReplace As String) As String
-        Dim strOutput As String
 
         'takes a string and changes single quotes to double single quotes for API
         'this is a SQL Server procedural substitution
-        strOutput = Replace(strReplace, "'", "''")
-
-        rq = strOutput
+        rq = Replace(strReplace, "'", "''")
 
     End Function
 
@@ -500,7 +497,6 @@ Public Class VI
             sender.Shutdown(SocketShutdown.Both)
 
             sender.Close()
-            sender.Close()
             If bReturn(0) = 1 Then Return True
 
         Catch ex As Exception
@@ -567,7 +563,6 @@ Public Class VI
             sender.Shutdown(SocketShutdown.Both)
 
             sender.Close()
-            sender.Close()
         Catch ex As Exception
 
         End Try
@@ -601,7 +596,6 @@ Public Class VI
             End While
             sender.Shutdown(SocketShutdown.Both)
 
-            sender.Close()
             sender.Close()
         Catch ex As Exception
 
@@ -1637,7 +1631,6 @@ Public Class VI
     End Function
     Public Shared Function GetDateFolderName(ByVal d As DateTime) As String
         Dim sD, sM, sY As String
-        Dim iReturn As String
         'alter the D and M numbers so we always get 2 chars
         sM = d.Month.ToString().Trim()
         sD = d.Day.ToString().Trim()
@@ -1645,9 +1638,7 @@ Public Class VI
 
         sM = IIf(sM.Length < 2, "0" & sM, sM)
         sD = IIf(sD.Length < 2, "0" & sD, sD)
-        sY = sY
-        iReturn = sM & "." & sD & "." & sY
-        Return iReturn
+        Return sM & "." & sD & "." & sY
     End Function
     Public Shared Function pnpoly(ByVal polygon() As Point, ByVal pt As Point) As Boolean
         ''' This is a very often used function and fast enough.

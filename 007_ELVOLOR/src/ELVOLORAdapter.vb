@@ -77,9 +77,7 @@ Public Class Vicon422Protocol
     ''' There is nothing to send, so this returns an empty list rather than Nothing.
     ''' </summary>
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.ClearPreset
-        Dim DataSet As New ArrayList()
-
-        Return DataSet
+        Return New ArrayList()
     End Function
 
     ''' <summary>
@@ -333,9 +331,7 @@ Public Class Vicon422Protocol
 
     Public Function CommandData3() As Byte
 
-        Dim data As Byte = &H0
-
-        Return data
+        Return 0
 
     End Function
 
@@ -400,8 +396,7 @@ Public Class Vicon422ProtocolExtend
     End Sub
 
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.ClearPreset
-        Dim DataSet As New ArrayList()
-        Return DataSet
+        Return New ArrayList()
     End Function
 
     Public Function doPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.doPTZOperation
@@ -638,9 +633,7 @@ Public Class Vicon422ProtocolExtend
 
     Public Function CommandData3() As Byte
 
-        Dim data As Byte = &H0
-
-        Return data
+        Return 0
 
     End Function
 
@@ -1081,11 +1074,9 @@ Public Class VCC50iProtocol
     ''' Nothing before iterating.
     ''' </summary>
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.ClearPreset
-        Dim DataSet As ArrayList
         ' Function doesn't supported by this VISCA Based Protocol
 
-        DataSet = Nothing
-        Return DataSet
+        Return Nothing
 
     End Function
 

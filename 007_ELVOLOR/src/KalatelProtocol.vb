@@ -27,10 +27,8 @@ Public Class KalatelProtocol
 
 #Region "interface"
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As System.Collections.ArrayList Implements IPTZProtocol.ClearPreset
-        Dim arrList As New ArrayList
-
         ' Returns an empty list, so there is nothing to send for this protocol.
-        Return arrList
+        Return New ArrayList()
     End Function
 
     ''' <summary>

@@ -373,10 +373,8 @@ Public Class SensormaticProtocol
     End Sub
 
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As System.Collections.ArrayList Implements IPTZProtocol.ClearPreset
-        Dim messages As New ArrayList
-
         ' This always returns an empty list and builds no message.
-        Return messages
+        Return New ArrayList()
     End Function
 
     Public Function doPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As System.Collections.ArrayList Implements ELVOLOR.IPTZProtocol.doPTZOperation

@@ -648,8 +648,7 @@ Public Class PanasonicProtocol
     End Property
 
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As System.Collections.ArrayList Implements ELVOLOR.IPTZProtocol.ClearPreset
-        Dim aryList As New System.Collections.ArrayList
-        Return aryList
+        Return New System.Collections.ArrayList()
     End Function
 
     Public Function GotoPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As System.Collections.ArrayList Implements ELVOLOR.IPTZProtocol.GotoPreset

@@ -43,8 +43,7 @@ Public Class PhilipsProtocol
     End Sub
 
     Public Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.ClearPreset
-        Dim payload As New ArrayList
-        Return payload
+        Return New ArrayList()
     End Function
     Public Function doPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As System.Collections.ArrayList Implements IPTZProtocol.doPTZOperation
         Dim PanSpeed As Integer
@@ -164,9 +163,7 @@ Public Class PhilipsProtocol
     ''' Keeps the low 7 bits, giving 0-127.
     ''' </summary>
     Private Function LowOrderAddress(ByVal address As Integer) As Byte
-        Dim instr As Byte = &H0
-        instr = address And &H7F
-        Return instr
+        Return address And &H7F
     End Function
 
     ''' <summary>

@@ -382,8 +382,7 @@ Public Class SonyEVIProtocol
     ''' Returns an empty list, so clearing a preset sends nothing to this camera.
     ''' </summary>
     Function ClearPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.ClearPreset
-        Dim temp As New ArrayList
-        Return temp
+        Return New ArrayList()
     End Function
     ''' <summary>
     ''' The caller's preset number is 1-based and the frame carries it 0-based, so preset 1 is

@@ -84,16 +84,16 @@ Public Class Vicon422Protocol
     ''' This protocol does not use speed; move commands carry direction bits only.
     ''' </summary>
     Public Function doPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.doPTZOperation
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        ' ReDim without Preserve allocates a new array. The header already in DataSet is
+        ' ReDim without Preserve allocates a new array. The header already in messages is
         ' therefore not overwritten by the body. Reusing the same array would make both list
         ' items the same bytes.
         ReDim m_Message(3)
@@ -147,30 +147,30 @@ Public Class Vicon422Protocol
                 ' ZOOM - IN(TELE)
         End Select
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 
     Public Function GotoPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.GotoPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(3)
 
         ' Recall sets 0x20, so preset 5 gives 0x25.
         m_Message(3) = CommandData4(iPresetNumber, presetEnter:=False, presetRecall:=True)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
     End Function
 
     Public Function MaxPresetNumber() As Integer Implements IPTZProtocol.MaxPresetNumber
@@ -190,43 +190,43 @@ Public Class Vicon422Protocol
     End Property
 
     Public Function SetPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.SetPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(3)
 
         ' Enter sets 0x40, so preset 5 gives 0x45.
         m_Message(3) = CommandData4(iPresetNumber, presetEnter:=True, presetRecall:=False)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
     End Function
 
     ''' <summary>
     ''' Stop is the same header followed by four zero bytes, whatever pAction and speed are.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(3)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
     End Function
 
 #End Region
@@ -403,14 +403,14 @@ Public Class Vicon422ProtocolExtend
         ' Scales speed 0..100 to 0..10. '/' is floating division, and assigning to Integer
         ' rounds half to even: 45 gives 4.5 and then 4, while 75 gives 7.5 and then 8.
         Dim ptzSpeed As Integer = MIN_PTZ_SPEED + (speed * (MAX_PTZ_SPEED - MIN_PTZ_SPEED) / 100)
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address, NormalCommand:=False)    ' Always 16-bit Protocol 
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ' A new array again, so the header already added keeps its bytes.
         ReDim m_Message(7)  ' 8 Byte Message
@@ -469,14 +469,14 @@ Public Class Vicon422ProtocolExtend
         m_Message(5) = CommandData57(ptzSpeed)
         m_Message(7) = CommandData57(ptzSpeed)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 
     Public Function GotoPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.GotoPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
@@ -484,15 +484,15 @@ Public Class Vicon422ProtocolExtend
         ' Presets use the normal 0x10 header, not the 0x40 mode of the move commands.
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(3)
 
         m_Message(3) = CommandData4(iPresetNumber, presetEnter:=False, presetRecall:=True)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
     End Function
 
     Public Function MaxPresetNumber() As Integer Implements IPTZProtocol.MaxPresetNumber
@@ -509,42 +509,42 @@ Public Class Vicon422ProtocolExtend
     End Property
 
     Public Function SetPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.SetPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(3)
 
         m_Message(3) = CommandData4(iPresetNumber, presetEnter:=True, presetRecall:=False)
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
     End Function
 
     ''' <summary>
     ''' Stop is the 0x40 header followed by eight zero bytes, whatever pAction and speed are.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(1)
 
         m_Message(0) = GetHeaderByte0(address)
         m_Message(1) = GetHeaderByte1(address, NormalCommand:=False)    ' Always 16-bit Protocol
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
         ReDim m_Message(7)  ' 8 Byte Message
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 
@@ -815,7 +815,7 @@ Public Class VCC50iProtocol
     Public Function doPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.doPTZOperation
         Dim panSpeed As Integer
         Dim tiltSpeed As Integer
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ' NOTE :  Here We Do Not Differentiate between Movement and Zoom Speed
 
@@ -870,7 +870,7 @@ Public Class VCC50iProtocol
 
                 m_Message(6) = &HEF
 
-                DataSet.Add(m_Message)
+                messages.Add(m_Message)
 
             Case PTZActions.Shutter_Open, PTZActions.Shutter_Close
                 Select Case pAction
@@ -909,7 +909,7 @@ Public Class VCC50iProtocol
 
                 m_Message(7) = &HEF
 
-                DataSet.Add(m_Message)
+                messages.Add(m_Message)
 
             Case Else
 
@@ -946,10 +946,10 @@ Public Class VCC50iProtocol
                 m_Message(7) = CByte(&H30 + (panSpeed And &HF))
                 m_Message(8) = &HEF
 
-                DataSet.Add(m_Message)
+                messages.Add(m_Message)
 
                 ' A new array is needed here. Refilling the pan array would change the message
-                ' already in DataSet.
+                ' already in messages.
                 ReDim m_Message(8)
 
                 'Tilt 
@@ -965,12 +965,12 @@ Public Class VCC50iProtocol
                 m_Message(7) = CByte(&H30 + (tiltSpeed And &HF))
                 m_Message(8) = &HEF
 
-                DataSet.Add(m_Message)
+                messages.Add(m_Message)
 
             Case Else
         End Select
 
-        Return DataSet
+        Return messages
 
     End Function
 
@@ -981,7 +981,7 @@ Public Class VCC50iProtocol
     ''' the shutter among them, give an empty list. speed is not used.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
         m_Message = Nothing
 
         Select Case pAction
@@ -1015,9 +1015,9 @@ Public Class VCC50iProtocol
                 m_Message(7) = &HEF
         End Select
 
-        If m_Message IsNot Nothing Then DataSet.Add(m_Message)
+        If m_Message IsNot Nothing Then messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 
@@ -1031,7 +1031,7 @@ Public Class VCC50iProtocol
     ' Preset Control
 
     Public Function SetPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.SetPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(6)
         m_Message(0) = &HFF
@@ -1044,14 +1044,14 @@ Public Class VCC50iProtocol
         m_Message(5) = CByte(&H30 + iPresetNumber)
         m_Message(6) = &HEF
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 
     Public Function GotoPreset(ByVal address As Integer, ByVal iPresetNumber As Integer) As ArrayList Implements IPTZProtocol.GotoPreset
-        Dim DataSet As New ArrayList()
+        Dim messages As New ArrayList()
 
         ReDim m_Message(6)
         m_Message(0) = &HFF
@@ -1063,9 +1063,9 @@ Public Class VCC50iProtocol
         m_Message(5) = CByte(&H30 + iPresetNumber)
         m_Message(6) = &HEF
 
-        DataSet.Add(m_Message)
+        messages.Add(m_Message)
 
-        Return DataSet
+        Return messages
 
     End Function
 

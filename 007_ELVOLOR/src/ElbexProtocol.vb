@@ -52,15 +52,15 @@ Public Class ElbexProtocol
 
         Select Case pAction
             Case ELVOLOR.PTZActions.Pan_Tilt_Down
-                GetNewTileSpeed(iTiltSpeed, arrList)
+                GetNewTiltSpeed(iTiltSpeed, arrList)
                 m_Message(2) = 0
                 m_Message(3) = 36
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_DownLeft
-                GetNewTileSpeed(iTiltSpeed, arrList)
+                GetNewTiltSpeed(iTiltSpeed, arrList)
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_DownRight
-                GetNewTileSpeed(iTiltSpeed, arrList)
+                GetNewTiltSpeed(iTiltSpeed, arrList)
                 Exit Select
             Case ELVOLOR.PTZActions.Focus_Far
                 m_Message(2) = 32
@@ -92,10 +92,10 @@ Public Class ElbexProtocol
                 m_Message(3) = 32
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_UpLeft
-                GetNewTileSpeed(iTiltSpeed, arrList)
+                GetNewTiltSpeed(iTiltSpeed, arrList)
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_Up
-                GetNewTileSpeed(iTiltSpeed, arrList)
+                GetNewTiltSpeed(iTiltSpeed, arrList)
                 m_Message(2) = 0
                 m_Message(3) = 34
                 Exit Select
@@ -178,7 +178,7 @@ Public Class ElbexProtocol
         End If
 
     End Sub
-    Private Sub GetNewTileSpeed(ByVal currentSpeed As Integer, ByRef arrList As System.Collections.ArrayList)
+    Private Sub GetNewTiltSpeed(ByVal currentSpeed As Integer, ByRef arrList As System.Collections.ArrayList)
         If m_LastTiltSpeed <> currentSpeed Then
             m_Message(2) = CType(currentSpeed, Byte)
             m_Message(3) = &H40

@@ -169,17 +169,17 @@ Public Class FastVideoClip
     End Sub
     Public Sub ThreadFunction()
         If m_CurrentAVIFile Is Nothing Then Return
-        Dim q As Integer = m_StartFrame
-        Dim w As Integer = 1
+        Dim nextFrame As Integer = m_StartFrame
+        Dim firstRequest As Integer = 1
         Try
-            Do While m_DoIT And q < m_StopFrame
+            Do While m_DoIT And nextFrame < m_StopFrame
                 Dim lRequest As New RequestHeader
                 lRequest.CommandCode = CommandCodes.AVIStreaming
                 lRequest.FileName = m_CurrentAVIFile.FullPath
                 lRequest.SessionID = m_UID
                 ' The flag is 1 on the first request only, then 0.
-                lRequest.Parameter1 = CStr(w)
-                lRequest.FrameNumber = q
+                lRequest.Parameter1 = CStr(firstRequest)
+                lRequest.FrameNumber = nextFrame
                 If lRequest.FrameNumber = -1 Then Return
                 Dim lrtbBuffer() As Byte = m_qConn.GeneralSocketRequest(lRequest)
 
@@ -215,7 +215,7 @@ Public Class FastVideoClip
 
                             ' The next request starts after the last frame actually received,
                             ' so the server sets the size of each batch.
-                            q = lFrameNumber + 1
+                            nextFrame = lFrameNumber + 1
                             lPosition += lPrivateLength
                         Next
                     Catch bex As Exception
@@ -223,7 +223,7 @@ Public Class FastVideoClip
                     End Try
                 End If
                 If m_DoIT Then Thread.Sleep(20)
-                w = 0
+                firstRequest = 0
             Loop
         Catch ex As Exception
 

@@ -148,19 +148,19 @@ Public Class DigitaIn
     Private Sub InBoundCamera(ByVal lDIID As Integer)
         ' Cleared first for the same reason as m_InBoundOut.
         m_InBoundCamera.Clear()
-        Dim Camera As DigitalCameraInControl
+        Dim cameraIn As DigitalCameraInControl
         Dim Dataquery As String
         Dim DR As SqlDataReader
         Dataquery = "usp_CameraIN_Get_ByDIID " & lDIID
         DR = DB.VIExecuteReader(Dataquery, "")
         If Not DR Is Nothing Then
             While DR.Read
-                Camera = New DigitalCameraInControl
-                Camera.CameraID = DR.Item("CameraID")
-                Camera.ServerID = DR.Item("ServerID")
-                Camera.CameraNumber = DR.Item("CameraNumber")
-                Camera.Duration = DR.Item("Duration")
-                m_InBoundCamera.Add(Camera)
+                cameraIn = New DigitalCameraInControl
+                cameraIn.CameraID = DR.Item("CameraID")
+                cameraIn.ServerID = DR.Item("ServerID")
+                cameraIn.CameraNumber = DR.Item("CameraNumber")
+                cameraIn.Duration = DR.Item("Duration")
+                m_InBoundCamera.Add(cameraIn)
             End While
 
             DR.Close()

@@ -88,24 +88,24 @@ Public Class DiskFolderShare
 
     'Create a share for newdatapath folder
     Private Function ShareAddNT(ByVal sShareName As String, ByVal sPath As String, ByVal sRemark As String, ByRef lPermissions As SHI2Permissions) As NetShareError
-        Dim byteServer() As Byte
+        Dim bytePath() As Byte
         Dim byteNetName() As Byte
         Dim byteRemark() As Byte
         Dim bytePassword() As Byte
         Dim lErr As Integer
         Dim Buffer As SHARE_INFO_2
         Dim ptrNetName As Integer
-        Dim ptrServer As Integer
+        Dim ptrPath As Integer
         Dim ptrRemark As Integer
-        Dim lparmErr As Integer
+        Dim ptrPassword As Integer
         Dim lretval As Integer
-        Dim ax As NetShareError
+        Dim result As NetShareError
         Dim sPassword As String
 
         ' Strings are UTF-16 with an explicit trailing Chr(0), because lstrcpyW copies up to the
         ' terminator. For example, "Data" gives 5 chars, which is 10 bytes.
         byteNetName = System.Text.Encoding.Unicode.GetBytes(sShareName + Chr(0))
-        byteServer = System.Text.Encoding.Unicode.GetBytes(sPath + Chr(0))
+        bytePath = System.Text.Encoding.Unicode.GetBytes(sPath + Chr(0))
         byteRemark = System.Text.Encoding.Unicode.GetBytes(sRemark + Chr(0))
         bytePassword = System.Text.Encoding.Unicode.GetBytes(sPassword + Chr(0))
 
@@ -117,16 +117,16 @@ Public Class DiskFolderShare
 
         lretval = NetAPIBufferAllocate(UBound(byteNetName) + 1, ptrNetName) 'Share Name Pointer
         ' UBound + 1 is the byte count, which includes the two-byte terminator.
-        lretval = NetAPIBufferAllocate(UBound(byteServer) + 1, ptrServer) 'Path to share Pointer
+        lretval = NetAPIBufferAllocate(UBound(bytePath) + 1, ptrPath) 'Path to share Pointer
         lretval = NetAPIBufferAllocate(UBound(byteRemark) + 1, ptrRemark) 'Remark pointer
 
-        lretval = NetAPIBufferAllocate(UBound(bytePassword) + 1, lparmErr) 'Password pointer
+        lretval = NetAPIBufferAllocate(UBound(bytePassword) + 1, ptrPassword) 'Password pointer
 
         'Copy strings into the Pointers
         lretval = StrToPtr(ptrNetName, byteNetName(0)) 'ShareName
-        lretval = StrToPtr(ptrServer, byteServer(0)) 'ServerName
+        lretval = StrToPtr(ptrPath, bytePath(0)) 'Path
         lretval = StrToPtr(ptrRemark, byteRemark(0)) 'Remark
-        lretval = StrToPtr(lparmErr, bytePassword(0)) 'Password
+        lretval = StrToPtr(ptrPassword, bytePassword(0)) 'Password
 
         'Load the structure
         With Buffer
@@ -135,21 +135,21 @@ Public Class DiskFolderShare
             .shi2_Remark = ptrRemark
             .shi2_Permissions = lPermissions
             .shi2_Max_Uses = -1 'allow as many as possible
-            .shi2_Path = ptrServer
-            .shi2_Password = lparmErr
+            .shi2_Path = ptrPath
+            .shi2_Password = ptrPassword
         End With
 
         'Call the API
-        ax = NetShareAddNT(STYPE_DISKTREE, 2, Buffer, lErr)
+        result = NetShareAddNT(STYPE_DISKTREE, 2, Buffer, lErr)
 
         'Free allocated pointers
         lretval = NetAPIBufferFree(ptrNetName)
         ' The buffers are freed whether or not the share was added.
-        lretval = NetAPIBufferFree(ptrServer)
+        lretval = NetAPIBufferFree(ptrPath)
         lretval = NetAPIBufferFree(ptrRemark)
-        lretval = NetAPIBufferFree(lparmErr)
+        lretval = NetAPIBufferFree(ptrPassword)
 
-        Return ax
+        Return result
 
     End Function
 

@@ -109,24 +109,24 @@ Public Class IPServer
 
     Public Property LocalDataPath() As String
         Get
-            Dim errMsg As String = ""
+            Dim path As String = ""
             Try
                 If m_LocalDataPath = "" Then
-                    Return errMsg
+                    Return path
                 End If
 
                 ' Only one trailing backslash is removed: "D:\Rec\" reads back as "D:\Rec", but
                 ' "D:\Rec\\" reads back as "D:\Rec\". The field keeps the value as it was set, and
                 ' that raw value is what AutoUpdate sends.
                 If m_LocalDataPath.LastIndexOf("\") = m_LocalDataPath.Length - 1 Then
-                    errMsg = m_LocalDataPath.Substring(0, m_LocalDataPath.Length - 1)
+                    path = m_LocalDataPath.Substring(0, m_LocalDataPath.Length - 1)
                 Else
-                    errMsg = m_LocalDataPath
+                    path = m_LocalDataPath
                 End If
             Catch ex As Exception
-                errMsg = ""
+                path = ""
             End Try
-            Return errMsg
+            Return path
         End Get
         Set(ByVal Value As String)
             m_LocalDataPath = Value
@@ -135,22 +135,22 @@ Public Class IPServer
 
     Public Property RemoteDataPath() As String
         Get
-            Dim errMsg As String = ""
+            Dim path As String = ""
             Try
                 If m_RemoteDataPath = "" Then
-                    Return errMsg
+                    Return path
                 End If
 
                 ' Same rule as LocalDataPath: one trailing backslash is dropped on read only.
                 If m_RemoteDataPath.LastIndexOf("\") = m_RemoteDataPath.Length - 1 Then
-                    errMsg = m_RemoteDataPath.Substring(0, m_RemoteDataPath.Length - 1)
+                    path = m_RemoteDataPath.Substring(0, m_RemoteDataPath.Length - 1)
                 Else
-                    errMsg = m_RemoteDataPath
+                    path = m_RemoteDataPath
                 End If
             Catch ex As Exception
-                errMsg = ""
+                path = ""
             End Try
-            Return errMsg
+            Return path
         End Get
         Set(ByVal Value As String)
             m_RemoteDataPath = Value

@@ -629,7 +629,7 @@ Public Class MLFacilityMapItem
         reader = DB.VIExecuteReader(sSql, m_strConnection)
         ' Captured before ItemID is assigned below, because that setter reloads Reserved from the
         ' database and would replace the text about to be saved.
-        Dim sSql2 As String = Replace(m_strReserved, "'", "''")
+        Dim sReserved As String = Replace(m_strReserved, "'", "''")
         If Me.ItemID = 0 Then
             If reader Is Nothing = False Then
                 ' For a new item, the first column returned becomes the ItemID that the following
@@ -639,7 +639,7 @@ Public Class MLFacilityMapItem
             End If
         End If
 
-        sSql = "Update FM_FacilityMapItems Set Reserved ='" & sSql2 & "' WHERE ItemID = " & Me.ItemID
+        sSql = "Update FM_FacilityMapItems Set Reserved ='" & sReserved & "' WHERE ItemID = " & Me.ItemID
 
         DB.VIExecuteSQL(sSql, System.Data.CommandType.Text, m_strConnection)
     End Sub

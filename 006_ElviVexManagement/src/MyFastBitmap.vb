@@ -13,7 +13,7 @@ Imports System.Runtime.InteropServices
 Public Class MyFastBitmap
 
     Dim m_bitmap As Bitmap
-    Dim m_width As Integer
+    Dim m_stride As Integer
     Dim m_bitmapData As BitmapData
     Dim m_pBase As Long
     Dim m_locked As Boolean
@@ -45,9 +45,9 @@ Public Class MyFastBitmap
 
 
     Public Function GetPixelData(ByVal x As Integer, ByVal y As Integer) As PixelData
-        ' Row-major address: base + y * m_width + x * 3, where m_width serves as the byte length
+        ' Row-major address: base + y * m_stride + x * 3, where m_stride serves as the byte length
         ' of a row. For example, with a row length of 1200, pixel (10, 2) is at offset 2430.
-        Dim pixelAdr As New IntPtr(m_pBase + y * m_width + x * 3)
+        Dim pixelAdr As New IntPtr(m_pBase + y * m_stride + x * 3)
         Dim tmp As Object = Marshal.PtrToStructure(pixelAdr, GetType(PixelData))
 
         Dim ret As New PixelData()
@@ -60,7 +60,7 @@ Public Class MyFastBitmap
 
     Public Sub GetPixelColor(ByVal x As Integer, ByVal y As Integer, ByRef r As Byte, ByRef g As Byte, ByRef b As Byte)
 
-        Dim adr As Integer = y * m_width + x * 3
+        Dim adr As Integer = y * m_stride + x * 3
 
         'BGR
         r = Marshal.ReadByte(m_intptr, adr + 2)
@@ -70,11 +70,11 @@ Public Class MyFastBitmap
     End Sub
 
     ''' <summary>
-    ''' Locks the whole bitmap as 24-bit pixels; m_width then holds the row length in bytes.
+    ''' Locks the whole bitmap as 24-bit pixels; m_stride then holds the row length in bytes.
     ''' </summary>
     Public Sub LockBitmap()
         m_bitmapData = m_bitmap.LockBits(New Rectangle(0, 0, m_bitmap.Width, m_bitmap.Height), ImageLockMode.ReadWrite, PixelFormat.Format24bppRgb)
-        m_width = m_bitmapData.Stride
+        m_stride = m_bitmapData.Stride
         m_intptr = m_bitmapData.Scan0
         m_pBase = m_intptr.ToInt64()
         m_locked = True

@@ -1765,9 +1765,9 @@ Public Class VI
 
     End Function
     Public Shared Function ImageFlip(ByVal Image As IntPtr, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage() As Byte, ByRef IntermediaBuffer() As Byte) As Boolean
-        Dim l1 As Integer
-        Dim i As Integer
         Dim lDesPtr As Integer
+        Dim i As Integer
+        Dim lScrPtr As Integer
         Dim lstride As Integer
         Dim limgSize As Integer
 
@@ -1777,8 +1777,8 @@ Public Class VI
         lstride = w * bpp / 8
         limgSize = lstride * h
 
-        lDesPtr = limgSize - lstride
-        l1 = 0
+        lScrPtr = limgSize - lstride
+        lDesPtr = 0
         Try
 
             If IntermediaBuffer Is Nothing Then
@@ -1800,10 +1800,10 @@ Public Class VI
             End If
 
             For i = 1 To h
-                Array.Copy(IntermediaBuffer, lDesPtr, FlippedImage, l1, lstride)
-                lDesPtr = lDesPtr - lstride
+                Array.Copy(IntermediaBuffer, lScrPtr, FlippedImage, lDesPtr, lstride)
+                lScrPtr = lScrPtr - lstride
 
-                l1 = l1 + lstride
+                lDesPtr = lDesPtr + lstride
             Next
 
         Catch ex As Exception
@@ -1815,9 +1815,9 @@ Public Class VI
 
     End Function
     Public Shared Function ImageFlip(ByVal Image() As Byte, ByVal w As Integer, ByVal h As Integer, ByVal bpp As Integer, ByRef FlippedImage As IntPtr, ByRef IntermediaBuffer() As Byte) As Boolean
-        Dim l1 As Integer
-        Dim i As Integer
         Dim lDesPtr As Integer
+        Dim i As Integer
+        Dim lScrPtr As Integer
         Dim lstride As Integer
         Dim limgSize As Integer
 
@@ -1828,8 +1828,8 @@ Public Class VI
         limgSize = lstride * h
         If Image.Length < limgSize Then Return False
 
-        lDesPtr = limgSize - lstride
-        l1 = 0
+        lScrPtr = limgSize - lstride
+        lDesPtr = 0
         Try
 
             If IntermediaBuffer Is Nothing Then
@@ -1839,10 +1839,10 @@ Public Class VI
             End If
 
             For i = 1 To h
-                Array.Copy(Image, lDesPtr, IntermediaBuffer, l1, lstride)
-                lDesPtr = lDesPtr - lstride
+                Array.Copy(Image, lScrPtr, IntermediaBuffer, lDesPtr, lstride)
+                lScrPtr = lScrPtr - lstride
 
-                l1 = l1 + lstride
+                lDesPtr = lDesPtr + lstride
             Next
 
             Marshal.Copy(IntermediaBuffer, 0, FlippedImage, limgSize)

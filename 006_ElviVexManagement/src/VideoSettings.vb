@@ -139,17 +139,17 @@ Public Class VideoSettings
     Public Function LoadUSB(ByVal CameraID As Long, Optional ByVal connstring As String = "") As Boolean
         m_CameraID = CameraID
         Dim C As String
-        Dim reader As DataSet
+        Dim ds As DataSet
         Dim retvalue As Boolean
         C = "select * from USBCamera where UsbCameraID=" & CameraID
-        reader = DB.VIExecuteDateset(C, "USBCamera", connstring)
-        If Not (reader Is Nothing) Then
+        ds = DB.VIExecuteDateset(C, "USBCamera", connstring)
+        If Not (ds Is Nothing) Then
             Try
-                m_Hue = reader.Tables(0).Rows(0)("Hue")
-                m_Brightness = reader.Tables(0).Rows(0)("Brightness")
-                m_Contrast = reader.Tables(0).Rows(0)("Contrast")
-                m_Saturation = reader.Tables(0).Rows(0)("Saturation")
-                m_Sharpness = reader.Tables(0).Rows(0)("Sharpness")
+                m_Hue = ds.Tables(0).Rows(0)("Hue")
+                m_Brightness = ds.Tables(0).Rows(0)("Brightness")
+                m_Contrast = ds.Tables(0).Rows(0)("Contrast")
+                m_Saturation = ds.Tables(0).Rows(0)("Saturation")
+                m_Sharpness = ds.Tables(0).Rows(0)("Sharpness")
                 retvalue = True
             Catch er As Exception
                 m_Hue = &H80

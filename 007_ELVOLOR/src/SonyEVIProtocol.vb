@@ -65,8 +65,8 @@ Public Class SonyEVIProtocol
         ' speed is a percentage of the configured range. With bounds 1 and 24 and speed 50
         ' this is 1 + 11.5 = 12.5, which the Integer assignment rounds half to even, giving
         ' 12. The result must fit a Byte or the frame assignments below throw.
-        PanSpeed = MIN_PAN_SPEED + CDbl(speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
-        TiltSpeed = MIN_TILT_SPEED + CDbl(speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
+        PanSpeed = MIN_PAN_SPEED + (speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
+        TiltSpeed = MIN_TILT_SPEED + (speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
 
         ' Any action other than a shutter move first returns a manually exposed camera to auto
         ' exposure, so a shutter setting lasts only until a different action is sent.
@@ -286,7 +286,7 @@ Public Class SonyEVIProtocol
                 ' the lower nibble carries the scaled speed. A scaled speed of 16 or more
                 ' would carry into the upper nibble and change the command. With bounds 0 and
                 ' 7 and speed 100 the byte is 55 (&H37).
-                m_Message(4) = 48 + MIN_ZOOM_SPEED + CDbl(speed * (MAX_ZOOM_SPEED - MIN_ZOOM_SPEED) / 100)
+                m_Message(4) = 48 + MIN_ZOOM_SPEED + (speed * (MAX_ZOOM_SPEED - MIN_ZOOM_SPEED) / 100)
                 m_Message(5) = &HFF
                 temp.Add(m_Message)
 
@@ -296,7 +296,7 @@ Public Class SonyEVIProtocol
                 m_Message(1) = &H1
                 m_Message(2) = &H4
                 m_Message(3) = &H7
-                m_Message(4) = 32 + MIN_ZOOM_SPEED + CDbl(speed * (MAX_ZOOM_SPEED - MIN_ZOOM_SPEED) / 100)
+                m_Message(4) = 32 + MIN_ZOOM_SPEED + (speed * (MAX_ZOOM_SPEED - MIN_ZOOM_SPEED) / 100)
                 m_Message(5) = &HFF
                 temp.Add(m_Message)
 
@@ -314,8 +314,8 @@ Public Class SonyEVIProtocol
         Dim TiltSpeed As Integer
         Dim temp As New ArrayList
 
-        PanSpeed = MIN_PAN_SPEED + CDbl(speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
-        TiltSpeed = MIN_TILT_SPEED + CDbl(speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
+        PanSpeed = MIN_PAN_SPEED + (speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
+        TiltSpeed = MIN_TILT_SPEED + (speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
 
         Select Case pAction
             Case PTZActions.Pan_Tilt_Up, PTZActions.Pan_Tilt_Down, PTZActions.Pan_Tilt_Left, PTZActions.Pan_Tilt_Right, PTZActions.Pan_Tilt_UpLeft, PTZActions.Pan_Tilt_UpRight, PTZActions.Pan_Tilt_DownLeft, PTZActions.Pan_Tilt_DownRight

@@ -54,8 +54,8 @@ Public Class V31Protocol
         Dim TiltSpeed As Integer
         Dim temp As New ArrayList
 
-        PanSpeed = MIN_PAN_SPEED + CDbl(speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
-        TiltSpeed = MIN_TILT_SPEED + CDbl(speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
+        PanSpeed = MIN_PAN_SPEED + (speed * (MAX_PAN_SPEED - MIN_PAN_SPEED) / 100)
+        TiltSpeed = MIN_TILT_SPEED + (speed * (MAX_TILT_SPEED - MIN_TILT_SPEED) / 100)
 
         ' Seven bytes: byte 5 stays 0 and byte 6 receives the checksum. An action with no case
         ' below leaves bytes 3 and 4 at 0, so the frame sets no movement bits.

@@ -164,8 +164,8 @@ Public Class PanasonicNewProtocol
         ' speed 100 gives 15. Speed must be 0..100 to stay within MAX_SPEED.
         cSpeed = MIN_SPEED + (speed * MAX_SPEED) / 100
         ' Speed 50 gives 1.5, which becomes 2; speed 100 gives 3.
-        cZoomSpeed = MIN_SPEED + (speed * MAX_ZOOMSPEED) / 100
-        cFocusSpeed = MIN_SPEED + (speed * MAX_FOCUSSPEED) / 100
+        cZoomSpeed = MIN_ZOOMSPEED + (speed * MAX_ZOOMSPEED) / 100
+        cFocusSpeed = MIN_FOCUSSPEED + (speed * MAX_FOCUSSPEED) / 100
 
         Dim aryList As New System.Collections.ArrayList
 

@@ -109,7 +109,7 @@ Public Class CompressorMJPEG
     ''' If the codec cannot be opened, m_hicc stays 0 and no unmanaged memory is allocated.
     ''' </summary>
     Sub New(ByVal width As Integer, ByVal height As Integer, ByVal StreamTypeFcc As Integer, ByVal CodecFcc As Integer, ByVal ImageFormatFcc As Integer, Optional ByVal bpp As Short = 16, Optional ByVal quality As Integer = 75)
-        CodecFcc = &H47504A4D
+        CodecFcc = AVIShare.MJPG
         '筹建一个BITMAPINFOHEADER结构体，做为压抒输入数据
         m_bmih_in.biSize = 40
         m_bmih_in.biWidth = width
@@ -166,7 +166,7 @@ Public Class CompressorMJPEG
             '压抒
             m_Quality = Math.Min(MAXMJPEGQUALITY, Math.Max(MINMJPEGQUALITY, quality))
             FrameNumber += 1
-            ic_value = ICCompress(m_hicc, ICMODE_COMPRESS, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CompAddr, m_CkID, m_Flags, FrameNumber, sz, m_Quality, 0, 0)
+            ic_value = ICCompress(m_hicc, ICCOMPRESS_KEYFRAME, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CompAddr, m_CkID, m_Flags, FrameNumber, sz, m_Quality, 0, 0)
             ' The codec rewrites the output header in the format block, and its biSizeImage
             ' carries the compressed length of this frame.
             m_bmih_out = Marshal.PtrToStructure(ptrMFormat, GetType(BITMAPINFOHEADER_MJPEG))
@@ -213,9 +213,9 @@ Public Class CompressorMJPEG
             ' Any non-array object must convert to Int32, otherwise CType throws
             ' InvalidCastException.
             If IsArray(buffer) Then
-                ic_value = ICCompress(m_hicc, ICMODE_COMPRESS, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CType(buffer, Byte()), m_CkID, m_Flags, m_FrameIndex, m_bmih_in.biSizeImage, m_Quality, 0, 0)
+                ic_value = ICCompress(m_hicc, ICCOMPRESS_KEYFRAME, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CType(buffer, Byte()), m_CkID, m_Flags, m_FrameIndex, m_bmih_in.biSizeImage, m_Quality, 0, 0)
             Else
-                ic_value = ICCompress(m_hicc, ICMODE_COMPRESS, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CType(buffer, Int32), m_CkID, m_Flags, m_FrameIndex, m_bmih_in.biSizeImage, m_Quality, 0, 0)
+                ic_value = ICCompress(m_hicc, ICCOMPRESS_KEYFRAME, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CType(buffer, Int32), m_CkID, m_Flags, m_FrameIndex, m_bmih_in.biSizeImage, m_Quality, 0, 0)
             End If
             m_bmih_out = Marshal.PtrToStructure(ptrMFormat, GetType(BITMAPINFOHEADER_MJPEG))
 
@@ -256,7 +256,7 @@ Public Class CompressorMJPEG
             m_Quality = Math.Min(MAXMJPEGQUALITY, Math.Max(MINMJPEGQUALITY, m_Quality))
 
             FrameNumber += 1
-            ic_value = ICCompress(m_hicc, ICMODE_COMPRESS, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CompAddr, m_CkID, m_Flags, FrameNumber, sz, m_Quality, 0, 0)
+            ic_value = ICCompress(m_hicc, ICCOMPRESS_KEYFRAME, ptrMFormat.ToInt32, ptrMBuffer.ToInt32, ptr_bmih_in.ToInt32, CompAddr, m_CkID, m_Flags, FrameNumber, sz, m_Quality, 0, 0)
             m_bmih_out = Marshal.PtrToStructure(ptrMFormat, GetType(BITMAPINFOHEADER_MJPEG))
 
             '输出到内存

@@ -61,7 +61,7 @@ Public Class Email
                     Do While d.Read
                         IPAddress = System.Net.Dns.Resolve(System.Net.Dns.GetHostName).AddressList(0).ToString()
                         Select Case EmailFormat
-                            Case 1
+                            Case MailFormat.Html
                                 StrBody = StrBody & "<tr><td>" & Format(d("StartTime"), "HH:mm:ss") & "</td><td>" & d("Duration") & "</td><td>" & _
                                         d("Frame") & "</td><td>" & d("CameraName")
                                 If HyperLink > 0 Then
@@ -69,7 +69,7 @@ Public Class Email
                                 Else
                                     StrBody &= "</td></tr>"
                                 End If
-                            Case 0
+                            Case MailFormat.Text
                                 StrBody = StrBody & VI.SpaceString(Format(d("StartTime"), "HH:mm:ss"), 11) & _
                                         VI.SpaceString(d("Duration"), 9) & _
                                         VI.SpaceString(d("Frame"), 6) & VI.SpaceString(d("CameraName"), 20)
@@ -89,7 +89,7 @@ Public Class Email
             If Len(StrBody) = 0 Then Return True
 
             Select Case EmailFormat
-                Case 1
+                Case MailFormat.Html
                     If HyperLink > 0 Then
                         StrBody = "<table border='0' cellspacing='5'><tr><th>StartTime</th><th>Duration</th><th>Frame</th><th>Camera Name</th><th>Video Link</th></tr>" & StrBody & "</table>"
                     Else
@@ -98,7 +98,7 @@ Public Class Email
 
                     StrBody = Date.Now.ToString("dddd, MMM d yyyy") & "<br><br>" & StrBody
                     StrBody = "Video Server: " & strServerName & "<br>" & StrBody
-                Case 0
+                Case MailFormat.Text
                     If HyperLink > 0 Then
                         StrBody = VI.SpaceString("StartTime", 11) & VI.SpaceString("Duration", 9) & VI.SpaceString("Frame", 6) & VI.SpaceString("Camera Name", 20) & VI.SpaceString("Video Link", 30) & vbCrLf & vbCrLf & StrBody
                     Else

@@ -90,7 +90,7 @@ Public Class IPCamera : Inherits Camera
             ' The setter accepts only the raw values 1 and 2. Every other value, including 0
             ' and negatives, is stored as SYSDefault.
             Select Case value
-                Case 1, 2 : m_RecordingFileFormat = value : Exit Property
+                Case VI.IPFileFormat.MJPEG, VI.IPFileFormat.WMV : m_RecordingFileFormat = value : Exit Property
             End Select
             m_RecordingFileFormat = VI.IPFileFormat.SYSDefault
 
@@ -518,7 +518,7 @@ Public Class IPCamera : Inherits Camera
         Get
             ' Values above 4 are reset to 0 and stored back. Negative values are not
             ' corrected.
-            If m_Resolution > 4 Then m_Resolution = 0
+            If m_Resolution > VI.Resolution.HIGHEST Then m_Resolution = VI.Resolution.UNDEFINED
             Return CType(m_Resolution, VI.Resolution)
         End Get
         Set(ByVal value As VI.Resolution)
@@ -529,7 +529,7 @@ Public Class IPCamera : Inherits Camera
         Get
             ' Values above 3 are reset to 0 and stored back. Negative values are not
             ' corrected.
-            If m_Quality > 3 Then m_Quality = 0
+            If m_Quality > VI.Quality.HIGH Then m_Quality = VI.Quality.UNDEFINED
             Return CType(m_Quality, VI.Quality)
         End Get
         Set(ByVal value As VI.Quality)

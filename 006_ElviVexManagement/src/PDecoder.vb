@@ -264,7 +264,7 @@ Public Class UniversalVideoWriter
             m_AudioFrenquency = audioFreq
             ' Rates below 4000 Hz are raised to 4000.
             If m_AudioFrenquency < minSamplingFreq Then m_AudioFrenquency = minSamplingFreq
-            m_AudioWaveFormat.wFormatTag = 1
+            m_AudioWaveFormat.wFormatTag = WaveFormats.WAVE_FORMAT_PCM
             m_AudioWaveFormat.nChannels = 1
             m_AudioWaveFormat.nSamplesPerSec = m_AudioFrenquency
             m_AudioWaveFormat.wBitsPerSample = 16

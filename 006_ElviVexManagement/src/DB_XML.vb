@@ -373,10 +373,7 @@ Public Class DB_XML
     ''' C:\App\.
     ''' </summary>
     Private Shared Function GetXMLDirectory() As String
-        Dim strDir As String
-
-        strDir = AppDomain.CurrentDomain.BaseDirectory
-        Return strDir
+        Return AppDomain.CurrentDomain.BaseDirectory
     End Function
 
 #End Region

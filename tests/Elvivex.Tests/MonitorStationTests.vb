@@ -270,6 +270,15 @@ Public Class MonitorStationTests
     End Sub
 
     <Fact>
+    Public Sub CameraPropertiesCancelClosesTheDialog()
+        Using frm As New CameraProperties
+            frm.Show()
+            Find(Of Button)(frm, "btnCancel").PerformClick()
+            Assert.Equal(DialogResult.Cancel, frm.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SavedWindowPositionsAreListedAndRenamed()
         Using ms As New MonitorStationEx
             Dim pos As New SaveMonitorPosition(New Hashtable, ms)

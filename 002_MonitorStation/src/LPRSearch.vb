@@ -51,13 +51,14 @@ Public Class LPRSearch
     
     Private Sub tmrUI_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrUI.Tick
         ' A count of 3 is lowered on the first two ticks; both labels return to regular weight
-        ' from the third tick on.
+        ' on the third tick.
         If m_iTilUnBold > 0 Then
             If m_iTilUnBold > 1 Then
                 m_iTilUnBold -= 1
             Else
                 lblStart.Font = New System.Drawing.Font("Arial", 12, FontStyle.Regular)
                 lblEnd.Font = New System.Drawing.Font("Arial", 12, FontStyle.Regular)
+                m_iTilUnBold = 0
             End If
         End If
     End Sub

@@ -120,7 +120,7 @@ Public Class SaveMonitorPosition
         If Not frmLive Is Nothing Then
             diMain = SetStandardProperties(frmLive)
             diMain.eType = DisplayWindowType.LiveWindow
-
+            dsScheme.Items.Add(diMain)
         End If
 
     End Sub

@@ -23,6 +23,7 @@ Public Class CameraContainer
 
             If m_CurrentStream IsNot Nothing Then
                 m_CurrentStream.Close()
+                m_CurrentStream = Nothing
             End If
             If cam IsNot Nothing Then
                 m_CurrentStream = Elvivex.LIB.Board.GetStream(cam)

@@ -44,7 +44,7 @@ Public Class JoystickMonitor
             startJoystick()
 
         Catch ex As Exception
-
+            m_notifyicon.ShowBalloonTip(5000, "Direct Access Joystick Monitor", ex.Message, ToolTipIcon.Error)
         End Try
 
         Me.ShowInTaskbar = False
@@ -168,8 +168,12 @@ Public Class JoystickMonitor
                         Else
                             ' Pan and tilt speed is the average of the x and y percentage changes;
                             ' 50% and 0% give 25.
-                            rz = Math.Abs((jdelta.x - m_Joystick.m_X) / m_Joystick.m_X * 100)
-                            z = Math.Abs((jdelta.y - m_Joystick.m_Y) / m_Joystick.m_Y * 100)
+                            If m_Joystick.m_X <> 0 Then
+                                rz = Math.Abs((jdelta.x - m_Joystick.m_X) / m_Joystick.m_X * 100)
+                            End If
+                            If m_Joystick.m_Y <> 0 Then
+                                z = Math.Abs((jdelta.y - m_Joystick.m_Y) / m_Joystick.m_Y * 100)
+                            End If
                             speed = Convert.ToInt32((rz + z) / 2)
                         End If
 
@@ -195,8 +199,9 @@ Public Class JoystickMonitor
                 Dim strComponents() As String
                 strComponents = strCamera.Split("_"c)
 
-                If strComponents.Length >= 3 Then
-                    m_CameraContainer.SelectCamera(CType(strComponents(2), Integer))
+                Dim iCamera As Integer
+                If strComponents.Length >= 3 AndAlso Integer.TryParse(strComponents(2), iCamera) Then
+                    m_CameraContainer.SelectCamera(iCamera)
                 End If
             End If
         End If

@@ -190,7 +190,7 @@ Public Class VIJoystick
         Me.m_Go = True
         ' There is only one polling thread per instance. Calling Activate again while that thread
         ' runs only re-acquires the device and sets Go.
-        If (m_Poll Is Nothing) Then
+        If (m_Poll Is Nothing) OrElse (Not m_Poll.IsAlive) Then
             Me.m_Poll = New Threading.Thread(AddressOf DoWork)
             Me.m_Poll.Start()
         End If
@@ -232,7 +232,14 @@ Public Class VIJoystick
         End If
 
         If (Not Me.m_joystick Is Nothing) Then
+            Me.m_joystick.Unacquire()
+            Me.m_joystick.Dispose()
             Me.m_joystick = Nothing
+        End If
+
+        If (Not Me.m_j_AREvnt Is Nothing) Then
+            Me.m_j_AREvnt.Close()
+            Me.m_j_AREvnt = Nothing
         End If
     End Sub
 

@@ -133,7 +133,7 @@ namespace Microsoft.DirectX.DirectInput
         }
     }
 
-    public class Device
+    public class Device : IDisposable
     {
         readonly Guid m_instance;
         readonly DeviceProperties m_properties = new DeviceProperties();
@@ -153,6 +153,7 @@ namespace Microsoft.DirectX.DirectInput
         public void Acquire() { if (!m_acquired) Manager.Acquire(m_instance, 1); m_acquired = true; }
         public void Unacquire() { if (m_acquired) Manager.Acquire(m_instance, -1); m_acquired = false; }
         public void RunControlPanel() { }
+        public void Dispose() { Unacquire(); }
 
         public JoystickState CurrentJoystickState { get { return Manager.StateOf(m_instance); } }
     }

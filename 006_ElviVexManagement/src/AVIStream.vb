@@ -139,31 +139,39 @@ Public Class AVIStream
             m_CurrentIndex = 0
             ' VB array bounds are inclusive, so this buffer holds 8193 bytes.
             Dim buf(8192) As Byte
+            Dim hdrLen As Integer = 0
 
             While (byteReceived > 0) And m_DoIt
                 ' Receive file contents
                 ' Note: No guarantee that requested # of bytes will be returned.
-                byteReceived = s.Receive(buf)
+                byteReceived = s.Receive(buf, hdrLen, buf.Length - hdrLen, SocketFlags.None)
 
                 If byteReceived > 0 Then
+                    If FirstByteFlag Then
+                        byteReceived += hdrLen
+                        hdrLen = byteReceived
+                    End If
                     ' The reply begins with the file length as an 8-byte Int64. The local file is
-                    ' created on the first chunk longer than 10 bytes. The length is then stripped
+                    ' created once at least 8 bytes have arrived. The length is then stripped
                     ' and the remaining data moved to the front. A full first chunk of 8193 bytes
                     ' leaves 8185 data bytes.
-                    If FirstByteFlag And byteReceived > 10 Then
+                    If FirstByteFlag And byteReceived >= 8 Then
                         fs = New FileStream(m_LocalFN, FileMode.Create)
                         bw = New BinaryWriter(fs)
 
                         ' Save file length (first 8 bytes)
                         m_FileSize = BitConverter.ToInt64(buf, 0)
                         Array.Copy(buf, 8, buf, 0, buf.Length - 8)
-                        byteReceived -= 8
+                        hdrLen = 8
                         FirstByteFlag = False
                     End If
-                    bw.Write(buf, 0, byteReceived)
-                    ' Counts file bytes only, without the 8-byte length, so it can be compared
-                    ' with FileSize for progress.
-                    m_CurrentIndex += byteReceived
+                    If Not FirstByteFlag Then
+                        bw.Write(buf, 0, byteReceived - hdrLen)
+                        ' Counts file bytes only, without the 8-byte length, so it can be compared
+                        ' with FileSize for progress.
+                        m_CurrentIndex += byteReceived - hdrLen
+                        hdrLen = 0
+                    End If
                 End If
             End While
         Catch ex As Exception
@@ -173,8 +181,6 @@ Public Class AVIStream
         Finally
             ' Cleanup
             Try
-                ' Busy turns False before the file and socket are closed.
-                m_Busy = False
                 m_DoIt = False
 
                 If fs IsNot Nothing Then
@@ -189,13 +195,15 @@ Public Class AVIStream
             End Try
             Try
                 If s IsNot Nothing Then
-                    s.Shutdown(SocketShutdown.Both)
+                    If s.Connected Then s.Shutdown(SocketShutdown.Both)
                     s.Close()
                     s = Nothing
                 End If
             Catch ex As Exception
                 'DO NOTHING
             End Try
+            ' Busy turns False after the file and socket are closed.
+            m_Busy = False
         End Try
     End Sub
 

@@ -50,6 +50,12 @@ Public Class ManagementChannelTests
             Assert.False(s.HaveError Or s.Busy)
             Assert.Equal({20000L, 20000L}, {s.FileSize, s.CurrentIndex})
             Assert.Equal(data, File.ReadAllBytes(local))
+            ' A file of 2 bytes comes in one chunk of 10, the length included.
+            File.WriteAllBytes(Path.Combine(dir, "tiny.avi"), {7, 9})
+            s = New AVIStream("127.0.0.1", vs.Port, "D:\Data\cameras\5\tiny.avi", local, "tiny")
+            s.Stream()
+            Assert.False(s.HaveError Or s.Busy)
+            Assert.Equal({7, 9}, File.ReadAllBytes(local))
         Finally
             vs.Stop()
             Directory.Delete(dir, True)

@@ -185,9 +185,9 @@ Public Class BurnBitmap
                     ' Only an exact match of the motion fill colour gets these fixed bytes.
                     ' Anti-aliased text edges fall through to the formula below.
                     If (r = m_MotionColor.R) And (g = m_MotionColor.G) And (b = m_MotionColor.B) Then
-                        UU = 90
-                        VV = 240
-                        YY = 82
+                        UU = 70
+                        VV = 215
+                        YY = 116
                     ElseIf r = 255 And b = 255 And g = 255 Then
                         UU = 128
                         VV = 128
@@ -371,9 +371,9 @@ Public Class BurnBitmapNew
                 For ncol = 0 To unit_width - 1
                     fb.GetPixelColor(ncol, nrow, r, g, b)
                     If (r = m_MotionColor.R) And (g = m_MotionColor.G) And (b = m_MotionColor.B) Then
-                        UU = 90
-                        VV = 240
-                        YY = 82
+                        UU = 70
+                        VV = 215
+                        YY = 116
                     ElseIf r = 255 And b = 255 And g = 255 Then
                         UU = 128
                         VV = 128

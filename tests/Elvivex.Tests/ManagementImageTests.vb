@@ -96,7 +96,7 @@ Public Class ManagementImageTests
             Marshal.Copy(New Byte(7679) {}, 0, frame, 7680)
             Call New BurnBitmap(160, 24, 16, "C1", False, False).BurnNew(frame, True, True, True)
             ' UYVY: label background (motion colour) at row 23, x 18; time box black at x 159.
-            Assert.Equal({90, 82, 240}, {Marshal.ReadByte(frame, 7396), Marshal.ReadByte(frame, 7397), Marshal.ReadByte(frame, 7398)})
+            Assert.Equal({70, 116, 215}, {Marshal.ReadByte(frame, 7396), Marshal.ReadByte(frame, 7397), Marshal.ReadByte(frame, 7398)})
             Assert.Equal(16, Marshal.ReadByte(frame, 7679))
             Call New BurnBitmapNew(160, 24, 16, "C1", True, False).BurnNew(frame, False, True, False)
             ' YUY2: black label background gives Y 16 then U 128.

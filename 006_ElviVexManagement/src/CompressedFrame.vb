@@ -30,6 +30,9 @@ Public Class CompressedFrame
                 ReDim MyData(newLen - 1)
                 Array.Copy(lHeader, 0, MyData, 0, lHeader.Length)
                 Marshal.Copy(adr, MyData, lHeader.Length, len)
+            Else
+                ReDim MyData(len - 1)
+                Marshal.Copy(adr, MyData, 0, len)
             End If
         Else
             ReDim MyData(len - 1)

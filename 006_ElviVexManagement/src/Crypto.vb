@@ -21,24 +21,25 @@ Public Class Crypto
      ByVal EncryptedFilePath As String)
         Dim ict As ICryptoTransform = mProvider.CreateEncryptor
         Dim bytInput As Byte
-        Dim brInput As New BinaryReader(File.OpenRead(PlainFilePath))
-        Dim fsEncrypted As FileStream = _
-          File.OpenWrite(EncryptedFilePath)
-        Dim csEncrypted As New CryptoStream(fsEncrypted, _
+        Using brInput As New BinaryReader(File.OpenRead(PlainFilePath)), _
+          fsEncrypted As FileStream = _
+          File.Create(EncryptedFilePath), _
+          csEncrypted As New CryptoStream(fsEncrypted, _
           ict, CryptoStreamMode.Write)
 
-        Try
-            Do
-                bytInput = brInput.ReadByte
-                csEncrypted.WriteByte(bytInput)
-            Loop
-        Catch
-            csEncrypted.FlushFinalBlock()
-            csEncrypted.Flush()
-        End Try
+            Try
+                Do
+                    bytInput = brInput.ReadByte
+                    csEncrypted.WriteByte(bytInput)
+                Loop
+            Catch ex As EndOfStreamException
+                csEncrypted.FlushFinalBlock()
+                csEncrypted.Flush()
+            End Try
 
-        csEncrypted.Close()
-        brInput.Close()
+            csEncrypted.Close()
+            brInput.Close()
+        End Using
     End Sub
 
     ' Decrypt the contents of one file into another file
@@ -49,7 +50,7 @@ Public Class Crypto
         Dim csDecrypted As New CryptoStream(File.OpenRead(EncryptedFilePath), _
           ict, CryptoStreamMode.Read)
         Dim brDecrypted As New BinaryReader(csDecrypted)
-        Dim bwDecrypted As New BinaryWriter(File.OpenWrite( _
+        Dim bwDecrypted As New BinaryWriter(File.Create( _
           DecryptedFilePath))
         Dim bytOutput As Byte
 
@@ -58,12 +59,12 @@ Public Class Crypto
                 bytOutput = brDecrypted.ReadByte
                 bwDecrypted.Write(bytOutput)
             Loop
-        Catch
+        Catch ex As EndOfStreamException
             bwDecrypted.Flush()
+        Finally
+            bwDecrypted.Close()
+            brDecrypted.Close()
         End Try
-
-        bwDecrypted.Close()
-        brDecrypted.Close()
     End Sub
 
     ' Encrypt the string, and return the ciphertext as a Base64-encoded string
@@ -117,9 +118,7 @@ Public Class Crypto
                     ReDim bTemp(0 To iRead - 1)
                     msDecrypt.Read(bTemp, 0, iRead)
 
-                    For iLoop As Integer = 0 To iRead - 1
-                        sDecrypted &= Chr(bTemp(iLoop))
-                    Next
+                    sDecrypted = Encoding.UTF8.GetString(bTemp, 0, iRead)
                     Return sDecrypted
                 Finally
                     csDecrypt.Close()

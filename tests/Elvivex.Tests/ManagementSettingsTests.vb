@@ -83,6 +83,7 @@ Public Class ManagementSettingsTests
         Dim enc As String = Crypto.EncryptString(conn)
         Assert.NotEqual(conn, enc)
         Assert.Equal(conn, Crypto.DecryptString(enc))
+        Assert.Equal("PWD=Gr" & ChrW(252) & "e", Crypto.DecryptString(Crypto.EncryptString("PWD=Gr" & ChrW(252) & "e")))
         Assert.Equal("secret text", VI.Decrypt(VI.Encrypt("secret text", "key12345"), "key12345"))
         Reg.VISetRegistryValue("DataConnectionString", enc)
         DB.bEncrypt = True

@@ -92,7 +92,7 @@ Public Class DB
 
     ''' <summary>
     ''' Returns False when no connection could be opened or BeginTransaction failed. The
-    ''' connection stays open until RollbackTransaction closes it.
+    ''' connection stays open until CommitTransaction or RollbackTransaction closes it.
     ''' </summary>
     Public Shared Function GenerateTransaction() As Boolean
         Dim conn As SqlConnection = VISQLConnection()
@@ -108,6 +108,7 @@ Public Class DB
 
     Public Shared Function CommitTransaction() As Boolean
         If m_Trans IsNot Nothing Then
+            Dim conn As SqlConnection = m_Trans.Connection
             Try
                 m_Trans.Commit()
                 Return True
@@ -117,12 +118,14 @@ Public Class DB
                 ' Cleared whether or not Commit succeeded, so a failed commit can't afterwards
                 ' be rolled back through this class.
                 m_Trans = Nothing
+                If conn IsNot Nothing Then conn.Close()
             End Try
         End If
     End Function
 
     Public Shared Function RollbackTransaction() As Boolean
         If m_Trans IsNot Nothing Then
+            Dim conn As SqlConnection = m_Trans.Connection
             Try
                 m_Trans.Rollback()
                 Return True
@@ -131,7 +134,7 @@ Public Class DB
             Finally
                 ' Errors from closing are ignored so that m_Trans is still cleared.
                 Try
-                    m_Trans.Connection.Close()
+                    conn.Close()
                 Catch exp As Exception
 
                 End Try
@@ -177,6 +180,7 @@ Public Class DB
 
 
         Catch ex As Exception
+            If m_Trans Is Nothing AndAlso cmd IsNot Nothing AndAlso cmd.Connection IsNot Nothing Then cmd.Connection.Close()
             Throw ex
         End Try
 
@@ -192,7 +196,7 @@ Public Class DB
 
         cmd = VISQLCommand()
 
-        If cmd.Connection.State = ConnectionState.Open Then
+        If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then
 
             Try
                 Dim sqlParamR() As String
@@ -251,6 +255,7 @@ Public Class DB
 
             Catch ex As Exception
                 m_Ex = ex
+                If m_Trans Is Nothing Then cmd.Connection.Close()
             End Try
         End If
         Return res
@@ -262,7 +267,7 @@ Public Class DB
 
         cmd = VISQLCommand()
 
-        If cmd.Connection.State = ConnectionState.Open Then
+        If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then
 
             Try
                 Dim sqlParamR() As String
@@ -308,6 +313,7 @@ Public Class DB
 
             Catch ex As Exception
                 m_Ex = ex
+                If m_Trans Is Nothing Then cmd.Connection.Close()
             End Try
         End If
         Return res
@@ -325,7 +331,7 @@ Public Class DB
 
         cmd = VISQLCommand(connStr)
 
-        If cmd.Connection.State = ConnectionState.Open Then
+        If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then
             Try
                 cmd.CommandText = sql
                 cmd.CommandType = typ
@@ -337,6 +343,7 @@ Public Class DB
                 res = True
             Catch ex As Exception
                 m_Ex = ex
+                If m_Trans Is Nothing Then cmd.Connection.Close()
             End Try
         End If
         Return res
@@ -379,6 +386,7 @@ Public Class DB
             myconn.Close()
             Return ds
         Catch ex As Exception
+            myconn.Close()
             Return Nothing
         End Try
     End Function
@@ -402,9 +410,10 @@ Public Class DB
 
 
             cmd.CommandText = sql
-            ret = cmd.ExecuteReader(CommandBehavior.SingleRow)
+            ret = cmd.ExecuteReader(CommandBehavior.SingleRow Or CommandBehavior.CloseConnection)
         Catch ex As Exception
             m_Ex = ex
+            conn.Close()
         End Try
 
         Return ret
@@ -426,6 +435,7 @@ Public Class DB
             ret = cmd.ExecuteReader(IIf(m_Trans Is Nothing, CommandBehavior.CloseConnection, CommandBehavior.Default))
         Catch ex As Exception
             m_Ex = ex
+            If m_Trans Is Nothing AndAlso cmd.Connection IsNot Nothing Then cmd.Connection.Close()
         End Try
         Return ret
     End Function

@@ -781,7 +781,9 @@ Public Class VI
             End If
         End If
 
-        If Not ElviVex.Management.DB.VIExecuteReaderWithTimeout(connString, qrySQLServers) Is Nothing Then
+        Dim rd As SqlClient.SqlDataReader = ElviVex.Management.DB.VIExecuteReaderWithTimeout(connString, qrySQLServers)
+        If Not rd Is Nothing Then
+            rd.Close()
             '' OK means we can have a valid database connection
             CheckSQLServer = True
             If bUpdatedToLocalHost Then

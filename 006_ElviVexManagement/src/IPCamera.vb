@@ -262,6 +262,7 @@ Public Class IPCamera : Inherits Camera
                 If m_IPCType.Load(m_TypeID, m_connstring) Then
                     Return m_IPCType
                 End If
+                m_IPCType = Nothing
                 Return Nothing
             Else
                 Return m_IPCType

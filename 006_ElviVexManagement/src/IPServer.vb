@@ -177,7 +177,6 @@ Public Class IPServer
             ' Cameras are read only for a saved server (ID above zero). This uses
             ' m_ConnectionString, not the default connection used by LoadData and CreateNew.
             If m_IPCameras Is Nothing And m_ServerID > 0 Then
-                m_IPCameras = New IPCameras
 
                 Dim ds As SqlClient.SqlDataReader
                 Dim ss As String
@@ -185,6 +184,7 @@ Public Class IPServer
                 ss = "usp_IPServerCamera_Get1 " & m_ServerID
                 ds = DB.VIExecuteReader(ss, m_ConnectionString)
                 If Not ds Is Nothing Then
+                    m_IPCameras = New IPCameras
                     While ds.Read()
                         ipcamera = New IPCamera
                         ' A camera row is added only when IPCamera.LoadData accepts it. Rejected

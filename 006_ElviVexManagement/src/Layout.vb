@@ -52,6 +52,8 @@ Public Class Layout
 
                         End Try
                     Loop
+                    rd.Close()
+                    rd = Nothing
                     Return m_Cameras
                 Else
                     ' A failed query leaves the cache as Nothing, so the next access queries
@@ -115,6 +117,8 @@ Public Class Layout
                 m_ServerID = nzero(rd("ServerID"))
                 bReturn = True
             End If
+            rd.Close()
+            rd = Nothing
         Else
             m_Ex = DB.ex
         End If
@@ -159,7 +163,9 @@ Public Class Layout
             Dim sSQL As String = "sp_SYS_Layout_Cameras_Insert " & m_LayoutID & ", " & c.CameraID
             If DB.VIExecuteSQL(sSQL, CommandType.Text, "") Then
                 AddCamera = True
-                m_Cameras.Add(c)
+                If m_Cameras IsNot Nothing Then
+                    m_Cameras.Add(c)
+                End If
             End If
         End If
     End Function

@@ -73,7 +73,7 @@ Public Class Model
         End Get
     End Property
     ''' <summary>
-    ''' Ex is Nothing until Load meets an unknown code. The exception is only stored here and
+    ''' Ex is Nothing unless the last Load met an unknown code. The exception is only stored here and
     ''' never thrown.
     ''' </summary>
     Public ReadOnly Property Ex() As Exception
@@ -160,10 +160,12 @@ Public Class Model
         ' Starting at False means only a matched code returns True. An unknown code records an
         ' exception in m_ex instead of throwing.
         Load = False
-        ' Only the board count is reset before matching. Every other field keeps whatever an
-        ' earlier Load on this instance set until the matched case overwrites it. A code that
-        ' falls to Case Else changes nothing except m_ex and this count.
+        ' Only the board count, the DirectDraw flag and m_ex are reset before matching. Every
+        ' other field keeps whatever an earlier Load on this instance set until the matched
+        ' case overwrites it. A code that falls to Case Else changes nothing except these.
         m_BoardCount = 1
+        m_SupportDirectDraw = False
+        m_ex = Nothing
         ' Every case keeps MaxCameras equal to NumOfGroups times CamerasPerGroup, for example
         ' NCP3100V2 is 4 x 8 = 32 and ECP120_8 is 4 x 2 = 8. A Nothing code compares as an
         ' empty string, matches no case and falls to Case Else.
@@ -537,9 +539,8 @@ Public Class Model
                 m_FrameRateDefault = 15
                 m_MaxAudioChannels = 16
                 m_DisplayModelName = "VN480"
-                ' Only the ECP and MP cases assign SupportDirectDraw. Other cases leave it as
-                ' it was, which is False on a fresh instance but may be True after loading one
-                ' of these models on the same instance.
+                ' Only the ECP and MP cases assign SupportDirectDraw. Other cases leave it
+                ' False, as Load clears it before matching.
                 m_SupportDirectDraw = True
                 Load = True
             Case "ECP240"
@@ -729,8 +730,8 @@ Public Class Model
                 m_SupportDirectDraw = False
                 Load = True
             Case Else
-                ' m_ex is assigned only here and nothing resets it, so Ex keeps this exception
-                ' even after a later Load on the same instance returns True.
+                ' m_ex is assigned only here and is cleared at the start of each Load, so Ex
+                ' keeps this exception only until a later Load on the same instance.
                 m_ex = New Exception("Model Number not recognized")
         End Select
     End Function

@@ -92,6 +92,7 @@ Public Class MotionSetting
         Dim sqllocal As String = "sp_Camera_MotionSetting_Get " & CameraID
         adoRes = DB.VIExecuteReader(sqllocal, connstring)
         If Not adoRes Is Nothing Then
+            Try
             If adoRes.Read Then
                 ' CameraID arrives as Long, but CInt throws OverflowException above the Integer
                 ' range.
@@ -104,7 +105,9 @@ Public Class MotionSetting
                 m_strName = CStr(adoRes("MotionTag"))
                 Load = True
             End If
-            adoRes.Close()
+            Finally
+                adoRes.Close()
+            End Try
             adoRes = Nothing
         Else
             m_Ex = DB.ex
@@ -132,6 +135,7 @@ Public Class MotionSetting
                     m_SquareSize = CShort(adoRes("SquareSize"))
                     m_DisplayMotion = CBool(adoRes("DisplayMotion"))
                     m_strName = CStr(adoRes("MotionTag"))
+                    LoadNew = True
                 End If
                 adoRes.Close()
                 adoRes = Nothing
@@ -141,9 +145,9 @@ Public Class MotionSetting
 
             End If
         Catch ex As Exception
-
+            m_Ex = ex
+            If Not adoRes Is Nothing Then adoRes.Close()
         End Try
-        LoadNew = True
     End Function
     ''' <summary>
     ''' Writes the values held in memory through the _New update procedure. MotionTag is not part of

@@ -244,7 +244,7 @@ Public Class Mpg4WriterA
                 If NeedMoveLength >= 4 Then buffer = AddSilence(buffer, NeedMoveLength)
             ElseIf expectedCurrentTotalDurationMiniSeconds - actualAudioCaptureTime > 150 Then
                 'delete 50MS音频
-                buffer = TruncateAudioBuffer(buffer, 50)
+                buffer = TruncateAudioBuffer(buffer, CInt(50 * m_nAvgBytesPerSecCapture / 1000) \ 4 * 4)
             End If
         End If
 
@@ -383,7 +383,6 @@ Public Class Mpg4WriterA
             For i = 0 To insertCount1 - 1
                 InsertNullVideoSample(m_pStream, m_FrameIndex)
                 CacheCaptureTime(m_EndVideoTime) ' every time we inserted a null a image we increased the framecount then we have to duplicate the capture time of the last frame for next frame
-                m_EndVideoTime = DateTime.Now
             Next
 
         End If
@@ -453,6 +452,7 @@ Public Class Mpg4WriterA
                 End Try
             End If
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

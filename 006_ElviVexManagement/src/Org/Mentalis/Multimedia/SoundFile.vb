@@ -26,7 +26,7 @@ Namespace Org.Mentalis.Multimedia
         Protected Overrides Function GetOpenString() As String
             ' Every clip opens with the MPEGVideo device type. AliasName is the name later MCI
             ' commands use for this instance.
-            Return "OPEN " & File & " TYPE MPEGVideo ALIAS " & AliasName
+            Return "OPEN """ & File & """ TYPE MPEGVideo ALIAS " & AliasName
         End Function
     End Class
 

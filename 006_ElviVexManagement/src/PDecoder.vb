@@ -104,10 +104,10 @@ Public Class TimestampInxHandler
         Dim IndexOfEndFrame As Integer = NumInx + IndexOfStartFrame - 1
         Dim CurrInxStream() As Byte = Nothing
         ' CurrInxStream is always Nothing here, so the array is always sized: 4 bytes per entry up
-        ' to IndexOfEndFrame, plus 1 extra entry at frame 0 and 2 otherwise. Example: 5000 entries
+        ' to IndexOfEndFrame, plus 2 extra entries. Example: 5000 entries
         ' and current 3000 give start 2000, end 3999 and 16004 bytes; current 0 gives end 1999 and
-        ' 8000 bytes.
-        If (CurrInxStream Is Nothing) Then ReDim CurrInxStream(4 * (IndexOfEndFrame + IIf(0 = CurrFrameIndex, 1, 2)) - 1)
+        ' 8004 bytes.
+        If (CurrInxStream Is Nothing) Then ReDim CurrInxStream(4 * (IndexOfEndFrame + 2) - 1)
         If (IndexOfStartFrame < NumMaxInx) Then
             ' Below the cap the copy starts at byte 0, so the file must hold CurrInxStream.Length
             ' bytes or Array.Copy throws; nothing in this method catches it.
@@ -278,8 +278,8 @@ Public Class UniversalVideoWriter
 
     ''' <summary>
     ''' Opens the file unless InitAudio already has, then creates the video stream and sets its
-    ''' format. Any failure is swallowed and both handles are zeroed; bInitialized stays False, so
-    ''' the next write runs Init again.
+    ''' format. Any failure is swallowed; the video stream is released, and the file too unless an
+    ''' audio stream holds it. bInitialized stays False, so the next write runs Init again.
     ''' </summary>
     Private Sub Init()
         If bInitialized Then Return
@@ -392,7 +392,14 @@ Public Class UniversalVideoWriter
             m_FrameIndex = 0
             bInitialized = True
         Catch ex As Exception
-            m_pFile = 0
+            If m_pVideoStream > 0 Then AVIShare.AVIStreamRelease(m_pVideoStream)
+            If m_pAudioStream <= 0 Then
+                If m_pFile > 0 Then
+                    AVIShare.AVIFileRelease(m_pFile)
+                    AVIShare.AVIFileExit()
+                End If
+                m_pFile = 0
+            End If
             m_pVideoStream = 0
         End Try
         ' end of "Matrix movie" code
@@ -448,9 +455,9 @@ Public Class UniversalVideoWriter
     End Function
 
     ''' <summary>
-    ''' Runs only once, because the flag is set in Finally even when setup fails and errors are
-    ''' swallowed. It opens the file itself if video Init has not, so either stream may be created
-    ''' first.
+    ''' Runs until an audio stream is set up; on failure a partly created stream is released and
+    ''' the error is passed on. It opens the file itself if video Init has not, so either stream may
+    ''' be created first.
     ''' </summary>
     Private Sub InitAudio()
         If m_isAudioInitialized Then
@@ -484,8 +491,8 @@ Public Class UniversalVideoWriter
                 Dim ptr As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(m_AudioWaveFormat))
                 Marshal.StructureToPtr(m_AudioWaveFormat, ptr, True)
                 avi_value = AVIShare.AVIStreamSetFormat(m_pAudioStream, 0, ptr.ToInt32(), Marshal.SizeOf(m_AudioWaveFormat))
-                If avi_value <> AVIERR_OK Then Throw New Exception("unable to set audio stream format.")
                 Marshal.FreeCoTaskMem(ptr)
+                If avi_value <> AVIERR_OK Then Throw New Exception("unable to set audio stream format.")
                 ' Audio positions continue from the current stream length, which is 0 for a new
                 ' stream.
                 m_AudioIndex = AVIShare.AVIStreamLength(m_pAudioStream)
@@ -493,8 +500,11 @@ Public Class UniversalVideoWriter
                 Return
             End If
         Catch ex As Exception
+            If m_pAudioStream > 0 Then AVIShare.AVIStreamRelease(m_pAudioStream)
+            m_pAudioStream = 0
+            Throw
         Finally
-            m_isAudioInitialized = True
+            m_isAudioInitialized = m_pAudioStream > 0
         End Try
     End Sub
     Public Sub WriteAudioUncompressed(ByVal AudioAddr As Integer, ByVal sz As Integer)
@@ -525,10 +535,10 @@ Public Class UniversalVideoWriter
     End Sub
 
     ''' <summary>
-    ''' Does nothing unless video Init completed. AVIFileExit runs only while a file handle is held.
+    ''' Does nothing unless video Init completed or a file is held. AVIFileExit runs only while a file handle is held.
     ''' </summary>
     Public Sub Close()
-        If Not bInitialized Then Return
+        If Not bInitialized AndAlso m_pFile <= 0 Then Return
         Try
             If m_pVideoStream > 0 Then AVIShare.AVIStreamRelease(m_pVideoStream)
             If m_pAudioStream > 0 Then AVIShare.AVIStreamRelease(m_pAudioStream)
@@ -538,7 +548,7 @@ Public Class UniversalVideoWriter
             End If
         Catch ex As Exception
         Finally
-            m_pVideoStream = 0 : m_pFile = 0
+            m_pVideoStream = 0 : m_pFile = 0 : m_pAudioStream = 0
         End Try
     End Sub
 

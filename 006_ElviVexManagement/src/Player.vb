@@ -235,7 +235,7 @@ Public Class Player
             endwin = WindowNumber
         End If
 
-        For i As Short = 1 To VideoWindows.Count
+        For i As Short = startWin To endwin
             Dim v As VideoFile = CType(VideoWindows.Item(i), VideoFile)
             v.TimeFormat = TimeFormat
             Dim n As Integer
@@ -286,7 +286,7 @@ Public Class Player
             End If
             v.Position = n
             If lastPosition = v.Position Then
-                Dim bContinue As Boolean = True
+                Dim bContinue As Boolean = intervalS <> 0
                 While bContinue And lastPosition = v.Position
                     n = n + intervalS
                     If n >= 0 And n <= v.Length Then
@@ -345,7 +345,7 @@ Public Class Player
             ' Audio is used only for a single window at normal speed. For example, cam1a.avi pairs
             ' with cam1a.wav.
             If LCase(s).IndexOf("a.avi") > 0 And iPlaySpeed = DEFAULT_PLAY_SPEED Then
-                s = Replace(s, "a.avi", "a.wav")
+                s = Replace(s, "a.avi", "a.wav", 1, -1, CompareMethod.Text)
                 ' Dir returns an empty string when no file matches.
                 If Dir(s) <> "" Then
                     Try
@@ -365,7 +365,7 @@ Public Class Player
             endwin = WindowNumber
         End If
 
-        For i As Short = 1 To VideoWindows.Count
+        For i As Short = startWin To endwin
             v = CType(VideoWindows.Item(i), VideoFile)
             v.Paused = True
             v.TimeFormat = "ms"
@@ -438,6 +438,7 @@ Public Class Player
         ElseIf m_state = PlayState.Paused Then
             For i As Short = startWin To endwin
                 v = CType(VideoWindows.Item(i), VideoFile)
+                v.TimeFormat = "ms"
                 Dim n As Integer = v.Position
                 ' With audio, the video speed is derived again and the audio is moved to the same
                 ' fraction of its length before resuming.

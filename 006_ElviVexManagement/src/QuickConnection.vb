@@ -37,8 +37,11 @@ Public Class QuickConnection
     Public Sub Close()
         If Not m_senderSocket Is Nothing Then
             Try
+                Try
+                    m_senderSocket.Shutdown(SocketShutdown.Both)
+                Catch ex As Exception
+                End Try
                 m_senderSocket.Close()
-                m_senderSocket.Shutdown(SocketShutdown.Both)
             Catch ex As Exception
             Finally
                 m_senderSocket = Nothing

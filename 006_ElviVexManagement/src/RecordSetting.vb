@@ -185,6 +185,7 @@ Public Class RecordSetting
                 m_CameraId = CameraID
                 m_FrameRate = FrameRate
                 m_FrameSize = FrameSize
+                m_RecordTypeID = RecordTypeID
                 bAdded = True
             End If
             dr.Close()

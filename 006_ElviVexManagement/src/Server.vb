@@ -247,9 +247,9 @@ Public Class Server
                             m_model.Load(sdr("ModelNumber"), True)
                         Catch ex As Exception
                         End Try
-                        sdr.Close()
-                        sdr = Nothing
                     End If
+                    sdr.Close()
+                    sdr = Nothing
                 End If
             End If
             Return m_model
@@ -581,6 +581,8 @@ Public Class Server
                 sdr.Close()
                 sdr = Nothing
                 m_Location.Load(LocationID)
+            Else
+                sdr.Close()
             End If
         Else
             ' Ex is set only when the query fails. A query that returns no row leaves Ex
@@ -602,7 +604,7 @@ Public Class Server
             m_Location.Load(LocationID)
             m_IPAddress = IPAddress
             m_IsNTSC = lIsNTSC
-            m_DataIPAddress = DataIPAddress
+            m_DataIPAddress = CStr(IIf(Len(DataIPAddress) = 0, IPAddress, DataIPAddress))
             m_MaxConnections = MaxConnections
             m_AutoRecordStart = AutoRecordStart
             m_FileSize = FileSize
@@ -655,11 +657,14 @@ Public Class Server
                 End If
 
                 m_DefaultPort = DefaultPort
+                m_AutoRemoteMode = AutoRemoteMode
                 m_ExternalIP = lExternalIp
                 m_WebPath = lWebPath
                 sdr.Close()
                 sdr = Nothing
                 m_Location.Load(LocationID)
+            Else
+                sdr.Close()
             End If
         Else
             m_Ex = DB.ex
@@ -795,6 +800,7 @@ Public Class Server
                 i += 1
             Loop Until i > 3
         Catch ex As Exception
+            Return
         End Try
         Reg.VISetRegistryValue(TASK_OPTIONS, sKeystring)
     End Sub
@@ -808,10 +814,9 @@ Public Class Server
             m_UIOptions = New Hashtable
             LoadTasks()
         Else
-            ' A key that is not in the Hashtable returns Nothing, which compares equal to 0
-            ' here. So both an unset action and TaskType.None cause the registry to be read
-            ' again.
-            If m_UIOptions.Item(iActionType) = 0 Then LoadTasks()
+            ' A key that is not in the Hashtable returns Nothing, and only then is the
+            ' registry read again.
+            If m_UIOptions.Item(iActionType) Is Nothing Then LoadTasks()
         End If
         Return m_UIOptions.Item(iActionType)
     End Function

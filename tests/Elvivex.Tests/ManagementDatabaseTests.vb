@@ -71,6 +71,9 @@ Public Class ManagementDatabaseTests
         Assert.True(s2.Load(id))
         Assert.Equal({"10.0.0.5", "10.0.0.5", "D:\Video", "ext", "HQ"}, {s2.IPAddress, s2.DataIPAddress, s2.DataPath, s2.ExternalIP, s2.Location.Name})
         Assert.True(s2.Update(False, loc.LocationID, "10.0.0.6", 8, 0, 20, "E:\Rec", 11112, True, "", False, "", ""))
+        Assert.Equal("\\10.0.0.6\Rec", s2.RemotePath)
+        Dim r As New Server()
+        Assert.True(r.Add(True, loc.LocationID, "10.0.0.7", 4, 1, 10, "D:\Video\", 11111, True, True, "", "") And r.AutoRemoteMode)
         Dim model As New Model()
         model.Load("CAP100")
         s2.Model = model

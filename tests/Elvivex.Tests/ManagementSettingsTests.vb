@@ -47,6 +47,8 @@ Public Class ManagementSettingsTests
         s.SetTaskValue(Server.ActionType.RightClickImage, Server.TaskType.ShowRecordedVideo)
         s.SaveTasks()
         Assert.Equal(CInt(Server.TaskType.ShowRecordedVideo), New Server().GetTaskValue(Server.ActionType.RightClickImage))
+        s.SetTaskValue(Server.ActionType.RightClickImage, Server.TaskType.None)
+        Assert.Equal(CInt(Server.TaskType.None), s.GetTaskValue(Server.ActionType.RightClickImage))
     End Sub
 
     ' Both forms of the XML storage; the one without a file name keeps stordata.xml beside the

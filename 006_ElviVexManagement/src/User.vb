@@ -85,6 +85,8 @@ Public Class User
                         If (m_DefaultLayout.ServerID = ServerID) Or (ServerID = 0) Then
                             DefaultLayout = m_DefaultLayout
                         End If
+                    Else
+                        m_DefaultLayout = Nothing
                     End If
                 End If
             Else
@@ -129,16 +131,22 @@ Public Class User
             Else
                 Dim lds As New System.DirectoryServices.DirectoryEntry("WinNT://" + domain + "/" + u)
                 Dim results As System.DirectoryServices.SearchResult
-                GetFullWindowsName = lds.Properties("FullName").Value
-                If Len(GetFullWindowsName) <= 0 Then
-                    Dim s As New System.DirectoryServices.DirectorySearcher
-                    s.SearchRoot = lds
-                    s.SearchScope = DirectoryServices.SearchScope.Base
-                    s.Filter = "(objectClass=user)&(userName=*" + u + "*)"
-                    results = s.FindOne
-                    lds = results.GetDirectoryEntry
+                Try
                     GetFullWindowsName = lds.Properties("FullName").Value
-                End If
+                    If Len(GetFullWindowsName) <= 0 Then
+                        Using s As New System.DirectoryServices.DirectorySearcher
+                            s.SearchRoot = lds
+                            s.SearchScope = DirectoryServices.SearchScope.Base
+                            s.Filter = "(objectClass=user)&(userName=*" + u + "*)"
+                            results = s.FindOne
+                        End Using
+                        lds.Dispose()
+                        lds = results.GetDirectoryEntry
+                        GetFullWindowsName = lds.Properties("FullName").Value
+                    End If
+                Finally
+                    lds.Dispose()
+                End Try
             End If
         Catch ex As Exception
             ' Any directory failure falls back to the bare user name rather than raising.
@@ -267,6 +275,7 @@ Public Class User
                             m_Ex = eX
                         End Try
                     Loop
+                    r.Close()
                     Layouts = m_Layouts
                 Else
                     m_Ex = DB.ex
@@ -301,9 +310,8 @@ Public Class User
                     p.AllowRecording = VI.nzero(r("AllowRecording"))
                     p.AllowViewing = VI.nzero(r("AllowViewing"))
                     p.IsAdmin = VI.nzero(r("IsAdmin"))
-                    ' Hashtable.Add throws if this ServerID is already cached, so this branch can
-                    ' run only once per ServerID on an instance.
-                    m_Permissions.Add(ServerID, p)
+                    ' Replaces any permission already cached for this ServerID.
+                    m_Permissions(ServerID) = p
                 End If
                 Load = True
             End If
@@ -348,7 +356,7 @@ Public Class User
                 p.IsAdmin = IsAdmin
                 ' The new rights are cached under ServerID, so later reads for this server skip
                 ' the database.
-                m_Permissions.Add(ServerID, p)
+                m_Permissions(ServerID) = p
                 p = Nothing
             Else
                 r.Close()
@@ -361,7 +369,7 @@ Public Class User
     Public Function AutoUpdate(ByVal ServerID As Integer) As Boolean
         Dim um As Permission
         Dim sql As String = ""
-        Dim retval As Boolean = True
+        Dim retval As Boolean = False
         um = Permission(ServerID)
         If Not um Is Nothing Then
             'Found it
@@ -381,7 +389,7 @@ Public Class User
         ' copied to m_Ex and Nothing is returned.
         If l.Add(m_UserID, ServerID, LayoutName, IsDefault) Then
             retval = l
-            m_Layouts.Add(l)
+            If Not m_Layouts Is Nothing Then m_Layouts.Add(l)
         Else
             m_Ex = l.Ex
         End If

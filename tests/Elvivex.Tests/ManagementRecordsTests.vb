@@ -114,6 +114,7 @@ Public Class ManagementRecordsTests
         Assert.False(b.AllowViewing(5))
         Assert.Equal("Front", b.DefaultLayout(4).LayoutName)
         Assert.Equal(1, b.Layouts(4).Count)
+        Assert.True(b.Find("", "bob", 4) And b.Find("", "carl", 4))
         Reg.VISetRegistryValue("BypassSecurity", "1")
         Assert.True(New User().AllowPlayBack(5))
     End Sub

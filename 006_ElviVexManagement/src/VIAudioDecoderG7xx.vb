@@ -69,7 +69,7 @@ Public Class VIAudioDecoderG7xx
             End If
             ' The native call writes the address of its output into DstDataPointer and the byte
             ' count into OutputBufLen.
-            ret = DecodeSamples(m_hCodec, InputBuffer, InputBuffer.Length, DstDataPointer, OutputBufLen, m_StandardID, m_ConversionID, reset)
+            ret = DecodeSamples(m_hCodec, InputBuffer, InputBufLen, DstDataPointer, OutputBufLen, m_StandardID, m_ConversionID, reset)
             ' A nonzero return or empty output throws rather than returning False; False comes
             ' back only for a null input.
             If ret = 0 AndAlso OutputBufLen > 0 Then
@@ -124,6 +124,7 @@ Public Class VIAudioDecoderG7xx
             Finally
                 ' Reset to zero even when release fails, so a repeated Close skips the release.
                 m_hCodec = UInteger.Parse(0)
+                m_isCodecInit = False
             End Try
         End If
 

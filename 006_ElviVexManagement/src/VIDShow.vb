@@ -112,6 +112,7 @@ Public Class VIDShow
                 retvalue = RunVIDShow(m_Handle)
                 m_Initialized = True
             End If
+            Draw = True
         Catch ex As Exception
             Throw ex
         End Try
@@ -165,6 +166,7 @@ Public Class VIDShow
                 retvalue = RunVIDShow(m_Handle)
                 m_Initialized = True
             End If
+            Draw = True
         Catch ex As Exception
             Throw ex
         End Try
@@ -178,6 +180,7 @@ Public Class VIDShow
         If Not m_Handle.Equals(UInteger.Parse(0)) Then
             ResetVIDShow(m_Handle)
             m_Initialized = False
+            m_DisplayWidth = 0
         End If
 
     End Sub

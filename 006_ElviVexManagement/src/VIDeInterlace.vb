@@ -101,6 +101,9 @@ Public Class VIDeInterlace
         If Not m_DeintHandle.Equals(UInt32.Parse(0)) Then
             Try
                 retval = VIDeinterlaceOneFrm(m_DeintHandle, srcimg, m_DeintBuffer.ToInt32(), m_methodIdx)
+                If retval <> VI_OK_DEINTERLACE Then
+                    Return False
+                End If
                 deintimg = m_DeintBuffer.ToInt32()
                 Return True
             Catch ex As Exception
@@ -129,6 +132,9 @@ Public Class VIDeInterlace
         If Not m_DeintHandle.Equals(UInt32.Parse(0)) Then
             Try
                 retval = VIDeinterlaceOneFrm(m_DeintHandle, srcimg, m_DeintBuffer.ToInt32(), m_methodIdx)
+                If retval <> VI_OK_DEINTERLACE Then
+                    Return False
+                End If
                 If deintimg Is Nothing OrElse deintimg.Length < m_ImgSize Then
                     ReDim deintimg(m_ImgSize - 1)
                 End If
@@ -150,6 +156,7 @@ Public Class VIDeInterlace
         Try
             If Not m_DeintBuffer.Equals(IntPtr.Zero) Then
                 Marshal.FreeCoTaskMem(m_DeintBuffer)
+                m_DeintBuffer = IntPtr.Zero
             End If
             If Not m_DeintHandle.Equals(UInt32.Parse(0)) Then
                 VIDeinterlaceRelease(m_DeintHandle)

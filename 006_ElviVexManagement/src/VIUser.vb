@@ -91,6 +91,14 @@ Public Class VIUser
                 m_Password = CStr(nz(lReader("Password"), ""))
                 m_Email = CStr(nz(lReader("Email"), ""))
                 m_IsAdmin = CBool(nzero(lReader("IsAdmin")))
+                Try
+                    m_iPermissionType = ValidatePermissionType(lReader("UserType"), m_IsAdmin)
+                Catch ex As Exception
+                    If m_IsAdmin Then
+                        m_iPermissionType = Permission_types.Administrator
+                    Else : m_iPermissionType = Permission_types.Power_User
+                    End If
+                End Try
                 Verify = True
             End If
             lReader.Close()
@@ -279,6 +287,7 @@ Public Class VIUser
         Dim strSql As String = "usp_User_GetPermissions " & lUserID
         lReader = DB.VIExecuteReader(strSql, connstring)
         If Not lReader Is Nothing Then
+            Try
             Do While lReader.Read
                 Dim lItem As New VIPermission
                 lItem.PermissionID = CInt(lReader("PermissionID"))
@@ -290,8 +299,10 @@ Public Class VIUser
                 lItem.AllowPTZ = CBool(lReader("AllowPTZ"))
                 m_Permissions.Add(lItem)
             Loop
+            Finally
             lReader.Close()
             lReader = Nothing
+            End Try
         End If
     End Sub
     Public Sub LoadIPPermissions(ByVal lUserID As Integer, Optional ByVal connstring As String = "")
@@ -301,6 +312,7 @@ Public Class VIUser
             Dim strSql As String = "usp_User_GetIPPermissions " & lUserID
             lReader = DB.VIExecuteReader(strSql, connstring)
             If Not lReader Is Nothing Then
+                Try
                 Do While lReader.Read
                     Dim lItem As New VIPermission
                     lItem.PermissionID = CInt(lReader("PermissionID"))
@@ -313,8 +325,10 @@ Public Class VIUser
                     lItem.CameraName = CStr(lReader("CameraName"))
                     m_IPPermissions.Add(lItem)
                 Loop
+                Finally
                 lReader.Close()
                 lReader = Nothing
+                End Try
             End If
         Catch ex As Exception
 

@@ -86,6 +86,7 @@ Public Class ManagementRecordsTests
         Assert.False(v.Verify("ann", "wrong"))
         Assert.Equal(0, VIUser.UserVerify("ann", "wrong", ""))
         Assert.True(v.Verify("ann", "pw1"))
+        Assert.Equal(VIUser.Permission_types.Manager, v.PermissionType)
         Assert.Equal(u.UserID, VIUser.UserVerify("ann", "pw1", ""))
         Assert.True(v.CheckPermission(4, 2).AllowPlayback)
         Assert.True(v.AllowPTZ(cam) And Not v.AllowViewing(cam))

@@ -189,6 +189,8 @@ Public Class VIDivXDecoder
             MyBase.Close()
             If Not m_Codec.Equals(UInteger.Parse(0)) Then
                 Dim i As Integer = DivXCloseDecoder(Me.m_Codec)
+                Me.m_Codec = UInteger.Parse(0)
+                Me.m_IsCodecInit = False
             End If
         Catch ex As Exception
         End Try
@@ -300,7 +302,7 @@ Label_BitmapInfo:
                 m_Initialized = True
             End If
 
-            res = ICDecompress(m_hicc, ICMODE_DECOMPRESS, m_bmih_in, CompAddr, m_bmih_out, m_buffer)
+            res = ICDecompress(m_hicc, 0, m_bmih_in, CompAddr, m_bmih_out, m_buffer)
             ' Any nonzero result throws, so this function either returns True or raises an
             ' exception.
             If (res <> 0) Then
@@ -372,11 +374,13 @@ Label_BitmapInfo:
 
             If Not Me.m_buffer.Equals(IntPtr.Zero) Then
                 Marshal.FreeCoTaskMem(Me.m_buffer)
+                Me.m_buffer = IntPtr.Zero
             End If
 
             If Me.m_hicc <> 0 Then
                 ICClose(Me.m_hicc)
                 Me.m_hicc = 0
+                Me.m_Initialized = False
             End If
         Catch ex As Exception
         End Try

@@ -194,6 +194,7 @@ Public Class VideoSettings
         m_Saturation = defaultSaturation
         m_Red = defaultRed
         m_Blue = defaultBlue
+        m_Green = defaultGreen
         m_Sharpness = defaultSharpness
     End Sub
 

@@ -184,6 +184,7 @@ Public Class WMVOBJWriter : Inherits VideoWriter
                     If (avi_value <> 0) Then
                         If Not (bufBmpInfo.Equals(IntPtr.Zero)) Then
                             Marshal.FreeCoTaskMem(bufBmpInfo)
+                            bufBmpInfo = IntPtr.Zero
                         End If
                         Throw New Exception("Error in VideoStreamSetFormat: " & avi_value.ToString)
                     End If

@@ -5,7 +5,7 @@
 Public Class DONGYANGProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message As Byte()
 
     'Pan Speed and Tilt Speed

@@ -5,7 +5,7 @@
 Public Class PanasonicConventionID
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Const MIN_SPEED As Integer = 0

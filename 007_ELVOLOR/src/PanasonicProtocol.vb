@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class PanasonicNewProtocol
     Implements IPTZProtocol
-    Private m_Motion As String
+    Private m_Motion As Boolean
     ''' <summary>
     ''' Each command ReDims this to a fresh array before filling it. Arrays already handed out
     ''' in earlier lists are therefore never overwritten by later calls.
@@ -399,7 +399,7 @@ End Class
 Public Class PanasonicProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Const MIN_SPEED = 0

@@ -6,7 +6,7 @@
 Public Class PhilipsProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message As Byte()
 
     Private MIN_PAN_SPEED As Integer

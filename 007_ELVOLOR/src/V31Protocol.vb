@@ -172,12 +172,12 @@ Public Class V31Protocol
     End Function
 
     ''' <summary>
-    ''' Every action gets the same stop frame, and speed and pAction are ignored. It is six
-    ''' bytes with the checksum in byte 5, one shorter than the frame doPTZOperation sends.
+    ''' Every action gets the same stop frame, and speed and pAction are ignored. It is seven
+    ''' bytes with the checksum in byte 6, the same length as the frame doPTZOperation sends.
     ''' </summary>
     Public Function stopPTZOperation(ByVal pAction As PTZActions, ByVal address As Integer, ByVal speed As Integer) As ArrayList Implements IPTZProtocol.stopPTZOperation
         Dim temp As New ArrayList
-        ReDim m_Message(5)
+        ReDim m_Message(6)
         m_Message(0) = &H2
         m_Message(1) = address
         m_Message(2) = &H1

@@ -139,7 +139,7 @@ Public Class PtzProtocolTests
     <Fact>
     Public Sub V31()
         ' Checksum is the sum Mod 256; pan/tilt moves add a speed frame (1 + 31 = &H20).
-        Assert.Equal({"02 01 01 02 00 00 06 | 02 01 0E 20 20 00 51", "02 01 01 00 00 04", "02 01 02 03 08", "02 01 05 03 0B", "02 01 07 03 0D"},
+        Assert.Equal({"02 01 01 02 00 00 06 | 02 01 0E 20 20 00 51", "02 01 01 00 00 00 04", "02 01 02 03 08", "02 01 05 03 0B", "02 01 07 03 0D"},
                      Run(New V31Protocol(1, 63, 1, 63, 0, 7, 1, 64)))
     End Sub
 End Class

@@ -1438,9 +1438,9 @@ Public Class ImageManagement
             Case GeneralImageList.Lay9_Down : tmp = My.Resources.lay9_down
             Case GeneralImageList.Lay10 : tmp = My.Resources.lay10
             Case GeneralImageList.Lay10_Down : tmp = My.Resources.lay3_down
-            Case GeneralImageList.Lay13 : tmp = My.Resources.lay13_2
+            Case GeneralImageList.Lay13 : tmp = My.Resources.lay13
             Case GeneralImageList.Lay13_Down : tmp = My.Resources.Lay13_down
-            Case GeneralImageList.Lay13_2 : tmp = My.Resources.lay13
+            Case GeneralImageList.Lay13_2 : tmp = My.Resources.lay13_2
             Case GeneralImageList.Lay13_2_Down : tmp = My.Resources.Lay13_2_down
             Case GeneralImageList.Lay16 : tmp = My.Resources.lay16
             Case GeneralImageList.Lay16_Down : tmp = My.Resources.lay16_down

@@ -96,7 +96,9 @@ Public Class ActionSetDoorState
 
     Private Sub btnOk_Click(sender As System.Object, e As System.EventArgs) Handles btnOk.Click
         _action.Name = txtName.Text
-        _action.DoorID = DirectCast(cboDoors.SelectedItem, DoorComboItem).DoorItem.DeviceAddressID
+        If cboDoors.SelectedItem IsNot Nothing Then
+            _action.DoorID = DirectCast(cboDoors.SelectedItem, DoorComboItem).DoorItem.DeviceAddressID
+        End If
         _action.DoorState = DirectCast(cboDoorState.SelectedItem, DoorStateComboItem).DoorState
         ' DialogResult is set before closing so ShowDialog returns OK. Cancel gets its result from
         ' the designer.

@@ -62,7 +62,7 @@ Public Class Vicon422Protocol
 
 #Region "Protocol Operation Implementation"
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Private MIN_PRESET_ID As Integer
@@ -382,7 +382,7 @@ Public Class Vicon422ProtocolExtend
 
 #Region "Protocol Operation Implementation"
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Private MIN_PTZ_SPEED As Integer = 0
@@ -739,7 +739,7 @@ Public Class VCC50iProtocol
 #End Region
 
     ' For Message Composition
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     ' for Dynamic VISCA interpretation

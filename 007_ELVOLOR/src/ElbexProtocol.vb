@@ -5,7 +5,7 @@
 Public Class ElbexProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message As Byte()
 
     Private m_LastPanSpeed As Integer

@@ -5,7 +5,7 @@
 Public Class KalatelProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message As String
 
     'Pan Speed and Tilt Speed

@@ -5,7 +5,7 @@ Imports System.Collections
 ''' </summary>
 Public Class MeritProtocol
     Implements ELVOLOR.IPTZProtocol
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 #Region "Constraints"
     Private MIN_PAN_SPEED As Integer = 0

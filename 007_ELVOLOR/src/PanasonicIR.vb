@@ -6,7 +6,7 @@
 Public Class Pro9600IRProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
 
     Private m_Message() As Byte
 
@@ -129,7 +129,7 @@ Public Class SamsungProtocol
     ''' Builds nine-byte messages: &amp;HA0, &amp;H1, the address, a command group, lens bits, pan
     ''' and tilt bits, two speed bytes, and a checksum.
     ''' </summary>
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Const MIN_SPEED = 0
@@ -361,7 +361,7 @@ Public Class SensormaticProtocol
     ''' <summary>
     ''' Builds three-byte messages: the address, a command, and a checksum byte.
     ''' </summary>
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message() As Byte
 
     Dim MIN_PRESET_ID As Integer

@@ -5,7 +5,7 @@
 Public Class PelcoPProtocol
     Implements IPTZProtocol
 
-    Private m_Motion As String
+    Private m_Motion As Boolean
     Private m_Message As Byte()
 
     Private Const MIN_SPEED As Integer = &H0

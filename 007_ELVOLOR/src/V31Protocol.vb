@@ -6,7 +6,7 @@ Public Class V31Protocol
     Implements IPTZProtocol
 
 #Region "Private Properties"
-    Dim m_Motion As String
+    Dim m_Motion As Boolean
     Dim m_Message() As Byte
     Private MIN_PAN_SPEED As Integer
     Private MAX_PAN_SPEED As Integer

@@ -485,7 +485,7 @@ Public Class WMVOBJWriter : Inherits VideoWriter
     ''' <summary>
     ''' Does nothing if the writer was never initialized. It runs the base Close first, then
     ''' AdjustPlaybackSpeed with the frame count reached, then releases the encoder and output
-    ''' buffer. Errors are swallowed, and the file and stream handles are zeroed in every case.
+    ''' buffer. Errors are passed on, and the file and stream handles are zeroed in every case.
     ''' </summary>
     Public Overrides Sub Close(ByVal SaveDB As Boolean, ByVal DBType As DataBaseType, Optional ByVal ActualFrameRate As Integer = -1)
         If Not m_isVideoInitialized Then Return
@@ -507,7 +507,7 @@ Public Class WMVOBJWriter : Inherits VideoWriter
             End If
 
         Catch ex As System.Exception
-            'DO NOTHING
+            Throw
         Finally
             m_AudioStream = 0
             m_pStream = 0

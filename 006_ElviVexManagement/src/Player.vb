@@ -196,7 +196,7 @@ Public Class Player
 
     End Sub
     ''' <summary>
-    ''' Steps every window back msecs milliseconds from its current position, stopping at 0, and
+    ''' Steps the given window (every window for 0) back msecs milliseconds from its current position, stopping at 0, and
     ''' restarts playback there. For example, 700 ms with the default 1000 restarts at 0.
     ''' </summary>
     Public Sub Rewind(Optional ByVal WindowNumber As Short = 0, Optional ByVal msecs As Short = 1000)
@@ -209,7 +209,7 @@ Public Class Player
             endwin = WindowNumber
         End If
 
-        For i As Short = 1 To VideoWindows.Count
+        For i As Short = startWin To endwin
             Dim v As VideoFile = CType(VideoWindows.Item(i), VideoFile)
             v.Paused = True
             v.TimeFormat = "ms"
@@ -267,7 +267,7 @@ Public Class Player
             endwin = WindowNumber
         End If
 
-        For i As Short = 1 To VideoWindows.Count
+        For i As Short = startWin To endwin
             Dim v As VideoFile = CType(VideoWindows.Item(i), VideoFile)
             v.TimeFormat = TimeFormat
             Dim n As Integer

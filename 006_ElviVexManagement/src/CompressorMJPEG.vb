@@ -280,7 +280,9 @@ Public Class CompressorMJPEG
             ICClose(m_hicc)
             m_hicc = 0
             Marshal.FreeCoTaskMem(ptr_bmih_in)
+            ptr_bmih_in = IntPtr.Zero
             Marshal.FreeCoTaskMem(ptrMFormat)
+            ptrMFormat = IntPtr.Zero
             If m_pinned Then
                 Marshal.FreeCoTaskMem(ptrMBuffer)
                 m_pinned = False

@@ -98,7 +98,7 @@ Public Class QuickConnection
         ' senderSocket is still Nothing if the socket constructor threw.
         If Not senderSocket Is Nothing Then
             Try
-                senderSocket.Shutdown(SocketShutdown.Both)
+                If senderSocket.Connected Then senderSocket.Shutdown(SocketShutdown.Both)
                 senderSocket.Close()
             Catch ex As Exception
             End Try

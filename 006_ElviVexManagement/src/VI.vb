@@ -958,7 +958,7 @@ Public Class VI
         Catch ex As Exception
             Try
                 If Not usock Is Nothing Then
-                    usock.Shutdown(SocketShutdown.Both)
+                    If usock.Connected Then usock.Shutdown(SocketShutdown.Both)
                     usock.Close()
 
                 End If

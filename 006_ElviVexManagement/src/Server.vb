@@ -390,13 +390,13 @@ Public Class Server
             ' Loads once per server. When ServerID is 0 or less and nothing is cached, Nothing
             ' is returned.
             If m_Cameras Is Nothing And m_ServerID > 0 Then
-                m_Cameras = New Cameras
                 Dim cam As Camera
                 Dim sql As String
                 Dim sdr As SqlClient.SqlDataReader
                 sql = "sp_Cameras_Get " & m_ServerID
                 sdr = DB.VIExecuteReader(sql, m_ConnectionString)
                 If Not sdr Is Nothing Then
+                    m_Cameras = New Cameras
                     While sdr.Read
                         cam = New Camera
                         cam.ConnectionString = m_ConnectionString

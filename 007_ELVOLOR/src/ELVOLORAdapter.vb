@@ -805,10 +805,10 @@ Public Class VCC50iProtocol
     '[Motion] Boolean
     Public Property Motion(ByVal bMotion As Boolean) As Boolean
         Get
-            Return CType(m_Motion, Boolean)
+            Return m_Motion
         End Get
         Set(ByVal Value As Boolean)
-            m_Motion = CType(Value, String)
+            m_Motion = Value
         End Set
     End Property
 

@@ -299,7 +299,7 @@ Public Class PanasonicNewProtocol
 
     Property Motion(ByVal bMotion As Boolean) As Boolean
         Get
-            Return CBool(m_Motion)
+            Return m_Motion
         End Get
         Set(ByVal Value As Boolean)
             m_Motion = Value
@@ -638,7 +638,7 @@ Public Class PanasonicProtocol
 
     Property Motion(ByVal bMotion As Boolean) As Boolean
         Get
-            Return CBool(m_Motion)
+            Return m_Motion
 
         End Get
         Set(ByVal Value As Boolean)

@@ -175,27 +175,30 @@ Public Class VITimePickerControl
             If m_StartSelectedVITimeCell Is Nothing Then
                 m_StartSelectedVITimeCell = hoveredCell
                 m_StartSelectedVITimeCell.IsSelected = True
-            Else
-                If cellChanged Then
-                    Dim i As Integer
-                    For i = 0 To m_TimeCellList.Count - 1
-                        vi = DirectCast(m_TimeCellList.Item(i), VITimeCell)
-                        ' IsBetween accepts either order, so dragging upward selects the same
-                        ' slots as dragging downward.
-                        vi.IsSelected = IsBetween(m_StartSelectedVITimeCell.CellIndex, hoveredCell.CellIndex, i)
-                        ' Skips the hovered cell so it keeps its red highlight.
-                        If Not vi.CellIndex = hoveredCell.CellIndex Then
-                            vi.SetOriginalColor(m_ColorSelected, m_ColorBackGround)
-                        End If
-                    Next
-                    ' Raises the event only when the start or end actually changes.
-                    If Not m_StartIndex = m_StartSelectedVITimeCell.CellIndex OrElse Not m_EndIndex = hoveredCell.CellIndex Then
-                        m_StartIndex = m_StartSelectedVITimeCell.CellIndex
-                        m_EndIndex = hoveredCell.CellIndex
-                        ' The range is sent in MouseEventArgs: X is the start in seconds and Y is
-                        ' the end in seconds. When the drag goes upward, X is greater than Y.
-                        RaiseEvent MyValueChanged(Me, New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.None, 0, StartEndSeconds(m_StartIndex, True), StartEndSeconds(m_EndIndex, False), 0))
+                ' A new anchor starts a new range, so the old one is cleared below as on a move to
+                ' another cell.
+                cellChanged = True
+            End If
+            If cellChanged Then
+                Dim i As Integer
+                For i = 0 To m_TimeCellList.Count - 1
+                    vi = DirectCast(m_TimeCellList.Item(i), VITimeCell)
+                    ' IsBetween accepts either order, so dragging upward selects the same
+                    ' slots as dragging downward.
+                    vi.IsSelected = IsBetween(m_StartSelectedVITimeCell.CellIndex, hoveredCell.CellIndex, i)
+                    ' Skips the hovered cell so it keeps its red highlight.
+                    If Not vi.CellIndex = hoveredCell.CellIndex Then
+                        vi.SetOriginalColor(m_ColorSelected, m_ColorBackGround)
                     End If
+                Next
+                ' Raises the event only when the start or end actually changes.
+                If Not m_StartIndex = m_StartSelectedVITimeCell.CellIndex OrElse Not m_EndIndex = hoveredCell.CellIndex Then
+                    m_StartIndex = m_StartSelectedVITimeCell.CellIndex
+                    m_EndIndex = hoveredCell.CellIndex
+                    ' The range is sent in MouseEventArgs: X is the start in seconds and Y is
+                    ' the end in seconds. They run from the upper cell to the lower one, so an
+                    ' upward drag gives the same range as a downward one.
+                    RaiseEvent MyValueChanged(Me, New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.None, 0, StartEndSeconds(Math.Min(m_StartIndex, m_EndIndex), True), StartEndSeconds(Math.Max(m_StartIndex, m_EndIndex), False), 0))
                 End If
             End If
         Else

@@ -30,6 +30,20 @@ Public Class TimePickerTests
             Assert.True(cells(17).IsSelected)
             Assert.False(cells(21).IsSelected)
 
+            ' Upward, the same slots give the same range.
+            MoveOver(cells(20), MouseButtons.None)
+            For i = 20 To 14 Step -1
+                MoveOver(cells(i), MouseButtons.Left)
+            Next
+            Assert.Equal(New Point(14 * 1800, 21 * 1800), ranges.Last())
+
+            ' A press that stays in one cell picks that cell alone.
+            MoveOver(cells(30), MouseButtons.None)
+            MoveOver(cells(30), MouseButtons.Left)
+            Assert.Equal(New Point(30 * 1800, 31 * 1800), ranges.Last())
+            Assert.Equal({30, 30}, {picker.MyStartIndex, picker.MyEndIndex})
+            Assert.Equal({30}, cells.Where(Function(c) c.IsSelected).Select(Function(c) c.CellIndex).ToArray())
+
             picker.Reset()
             Assert.Equal(0, picker.MyStartIndex)
             Assert.Equal(0, picker.MyEndIndex)

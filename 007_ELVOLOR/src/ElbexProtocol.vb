@@ -57,10 +57,17 @@ Public Class ElbexProtocol
                 m_Message(3) = 36
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_DownLeft
+                ' A diagonal sets both direction bits of its moves: down 4 and left 16 here.
                 GetNewTiltSpeed(iTiltSpeed, arrList)
+                GetNewPanSpeed(iPanSpeed, arrList)
+                m_Message(2) = 0
+                m_Message(3) = 52
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_DownRight
                 GetNewTiltSpeed(iTiltSpeed, arrList)
+                GetNewPanSpeed(iPanSpeed, arrList)
+                m_Message(2) = 0
+                m_Message(3) = 44
                 Exit Select
             Case ELVOLOR.PTZActions.Focus_Far
                 m_Message(2) = 32
@@ -81,7 +88,10 @@ Public Class ElbexProtocol
                 m_Message(3) = 40
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_UpRight
-                '// not implemented
+                GetNewTiltSpeed(iTiltSpeed, arrList)
+                GetNewPanSpeed(iPanSpeed, arrList)
+                m_Message(2) = 0
+                m_Message(3) = 42
                 Exit Select
             Case ELVOLOR.PTZActions.Shutter_Close
                 m_Message(2) = 16
@@ -93,6 +103,9 @@ Public Class ElbexProtocol
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_UpLeft
                 GetNewTiltSpeed(iTiltSpeed, arrList)
+                GetNewPanSpeed(iPanSpeed, arrList)
+                m_Message(2) = 0
+                m_Message(3) = 50
                 Exit Select
             Case ELVOLOR.PTZActions.Pan_Tilt_Up
                 GetNewTiltSpeed(iTiltSpeed, arrList)
@@ -109,10 +122,6 @@ Public Class ElbexProtocol
                 Exit Select
         End Select
         arrList.Add(m_Message)
-        ' Both speeds are recorded on every call, including calls that sent no speed frame. They
-        ' start at 0, below either default range.
-        m_LastPanSpeed = iPanSpeed
-        m_LastTiltSpeed = iTiltSpeed
         Return arrList
     End Function
 
@@ -168,6 +177,9 @@ Public Class ElbexProtocol
     ''' </summary>
     Private Sub GetNewPanSpeed(ByVal currentSpeed As Integer, ByRef arrList As System.Collections.ArrayList)
         If m_LastPanSpeed <> currentSpeed Then
+            ' A speed is recorded only when its frame goes out. Both start at 0, below either
+            ' default range.
+            m_LastPanSpeed = currentSpeed
             m_Message(2) = CType(currentSpeed, Byte)
             m_Message(3) = &H40
             arrList.Add(m_Message)
@@ -180,6 +192,7 @@ Public Class ElbexProtocol
     End Sub
     Private Sub GetNewTiltSpeed(ByVal currentSpeed As Integer, ByRef arrList As System.Collections.ArrayList)
         If m_LastTiltSpeed <> currentSpeed Then
+            m_LastTiltSpeed = currentSpeed
             m_Message(2) = CType(currentSpeed, Byte)
             m_Message(3) = &H40
             arrList.Add(m_Message)

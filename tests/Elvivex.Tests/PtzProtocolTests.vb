@@ -71,6 +71,12 @@ Public Class PtzProtocolTests
         Dim p As New ElbexProtocol()
         Assert.Equal({"F8 1F 04 40 00 | F8 1F 00 30 00", Nothing, Nothing, "F8 1F 03 42 00", "F8 1F F0 40 FE 40"}, Run(p))
         Assert.Equal("F8 1F 00 30 00", Hx(p.doPTZOperation(PTZActions.Pan_Tilt_Left, 1, 50)))
+        ' A tilt move sends only the tilt speed (20), so a pan move after it still sends its own.
+        Dim q As New ElbexProtocol()
+        Assert.Equal("F8 1F 14 40 00 | F8 1F 00 22 00", Hx(q.doPTZOperation(PTZActions.Pan_Tilt_Up, 1, 50)))
+        Assert.Equal("F8 1F 04 40 00 | F8 1F 00 30 00", Hx(q.doPTZOperation(PTZActions.Pan_Tilt_Left, 1, 50)))
+        ' A diagonal sets the direction bits of both its moves (down 4, left 16).
+        Assert.Equal("F8 1F 00 34 00", Hx(q.doPTZOperation(PTZActions.Pan_Tilt_DownLeft, 1, 50)))
     End Sub
 
     <Fact>

@@ -141,6 +141,8 @@ Public Class MLFacilityMap
                     Do While (reader.Read())
                         mlItem = New MLFacilityMapItem
                         mlItem.FaciMapID = m_FaciMapID
+                        ' The ItemID setter reads Reserved through the map's connection.
+                        mlItem.m_strConnection = m_strConnection
                         mlItem.ItemID = CInt(reader("ItemID"))
                         mlItem.ServerID = CInt(reader("ServerID"))
                         mlItem.CameraNumber = CInt(reader("CameraNumber"))
@@ -167,9 +169,9 @@ Public Class MLFacilityMap
                         mlItem.Y = CInt(reader("Y"))
                         m_FacilityMapItems.Add(mlItem)
                     Loop
+                    reader.Close()
+                    reader = Nothing
                 End If
-                reader.Close()
-                reader = Nothing
                 Return m_FacilityMapItems
             Else
                 Return m_FacilityMapItems
@@ -350,6 +352,7 @@ Public Class MLFacilityMap
                     ' column of the first row becomes FaciMapID.
                     m_FaciMapID = CInt(reader(0))
                 End If
+                reader.Close()
             End If
         Else
             sSql = "usp_FM_FacilityMap_Update " & m_FaciMapID & ",'" & tmpString & "'," & m_Width & "," & m_Height
@@ -358,6 +361,7 @@ Public Class MLFacilityMap
                 If reader.Read = True Then
                     m_FaciMapID = CInt(reader(0))
                 End If
+                reader.Close()
             End If
         End If
 
@@ -413,9 +417,9 @@ Public Class MLFacilityMap
                 End Try
 
             End If
+            reader.Close()
+            reader = Nothing
         End If
-        reader.Close()
-        reader = Nothing
     End Sub
 
     Sub New(ByVal lFaciMapID As Integer, ByVal strConnection As String)
@@ -443,9 +447,9 @@ Public Class MLFacilityMap
                 End Try
 
             End If
+            reader.Close()
+            reader = Nothing
         End If
-        reader.Close()
-        reader = Nothing
     End Sub
 
 End Class
@@ -637,6 +641,8 @@ Public Class MLFacilityMapItem
                 If reader.Read = True Then Me.ItemID = CInt(reader(0))
                 reader.Close()
             End If
+        ElseIf reader Is Nothing = False Then
+            reader.Close()
         End If
 
         sSql = "Update FM_FacilityMapItems Set Reserved ='" & sReserved & "' WHERE ItemID = " & Me.ItemID

@@ -82,10 +82,15 @@ Public Class Email
                     Loop
                     d.Close()
                     d = Nothing
+                Else
+                    ' No reader means the query failed, so the motion is not known.
+                    Return False
                 End If
             Catch ex As Exception
+                Return False
             End Try
 
+            ' No new motion: nothing to send.
             If Len(StrBody) = 0 Then Return True
 
             Select Case EmailFormat
@@ -146,10 +151,15 @@ Public Class Email
                     Loop
                     d.Close()
                     d = Nothing
+                Else
+                    ' No reader means the query failed, so the motion is not known.
+                    Return False
                 End If
             Catch ex As Exception
+                Return False
             End Try
 
+            ' No new motion: nothing to send.
             If Len(StrBody) = 0 Then Return True
 
             StrBody = VI.SpaceString("StartTime", 11) & VI.SpaceString("Duration", 9) & VI.SpaceString("Frame", 6) & VI.SpaceString("Camera Name", 20) & vbCrLf & vbCrLf & StrBody

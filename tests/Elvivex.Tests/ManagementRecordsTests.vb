@@ -189,6 +189,14 @@ Public Class ManagementRecordsTests
         Dim it As MLFacilityMapItem = CType(back.FacilityMapItems()(0), MLFacilityMapItem)
         Assert.Equal({"Front", "1,2", "6"}, {it.LinkName, it.LayoutCameraString, it.Y.ToString()})
         Assert.Same(it, New FacilityMapNode(it, 1, 2).FacilityMapItem)
+
+        ' Items read Reserved through the map's own connection, and a map whose queries get no
+        ' connection comes out empty.
+        Dim conn As String = Reg.VIGetRegistryValue("DataConnectionString")
+        Reg.VISetRegistryValue("DataConnectionString", "")
+        it = CType(New MLFacilityMap(m.FaciMapID, conn).FacilityMapItems()(0), MLFacilityMapItem)
+        Assert.Equal("1,2", it.LayoutCameraString)
+        Assert.Empty(New MLFacilityMap(m.FaciMapID).FacilityMapItems())
     End Sub
 
     ' One message from SmtpMail (always port 25) to a listener on 127.0.0.1; what followed DATA.
@@ -246,5 +254,10 @@ Public Class ManagementRecordsTests
         m = MailBody(Function() Email.SendIPMotionEmail("ops@site.test", "vs@site.test", "Motion", "127.0.0.1", ip.ServerID, CStr(ipCam.CameraID), since))
         Assert.Contains("10:00:07   2        77    Door", m)
         Assert.DoesNotContain("09:00:00", m)
+
+        ' With the database out of reach, no alert goes out and the caller is told so.
+        Reg.VISetRegistryValue("DataConnectionString", "")
+        Assert.False(Email.SendMotionEmail("ops@site.test", "vs@site.test", "Motion", "127.0.0.1", s.ServerID, "1,3", since))
+        Assert.False(Email.SendIPMotionEmail("ops@site.test", "vs@site.test", "Motion", "127.0.0.1", ip.ServerID, CStr(ipCam.CameraID), since))
     End Sub
 End Class

@@ -336,6 +336,11 @@ Public Class VI
             lCheckCode = MD5File(f)
             If BitConverter.ToString(lCheckCode) = BitConverter.ToString(r) Then
                 If BurnAVICheckSum(f) Then VerifyAVICheckSum = True
+            Else
+                ' The stored checksum goes back, so a failed check leaves the file as it was.
+                fs = New FileStream(f, FileMode.Append, FileAccess.Write)
+                fs.Write(r, 0, r.Length)
+                fs.Close()
             End If
         Catch ex As Exception
             If Not fs Is Nothing Then fs.Close()
@@ -405,7 +410,7 @@ Public Class VI
         'test for both a NULL object and a NULL String
         If Convert.IsDBNull(MyParam) Then
             lReturn = def
-        ElseIf MyParam = "" Then
+        ElseIf CStr(MyParam) = "" Then
             lReturn = def
         Else
             lReturn = MyParam

@@ -26,6 +26,11 @@ Public Class ManagementFileTests
             VI.SortArrayByYear(names)
             Assert.Equal({"c", "b", "a"}, names)
             Assert.Equal("03.04.2021", VI.GetDateFolderName(New Date(2021, 3, 4)))
+            ' A clip whose stored checksum does not match is left as it was.
+            Dim clip As String = Path.Combine(root, "a.avi")
+            File.WriteAllBytes(clip, Enumerable.Repeat(CByte(7), 100).ToArray())
+            Assert.False(VI.VerifyAVICheckSum(clip))
+            Assert.Equal(Enumerable.Repeat(CByte(7), 100).ToArray(), File.ReadAllBytes(clip))
         Finally
             Directory.Delete(made)
             Directory.Delete(root & "\Cameras")
@@ -38,6 +43,7 @@ Public Class ManagementFileTests
         Assert.Equal("MJPG", VI.FourCCToString(VI.FourCCValue.MJPG))
         Assert.Equal("O''Neil", VI.rq("O'Neil"))
         Assert.Equal({"d", "d", "x"}, {VI.nz(DBNull.Value, "d"), VI.nz("", "d"), VI.nz("x", "d")})
+        Assert.Equal(5, VI.nz(5, "d"))
         Assert.Equal({0, 0, 7}, {CInt(VI.nzero(DBNull.Value)), CInt(VI.nzero("abc")), CInt(VI.nzero(7))})
         Assert.Equal({"ab  ", "abcd", "   "}, {VI.SpaceString("ab", 4), VI.SpaceString("abcdef", 4), VI.SpaceString(Nothing, 3)})
     End Sub

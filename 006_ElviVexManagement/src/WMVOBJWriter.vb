@@ -273,6 +273,12 @@ Public Class WMVOBJWriter : Inherits VideoWriter
 
             m_isVideoInitialized = True
         Catch ex As System.Exception
+            ' Close does nothing for a writer that never initialized, so the encoder and buffer
+            ' built so far are released here. The file handle stays for the next Init to reuse.
+            If Not m_Codec.Equals(UInteger.Parse(0)) Then VE_Release(m_Codec)
+            m_Codec = UInteger.Parse(0)
+            If Not m_outBuffer.Equals(IntPtr.Zero) Then Marshal.FreeCoTaskMem(m_outBuffer)
+            m_outBuffer = IntPtr.Zero
             Throw New Exception("WMV codec initialization Error!")
         Finally
             Monitor.Exit(m_Locker)

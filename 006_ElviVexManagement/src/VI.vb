@@ -975,6 +975,8 @@ Public Class VI
                 bReturn = Nothing
             End Try
 
+        Finally
+            If Not usock Is Nothing Then usock.Close()
         End Try
         Return bReturn
 
@@ -1396,6 +1398,8 @@ Public Class VI
             End If
 
         Catch ex As Exception
+            fswrite.Close()
+            Throw
         End Try
     End Sub
 

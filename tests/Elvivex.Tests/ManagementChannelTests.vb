@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports ElviVex.Management
 
 ' 006 command channel (serialized RequestHeader over TCP) against the video-server stand-in,
@@ -33,6 +35,62 @@ Public Class ManagementChannelTests
             Assert.True(Kept(vs, "cmd 3 file= param=7 frame=0"))
         Finally
             vs.Stop()
+        End Try
+    End Sub
+
+    ' Keeps the finalizer thread busy until Release is set, so that no finalizer closes a socket
+    ' that a call left open.
+    Private Class FinalizerHold
+        Public Shared ReadOnly Started As New Threading.ManualResetEvent(False)
+        Public Shared ReadOnly Release As New Threading.ManualResetEvent(False)
+        Protected Overrides Sub Finalize()
+            Started.Set()
+            Release.WaitOne()
+        End Sub
+    End Class
+
+    ' True when the client has closed its end: the rest of the request and then the end arrive.
+    Private Shared Function ClosedByClient(s As Socket) As Boolean
+        s.ReceiveTimeout = 500
+        Dim b(1023) As Byte
+        Try
+            While s.Receive(b) > 0 : End While
+            Return True
+        Catch ex As SocketException
+            Return False
+        Finally
+            s.Close()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub GeneralSocketRequestClosesItsSocket()
+        Dim make As Action = Sub() GC.KeepAlive(New FinalizerHold())
+        For tries As Integer = 1 To 100
+            make()
+            GC.Collect()
+            If FinalizerHold.Started.WaitOne(50) Then Exit For
+        Next
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Try
+            Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+            Dim answer As Task(Of Socket) = Task.Run(
+                Function()
+                    Dim s As Socket = l.AcceptSocket()
+                    s.Receive(New Byte(1023) {})
+                    s.Send({1, 2, 3})
+                    s.Shutdown(SocketShutdown.Send)
+                    Return s
+                End Function)
+            Dim ver As New RequestHeader With {.CommandCode = CommandCodes.ServerVersion}
+            Assert.Equal({1, 2, 3}, VI.GeneralSocketRequest("127.0.0.1", port, ver, True))
+            Assert.True(ClosedByClient(answer.Result))
+            Assert.Null(VI.GeneralSocketRequest("127.0.0.1", port, ver, False))
+            Assert.True(ClosedByClient(l.AcceptSocket()))
+        Finally
+            l.Stop()
+            FinalizerHold.Release.Set()
         End Try
     End Sub
 

@@ -98,6 +98,10 @@ Public Class ManagementMailHttpTests
             VI.SaveURLContentImage(f, url, "admin", "pw", 100000)
             Assert.Equal(jpg, File.ReadAllBytes(f))
             serve.Wait(5000)
+            ' With nothing listening any more, the save throws and leaves its file closed.
+            h.Close()
+            Assert.Throws(Of WebException)(Sub() VI.SaveURLContentImage(f, url, "", "", 100000))
+            Call New FileStream(f, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         Finally
             h.Close()
             File.Delete(f)

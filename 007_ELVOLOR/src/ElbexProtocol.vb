@@ -153,9 +153,8 @@ Public Class ElbexProtocol
         Dim arrList As New ArrayList
         ReDim m_Message(4)
         getPreValue()
-        ' The preset number goes out as given, without the MIN_PRESET_ID offset, and must be 0 to
-        ' 255.
-        m_Message(2) = CType(iPresetNumber, Byte)
+        ' Preset numbers are 1-based: preset 1 sends 128 and preset 64 sends 191.
+        m_Message(2) = CType(MIN_PRESET_ID + iPresetNumber - 1, Byte)
         m_Message(3) = &H42
         arrList.Add(m_Message)
         Return arrList

@@ -67,9 +67,9 @@ Public Class PtzProtocolTests
 
     <Fact>
     Public Sub Elbex()
-        ' A changed pan speed (4) goes out ahead of the move, and only then.
+        ' A changed pan speed (4) goes out ahead of the move, and only then. Preset 3 is stored as 128 + 2.
         Dim p As New ElbexProtocol()
-        Assert.Equal({"F8 1F 04 40 00 | F8 1F 00 30 00", Nothing, Nothing, "F8 1F 03 42 00", "F8 1F F0 40 FE 40"}, Run(p))
+        Assert.Equal({"F8 1F 04 40 00 | F8 1F 00 30 00", Nothing, Nothing, "F8 1F 82 42 00", "F8 1F F0 40 FE 40"}, Run(p))
         Assert.Equal("F8 1F 00 30 00", Hx(p.doPTZOperation(PTZActions.Pan_Tilt_Left, 1, 50)))
         ' A tilt move sends only the tilt speed (20), so a pan move after it still sends its own.
         Dim q As New ElbexProtocol()
